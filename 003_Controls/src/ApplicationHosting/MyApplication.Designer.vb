@@ -1,0 +1,6 @@
+Namespace ApplicationHosting
+
+    Partial Friend Class MyApplication
+        Inherits Global.Microsoft.VisualBasic.ApplicationServices.ApplicationBase
+    End Class
+End Namespace

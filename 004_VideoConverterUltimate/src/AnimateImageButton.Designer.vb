@@ -1,0 +1,41 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class AnimateImageButton
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+	Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+	    Me.components = New System.ComponentModel.Container()
+	    Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+	    Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+	    Me.SuspendLayout
+	    '
+	    'AnimateImageButton
+	    '
+	    Me.AutoScaleDimensions = New System.Drawing.SizeF(6!, 12!)
+	    Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+	    Me.Margin = New System.Windows.Forms.Padding(0)
+	    Me.Name = "AnimateImageButton"
+	    Me.ResumeLayout(false)
+	End Sub
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+
+End Class

@@ -1,0 +1,135 @@
+Imports Apowersoft.Media.FFMpeg
+Imports System.Collections.Generic
+Imports PublicUntility.Helper
+Imports ProfileManager
+Imports System.IO
+Imports System.Runtime.CompilerServices
+Imports log4net
+
+Public Class ConverterManager
+    Inherits BindableBase
+
+#Region "事件定义"
+    Public Shared Event ConvertStateChanged As EventHandler
+    Public Shared Event ConvertOnStateChanged As EventHandler '获取转换一条文件的状态
+#End Region
+
+    ''' <summary>
+    ''' Shared by every instance, so each call to New replaces the page that all instances and the
+    ''' shared members use.
+    ''' </summary>
+    Private Shared Converttp As ConvertTabPage
+
+#Region "单例模式"
+    Private Shared _instance As ConverterManager = Nothing
+#End Region
+
+    Public Shared Property Quality As Integer = 0
+    Public Shared Property isMerge As Boolean
+    Public Property CurProfile As Profile
+
+    Public Sub New(Ctp As ConvertTabPage)
+        Converttp = Ctp
+    End Sub
+
+    ''' <summary>
+    ''' 获取Instance
+    ''' </summary>
+    Public Shared ReadOnly Property Instance As ConverterManager
+        <MethodImpl(MethodImplOptions.Synchronized)>
+        Get
+            If _instance Is Nothing Then
+                ' Built once, from whatever page the last New stored; a later New changes the
+                ' shared page but not this cached instance.
+                _instance = New ConverterManager(Converttp)
+            End If
+            Return _instance
+        End Get
+    End Property
+
+    ReadOnly Property CurProfileString() As String
+        Get
+            ' Joins with one space, so Vf "x" and Af "y" give "x y"; a Nothing part counts as
+            ' empty.
+            Return String.Join(" ", CurProfile.Vf, CurProfile.Af)
+        End Get
+    End Property
+
+
+#Region "转换一个文件"
+    ''' <summary>
+    ''' 转换一个文件,不添加到任务（没有重命名）
+    ''' </summary>
+    Public Shared Sub StartConvertOne(item As ConvertItem)
+    End Sub
+#End Region
+
+
+#Region "转换文件到一个文件"
+    ''' <summary>
+    ''' 为合并生成任务
+    ''' </summary>
+    Public Sub StartConvert(Optional MergeFiles As Boolean = False)
+        ' An empty source list returns quietly, with no message shown.
+        If Converttp.lv_source.Items.Count <= 0 Then
+            Exit Sub
+        ElseIf Not Directory.Exists(Converttp.targetPath) OrElse String.IsNullOrWhiteSpace(Converttp.targetPath) Then
+            ui.PopupDialogue(Resource.String_Result_SavePath_Error)
+            Exit Sub
+        End If
+    End Sub
+
+    Private Function GetNameFilefirst() As String
+        Dim newfile As String = String.Empty
+        ' Drops the text from the last dot, so "clip.part1.mp4" gives "clip.part1". A name with no
+        ' dot makes LastIndexOf return -1, and Remove then throws.
+        newfile = IO.Path.GetFileName(Converttp.Docs.Item(0).SourceInfo.FileName).Remove(IO.Path.GetFileName(Converttp.Docs.Item(0).SourceInfo.FileName).LastIndexOf("."))
+        Return newfile
+    End Function
+#End Region
+
+#Region "停止处理文件"
+    Public Sub StopConvertAll()
+    End Sub
+
+    Public Shared Sub StopConverterOne(item As ConvertItem)
+    End Sub
+
+#End Region
+
+    Private Shared _converting As Boolean
+    Private Shared _convertingOn As Boolean
+    Public Shared convertcancel As Boolean
+    Private Shared _isSuccess As Boolean
+
+    Public Shared Property IsConverting As Boolean
+        Get
+            Return _converting
+        End Get
+        Set(value As Boolean)
+            _converting = value
+        End Set
+    End Property
+
+    Public Shared Property IsConvertingOn As Boolean
+        Get
+            Return _convertingOn
+        End Get
+        Set(value As Boolean)
+            _convertingOn = value
+        End Set
+    End Property
+
+    Public Shared Property IsSuccess As Boolean
+        Get
+            Return _isSuccess
+        End Get
+        Set(value As Boolean)
+            _isSuccess = value
+        End Set
+    End Property
+
+    Private TaskItems As List(Of ConvertTask)
+    Private in_files As List(Of String)
+    Private _FrmProgress As FormProgress
+End Class

@@ -1,0 +1,77 @@
+Public Class FormConvertSizeLimit
+
+    Public Property Custom As Boolean
+    Public Property CustomSize As Double
+    Public Property CustomSizeMax As Double
+    Public Property CustomSizeMin As Double
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+#Region "皮肤加载及语言更新"
+    Private Sub LoadSkins()
+    End Sub
+
+    Private Sub UpdateLanguage()
+        MyBase.Text = GetSysString("Custom Video Size")
+        Me.radAuto.Text = GetSysString("Auto")
+        Me.radCustom.Text = GetSysString("Custom")
+        Me.LbSize.Text = GetSysString("Size")
+        Me.btnOK.Text = GetSysString("OK")
+        Me.btnCancel.Text = GetSysString("CANCEL")
+        CBtnTopMost.ToolBarTip = GetSysString("Stay_Top")
+        If _sys_main_form IsNot Nothing Then
+            Dim l_icon As Icon = Icon.FromHandle(CType(_sys_main_form.btnDialogTransfer_Image("T_normal"), Bitmap).GetHicon())
+            MyBase.SetFormIcon(l_icon)
+        End If
+    End Sub
+
+#End Region
+
+    Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        MyBase.OnLoad(e)
+        ' Each load starts on Auto, and the CheckedChanged handlers then disable the size field.
+        Me.radAuto.Checked = True
+        Me.radCustom.Checked = False
+    End Sub
+    Protected Overrides Sub OnFormClosed(e As FormClosedEventArgs)
+        MyBase.OnFormClosed(e)
+        _sys_size_form = Nothing
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        ' The dialog is hidden rather than closed, so callers can still read Custom and CustomSize
+        ' afterwards.
+        Me.Visible = False
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        Me.Custom = Me.radCustom.Checked
+        Me.btnCancel_Click(Nothing, Nothing)
+    End Sub
+
+    Private Sub TxtSize_Validated(sender As Object, e As System.EventArgs) Handles TxtSize.Validated
+        ' Val reads only the leading number, so empty or non-numeric text gives 0, which is then
+        ' checked against the bounds like any other input.
+        Dim l_size As Double = UtilTool.ConvertToMBFromBytes(Val(Me.TxtSize.Text))
+        If l_size >= Me.CustomSizeMin AndAlso l_size <= Me.CustomSizeMax Then
+            Me.CustomSize = l_size
+        Else
+            ' An out-of-range entry is replaced with the last accepted CustomSize, so callers must
+            ' set CustomSize within the bounds first.
+            Me.TxtSize.Text = UtilTool.ConvertToBytesFromMB(Me.CustomSize)
+        End If
+    End Sub
+
+    Private Sub radAuto_CheckedChanged(sender As Object, e As EventArgs) Handles radAuto.CheckedChanged
+        Me.TxtSize.Enabled = Me.radCustom.Checked
+        Me.LbSize.Enabled = Me.radCustom.Checked
+
+    End Sub
+
+    Private Sub radCustom_CheckedChanged(sender As Object, e As EventArgs) Handles radCustom.CheckedChanged
+        Me.TxtSize.Enabled = Me.radCustom.Checked
+        Me.LbSize.Enabled = Me.radCustom.Checked
+    End Sub
+End Class

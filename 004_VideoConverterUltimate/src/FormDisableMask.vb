@@ -1,0 +1,39 @@
+Public Class FormDisableMask
+
+    ''' <summary>
+    ''' Brush and pen are created only when SysInfoFx.Is64bit is false; otherwise they stay Nothing.
+    ''' </summary>
+    Shared ReadOnly bkgBrush As Brush
+    Shared ReadOnly bkgPen As Pen
+    Shared Sub New()
+        If Not SysInfoFx.Is64bit Then
+            ' Alpha 100 of 255 dims the screen behind the mask by about 39% black.
+            bkgPen = New Pen(Color.FromArgb(100, 0, 0, 0))
+            bkgBrush = New SolidBrush(Color.FromArgb(100, 0, 0, 0))
+        End If
+    End Sub
+    Sub New()
+
+        ' 此调用是设计器所必需的。
+        InitializeComponent()
+
+        ' 在 InitializeComponent() 调用之后添加任何初始化。
+
+        Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
+        ' Borderless and maximized so the mask covers the whole screen.
+        Me.WindowState = Windows.Forms.FormWindowState.Maximized
+
+    End Sub
+    Private Sub DrawBackground(ByVal graphics As System.Drawing.Graphics)
+        graphics.SmoothingMode = Drawing2D.SmoothingMode.None
+        Dim rectDest1 = New Rectangle(0, 0, Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height)
+        ' Same check as the shared constructor, so the brush and pen are never used while Nothing.
+        If Not SysInfoFx.Is64bit Then
+            graphics.DrawRectangle(bkgPen, rectDest1)
+            graphics.FillRectangle(bkgBrush, rectDest1)
+        End If
+    End Sub
+    Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+        MyBase.OnVisibleChanged(e)
+    End Sub
+End Class

@@ -1,0 +1,705 @@
+Imports System.ComponentModel
+Imports Apowersoft.Media.FFMpeg
+Imports PublicUntility.Helper
+Imports VideoConverterUltimate.Language
+Imports VideoConverterUltimate.SkinClass
+
+''' <summary>
+''' Edits one queued TaskItem. Crop, rotation, effect, volume and watermark changes are written into
+''' ConvertTask.EditConfig or its watermark list as the user makes them; OK additionally runs Save.
+''' </summary>
+Public Class FormEdit
+
+#Region " Member"
+
+    Private ReadOnly originWatermarks() As Watermark
+
+    Private suppressTrimUpDownValueChanged As Boolean
+
+    Private isCrop As Boolean
+
+    Private isCropOriginal As Boolean
+
+    Private panelListWatermark As ListWatermarkStyle.ImageFlowLayoutPanelStartPage
+
+    Public formBindingSource As BindingSource
+
+    Private formEditorWatermarkBindingSource As SyncBindingSource
+
+    Private SubtitleBtnTopChecked As Boolean
+
+    Private SubtitleBtnMiddleChecked As Boolean
+
+    Private SubtitleBtnBottomChecked As Boolean
+
+#End Region
+
+#Region " Property"
+
+    Public Property ConvertTask As TaskItem
+
+    Private Property EditTask As Apowersoft.Media.FFMpeg.ConvertTask
+
+    Public Property TabPageSelected As String
+
+    Private ReadOnly Property OutProfile As ProfileManager.Profile
+        Get
+            Return ConvertTask.Chapter.Converter.OutProfile
+        End Get
+    End Property
+
+#End Region
+
+#Region " Constructor"
+
+    Public Sub New(editTask_ As TaskItem)
+        ' With no task, nothing below runs: InitializeComponent is skipped, so the form has no
+        ' controls and ConvertTask stays Nothing.
+        If editTask_ Is Nothing Then
+            Return
+        End If
+
+        ConvertTask = editTask_
+
+        InitializeComponent()
+
+        UpdateLanguage()
+
+        ' This is set as soon as the dialog is built, whether it later closes with OK or Cancel.
+        ConvertTask.Override_Profile = True
+
+        formBindingSource = New BindingSource
+
+        isCrop = ConvertTask.EditConfig.Crop.IsCrop
+        If ConvertTask.EditConfig.Crop IsNot Nothing Then
+            ConvertTask.EditConfig.Crop = ConvertTask.EditConfig.Crop.CloneSelf()
+        End If
+
+        'watermark example
+        originWatermarks = New Watermark() {New Watermark, New Watermark, New Watermark, New Watermark}
+        ' The array has four entries, so Watermark.TextWatermarkStyles must yield at most four
+        ' names, or index 4 throws.
+        Dim i As Integer
+        For Each name As String In Watermark.TextWatermarkStyles
+            originWatermarks(i).TextWatermarkStyleName = name
+            originWatermarks(i).Text = ""
+            ' The "None" style gets transparent text; every other style starts as black.
+            originWatermarks(i).TextColor = If(name = "None", Color.Transparent, Color.Black)
+            i += 1
+        Next
+
+        formEditorWatermarkBindingSource = New SyncBindingSource
+
+        ' These reset handlers have no Handles clause, so this is their only wiring; adding
+        ' Handles as well would run each twice.
+        AddHandler btnRotateReset.Click, AddressOf btnRotateReset_Click
+        AddHandler btneffectReset.Click, AddressOf btneffectReset_Click
+        AddHandler btnAudioReset.Click, AddressOf btnAudioReset_Click
+        AddHandler btnSubtitleReset.Click, AddressOf btnSubtitleReset_Click
+
+    End Sub
+
+#End Region
+
+#Region " Bindings"
+
+    Private Sub BindingControlData()
+        ' This reads the output profile's rotation (EnumVideoFilter), not EditConfig.Rotation,
+        ' which the rotate buttons write.
+        Select Case ConvertTask.Chapter.Converter.OutProfile.Video.Rotate.RotateStyle
+            Case EnumVideoFilter.Rotate180
+                btnRotateH180.Checked = True
+            Case EnumVideoFilter.RotateMode1
+                btnRotateV180.Checked = True
+            Case EnumVideoFilter.RotateMode2
+
+            Case EnumVideoFilter.RotateMode3
+                btnR90.Checked = True
+            Case EnumVideoFilter.RotateMode4
+
+            ' Only the two flip buttons are cleared here; btnR90 keeps whatever state it had.
+            Case Else
+                btnRotateH180.Checked = False
+                btnRotateV180.Checked = False
+        End Select
+    End Sub
+
+#End Region
+
+#Region " Load"
+
+    Private Sub LoadSkins()
+        BtnAudio.Imeg = My.Resources.pic_edit_audio_normal
+        BtnAudio.ImegChecked = My.Resources.pic_edit_audio_pressed
+        BtnAudio.ImegDisable = My.Resources.audio_track
+        BtnAudio.ImegHammer = Nothing
+        BtnAudio.ImegHover = My.Resources.pic_edit_audio_pressed
+
+        btnCrop.Imeg = My.Resources.pic_edit_crop_normal
+        btnCrop.ImegChecked = My.Resources.pic_edit_crop_pressed
+        btnCrop.ImegDisable = My.Resources.crop
+        btnCrop.ImegHammer = Nothing
+        btnCrop.ImegHover = My.Resources.pic_edit_crop_pressed
+
+        btnEffect.Imeg = My.Resources.pic_edit_effect_normal
+        btnEffect.ImegChecked = My.Resources.pic_edit_effect_pressed
+        btnEffect.ImegDisable = My.Resources.effect
+        btnEffect.ImegHammer = Nothing
+        btnEffect.ImegHover = My.Resources.pic_edit_effect_pressed
+
+        btnRotate.Imeg = My.Resources.pic_edit_rotate_normal
+        btnRotate.ImegChecked = My.Resources.pic_edit_rotate_pressed
+
+        btnRotate.ImegDisable = My.Resources.Rotate_disable
+        btnRotate.ImegHammer = Nothing
+        btnRotate.ImegHover = My.Resources.pic_edit_rotate_pressed
+
+        btnSubtitle.Imeg = My.Resources.pic_edit_subtitle_normal
+        btnSubtitle.ImegChecked = My.Resources.pic_edit_subtitle_pressed
+        btnSubtitle.ImegDisable = My.Resources.subtitle
+        btnSubtitle.ImegHammer = Nothing
+        btnSubtitle.ImegHover = My.Resources.pic_edit_subtitle_pressed
+
+        btnWaterMark.Imeg = My.Resources.pic_edit_watermark_normal
+        btnWaterMark.ImegChecked = My.Resources.pic_edit_watermark_pressed
+        btnWaterMark.ImegDisable = My.Resources.water_mark
+        btnWaterMark.ImegHammer = Nothing
+        btnWaterMark.ImegHover = My.Resources.pic_edit_watermark_pressed
+
+        btnPlayerVolume.ConfigKey = "SoundEnable"
+        btnPlayerVolume.ImegHover = My.Resources.player_volume_disable
+        btnPlayerVolume.ImegPress = My.Resources.player_volume_press
+        btnPlayerVolume.Imeg = My.Resources.player_volume_normal
+    End Sub
+
+    Private Sub UpdateLanguage()
+        lbBrightness.Text = R.Brightness
+        lbContrast.Text = R.Contrast
+        lbCropLocation.Text = R.Position
+        lbCropSize.Text = R.Size
+        lbSaturation.Text = R.Saturation
+        lbSpeed.Text = R.Speed
+        lbVolume.Text = R.Volume
+
+        lbWaterMarkTV.Text = R.Transparency
+        lbWaterMarkT.Text = R.Transparency
+        lbWaterMarkTV0.Text = R.Transparency
+
+        lbSubTitlePV.Text = R.Position
+        lbSubTitlePV0.Text = R.Position
+        lbSubtitleT.Text = R.Position
+        lbSubtitleTV.Text = R.Transparency
+        lbSubtitleTV0.Text = R.Transparency
+
+        btnCrop.Text = R.Crop
+        btnRotate.Text = R.EncodeRotate
+        btnSubtitle.Text = R.Subtitle
+        btnWaterMark.Text = R.WaterMark
+
+
+    End Sub
+
+    Protected Overrides Sub OnLoad(e As EventArgs)
+        UpdateLanguage()
+        LoadSkins()
+
+        TabPageSelected = ConvertTask.EditTabSelectKey
+
+
+        ShowTabPage(Me, Nothing)
+
+        FitToScreen()
+        ' Base OnLoad raises Load last, so Load subscribers see the language, skins, tab and size
+        ' already applied.
+        MyBase.OnLoad(e)
+    End Sub
+
+    Protected Overrides Sub OnShown(e As EventArgs)
+
+        ' Each existing custom watermark has a clone added to the list, then its own temp files
+        ' removed; this repeats on every show.
+        ConvertTask.CustomWatermarks.ForEach(Sub(i As Watermark)
+                                                 i.CloneSelf.AddToList()
+                                                 i.RemoveTempFiles()
+                                             End Sub)
+
+        BindingControlData()
+
+        ' The preview loads only once the form is visible, after the rotate buttons are set.
+        participant_Operate(Me, New EventPlayerOperateTask(PlayerCmd.Load, ConvertTask))
+
+        MyBase.OnShown(e)
+    End Sub
+
+#End Region
+
+#Region " Save"
+
+    ''' <summary>
+    ''' Clears the trim range, processed time and progress and deletes temp files, so the task
+    ''' converts again from the start.
+    ''' </summary>
+    Private Sub Save()
+
+        ConvertTask.EditTag = True
+
+        ConvertTask.DurationEnd = 0
+
+        ConvertTask.DurationStart = 0
+
+        ConvertTask.HasProcessedMiniute = 0
+
+        ConvertTask.DeleteTempFiles()
+
+        ConvertTask.Progress = 0
+    End Sub
+
+#End Region
+
+#Region " Btns"
+
+    ''' <summary>
+    ''' 当改变Tab的时候，显示的Page也要跟着变
+    ''' </summary>
+    Private Sub btnTabs_Selected(tag As String)
+        TabPageSelected = tag
+        Dim index As Integer = 0
+        ' An unknown tag leaves index 0, so it selects Crop, while ShowTabPage leaves the tab
+        ' unchanged.
+        If tag = "Crop" Then
+            index = 0
+        ElseIf tag = "Rota" Then
+            index = 1
+        ElseIf tag = "Effect" Then
+            index = 2
+        ElseIf tag = "Subtitle" Then
+            ' Subtitle is 4 and WaterMark is 3 because that is the order the designer adds the
+            ' pages to TabControl.
+            index = 4
+        ElseIf tag = "WaterMark" Then
+            index = 3
+        ElseIf tag = "AudioTrack" Then
+            index = 5
+        End If
+
+        TabControl.SelectTab(index)
+    End Sub
+
+    Public Sub ShowTabPage(sender As Object, e As EventArgs)
+        Select Case TabPageSelected
+            Case "Crop"
+                TabControl.SelectTab(0)
+            Case "Rota"
+                TabControl.SelectTab(1)
+            Case "Effect"
+                TabControl.SelectTab(2)
+            Case "Subtitle"
+                TabControl.SelectTab(4)
+            Case "WaterMark"
+                TabControl.SelectTab(3)
+            Case "AudioTrack"
+                TabControl.SelectTab(5)
+        End Select
+    End Sub
+
+#End Region
+
+#Region "Player"
+
+    Private Sub RefreshPlayer()
+    End Sub
+
+    ''' <summary>
+    ''' Cancel
+    ''' </summary>
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        ' Cancel skips Save, so EditTag, progress and temp files stay as they were.
+        Close()
+    End Sub
+
+    Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
+        If ConvertTask.EditConfig.Crop.IsCrop Then
+            ' Crop is turned off only when it covers the whole frame in both directions. Example:
+            ' a 1920x1080 video cropped to 1920x1080 loses the crop; 1920x1000 keeps it.
+            If (ConvertTask.Chapter.VideoInfo.VideoHeight <= ConvertTask.EditConfig.Crop.Height) AndAlso (ConvertTask.Chapter.VideoInfo.VideoWidth <= ConvertTask.EditConfig.Crop.Width) Then
+                ConvertTask.EditConfig.Crop.IsCrop = False
+            End If
+        End If
+
+        Save()
+
+        DialogResult = btnOK.DialogResult
+
+        Close()
+    End Sub
+
+    Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
+        ' The preview stops before closing; OnFormClosed then clears it.
+        participant_Operate(Me, New EventPlayerOperateTask(PlayerCmd.StopPreview))
+    End Sub
+
+    Protected Overrides Sub OnFormClosed(e As FormClosedEventArgs)
+
+        participant_clearPreview()
+        MyBase.OnFormClosed(e)
+    End Sub
+
+#End Region
+
+
+#Region " Crop"
+
+    Private Sub LoadCrop()
+        ' This runs once; after that, aspect ratio changes do nothing until btnCropOK clears
+        ' isCropOriginal.
+        If isCropOriginal Then
+            Exit Sub
+        End If
+
+        isCropOriginal = True
+
+        participant_Operate(Me, New EventPlayerOperateTask(PlayerCmd.StopPreview))
+
+        ' Indexes 0 and 1 use the full original rectangle; index 2 and above letterbox to keep the
+        ' aspect ratio.
+        If cmbAspectRatio.SelectedIndex < 2 Then
+            SetUpDownAdjustTargets(CropArea.OriginRectangle, ConvertTask.Chapter.VideoInfo.VideoSize())
+        Else
+            SetUpDownAdjustTargets(CropArea.KeepAspectRatioLetterbox, ConvertTask.Chapter.VideoInfo.VideoSize())
+        End If
+    End Sub
+
+    Private Sub cmbAspectRatio_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbAspectRatio.SelectedIndexChanged
+        LoadCrop()
+    End Sub
+
+    Private Sub chkCrop_CheckedChanged(sender As Object, e As EventArgs) Handles chkCrop.CheckedChanged
+        ' LoadCrop may then replace the Crop object with a new one through SetUpDownAdjustTargets.
+        ConvertTask.EditConfig.Crop.IsCrop = chkCrop.Checked
+
+        LoadCrop()
+
+        If chkCrop.Checked Then
+            pnlCrop.Enabled = True
+        End If
+    End Sub
+
+    Private Sub SetUpDownAdjustTargets(targetRectangle As RectangleF, originalSize As Size)
+        isCrop = True
+
+        ' Crop takes width and height before x and y.
+        ConvertTask.EditConfig.Crop = New Crop(targetRectangle.Width, targetRectangle.Height, targetRectangle.X, targetRectangle.Y)
+
+        udCropX.SettingValue(ConvertTask.EditConfig.Crop.X)
+        udCropY.SettingValue(ConvertTask.EditConfig.Crop.Y)
+        udCropH.SettingValue(ConvertTask.EditConfig.Crop.Height)
+        udCropW.SettingValue(ConvertTask.EditConfig.Crop.Width)
+
+    End Sub
+
+    Private Sub btnCropOK_Click(sender As Object, e As EventArgs) Handles btnCropOK.Click
+
+        ' Clearing the guard lets the aspect ratio handler recompute the crop.
+        isCropOriginal = False
+
+        cmbAspectRatio_SelectedIndexChanged(sender, e)
+
+    End Sub
+
+    Private Sub btnCropOkReset_Click(sender As Object, e As EventArgs) Handles btnCropOkReset.Click
+        btnCropReset_Click(sender, e)
+        ' SelectedIndexChanged fires only if the index actually changes, so a box already at 0
+        ' does not run LoadCrop again.
+        cmbAspectRatio.SelectedIndex = 0
+    End Sub
+
+    Private Sub btnCropReset_Click(sender As Object, e As EventArgs) Handles btnCropReset.Click
+        isCrop = True
+
+        SetUpDownAdjustTargets(CropArea.OriginRectangle, ConvertTask.Chapter.VideoInfo.VideoSize())
+
+        ' If the guard is clear and the ratio index is 2 or above, this replaces the full
+        ' rectangle just set with the letterbox one.
+        cmbAspectRatio_SelectedIndexChanged(Nothing, Nothing)
+
+    End Sub
+
+#End Region
+
+#Region " Rotate"
+
+    Private Sub btnL90_Click(sender As Object, e As EventArgs) Handles btnL90.Click
+        ' Left 90 with flips checked: both flips give RotateMode2, vertical gives RotateMode3,
+        ' horizontal gives RotateMode1. In these branches btnR90 is not changed.
+        If btnRotateV180.Checked And btnRotateH180.Checked Then
+            ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode2
+        ElseIf btnRotateV180.Checked Then
+            ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode3
+        ElseIf btnRotateH180.Checked Then
+            ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode1
+        Else
+            If btnR90.Checked Then
+                ' Turning R90 off here leaves RotateStyle as it was.
+                btnR90.Checked = False
+            Else
+                btnR90.Checked = True
+
+                btnRotateV180.Checked = False
+                btnRotateH180.Checked = False
+
+                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode3
+            End If
+        End If
+    End Sub
+
+    Private Sub btnR90_Click(sender As Object, e As EventArgs) Handles btnR90.Click
+        ' Right 90 with flips checked: both flips give RotateMode1, vertical gives RotateMode4,
+        ' horizontal gives Rotate180.
+        If btnRotateV180.Checked And btnRotateH180.Checked Then
+            ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode1
+        ElseIf btnRotateV180.Checked Then
+            ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode4
+        ElseIf btnRotateH180.Checked Then
+            ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.Rotate180
+        Else
+            If btnR90.Checked Then
+                btnR90.Checked = False
+            Else
+                btnR90.Checked = True
+
+                btnRotateV180.Checked = False
+                btnRotateH180.Checked = False
+
+                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.None
+            End If
+        End If
+    End Sub
+
+    Private Sub btnLR180_Click(sender As Object, e As EventArgs) Handles btnRotateH180.Click
+        If btnRotateH180.Checked Then
+            ' Unchecking the horizontal flip leaves RotateStyle unchanged.
+            btnRotateH180.Checked = False
+        Else
+            btnRotateH180.Checked = True
+
+            ' With the vertical flip also checked this gives RotateMode3; alone it gives
+            ' RotateMode1.
+            If btnRotateV180.Checked Then
+                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode3
+            Else
+                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode1
+            End If
+
+            btnR90.Checked = False
+        End If
+    End Sub
+
+    Private Sub btnUD180_Click(sender As Object, e As EventArgs) Handles btnRotateV180.Click
+        If btnRotateV180.Checked Then
+            btnRotateV180.Checked = False
+        Else
+            btnRotateV180.Checked = True
+
+            ' With the horizontal flip also checked this gives RotateMode2; alone it gives
+            ' RotateMode3.
+            If btnRotateH180.Checked Then
+                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode2
+            Else
+                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode3
+            End If
+
+            btnR90.Checked = False
+        End If
+    End Sub
+
+    Private Sub btnRotateReset_Click(sender As Object, e As EventArgs)
+        btnRotateV180.Checked = False
+        btnRotateH180.Checked = False
+        btnR90.Checked = False
+
+        ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.None
+    End Sub
+#End Region
+
+#Region " Effect"
+
+    Private Sub LoadEffect()
+        tbSpeed.SettingValue(ConvertTask.EditConfig.Tempo.PerCent)
+        tbBrightness.SettingValue(ConvertTask.EditConfig.Eq.BrightValue)
+        tbContrast.SettingValue(ConvertTask.EditConfig.Eq.ContrastValue)
+        tbSaturation.SettingValue(ConvertTask.EditConfig.Eq.SaturationValue)
+    End Sub
+
+    Private Sub btneffectReset_Click(sender As Object, e As EventArgs)
+        ' 50 is the midpoint of the sliders' 0 to 100 range set in the designer.
+        tbSpeed.Value = 50
+        tbBrightness.Value = 50
+        tbContrast.Value = 50
+        tbSaturation.Value = 50
+
+        ConvertTask.EditConfig.Eq = New Eq()
+
+        ConvertTask.EditConfig.Tempo = New Tempo()
+    End Sub
+
+#End Region
+
+#Region " Audio"
+
+    Private Sub LoadAudio()
+        tbVolume.SettingValue(ConvertTask.EditConfig.Volume.PerCent)
+    End Sub
+
+    Private Sub btnAudioReset_Click(sender As Object, e As EventArgs)
+        ' 50 is the midpoint of tbVolume's 0 to 100 range.
+        tbVolume.Value = 50
+
+        ConvertTask.EditConfig.Volume = New AudioVolume()
+    End Sub
+
+#End Region
+
+
+#Region " Watermark"
+
+    Private Sub btnWatermarkAddImage_Click(sender As Object, e As EventArgs) Handles btnWatermarkAddImage.Click
+
+        Dim imageFile As String = Filter.ImageFiles.BrowseMediaFile()
+
+        ' When no file is chosen, nothing is added.
+        If imageFile.IsNothing Then
+            Return
+        End If
+
+        ConvertTask.CustomWatermarks.Add(New Watermark(WatermarkStyles.Image, imageFile))
+
+    End Sub
+
+    Private Sub btnWatermarkAddText_Click(sender As Object, e As EventArgs) Handles btnWatermarkAddText.Click
+
+        Dim name As String = InputBox(R.WatermarkName)
+        If name.IsNothing Then
+            Return
+        End If
+        ' The name is checked against Watermark.GetWatermarks, not just this task's list, and the
+        ' string match is exact and case-sensitive.
+        If Watermark.GetWatermarks.Select(Function(v) v.Text).Contains(name) Then
+            MessageBox.Show(R.NameAlreadyExists)
+            Return
+        End If
+
+        ConvertTask.CustomWatermarks.Add(New Watermark(name, ConvertTask))
+
+    End Sub
+
+    Private Sub btnWatermarkRemove_Click(sender As Object, e As EventArgs) Handles btnWatermarkRemove.Click
+        ' Without the list panel, this returns before any prompt.
+        If panelListWatermark Is Nothing Then
+            Return
+        End If
+        ' The confirmation is shown only when LetItSlide is true.
+        If FunctionArgumentHelper.LetItSlide Then
+            If DialogResult.OK <> MessageBox.Show(R.RemoveWatermarkTips, "", MessageBoxButtons.OKCancel) Then
+                Return
+            End If
+        End If
+        participant_Operate(Me, New EventPlayerOperateTask(PlayerCmd.StopPreview))
+
+        Return
+
+    End Sub
+
+    Private Sub btnWatermarkReset_Click(sender As Object, e As EventArgs)
+
+        tbWaterMarkT.Value = 50
+
+    End Sub
+
+    Private Sub formEditorWatermarkBindingSource_CurrentChanged(sender As Object, e As EventArgs)
+
+    End Sub
+
+
+    Private Sub formEditorWatermarkBindingSource_CurrentItemChanged(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub formEditorWatermarkBindingSource_ListChanged(sender As Object, e As ListChangedEventArgs)
+
+    End Sub
+
+    Private Sub formEditorWatermarkBindingSource_PositionChanged(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub LoadWatermark()
+
+    End Sub
+
+    Private Sub tbWaterMarkT_ValueChanged(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub WatermarksSourceOnPositionChanged(sender As Object, e As EventArgs)
+
+    End Sub
+
+#End Region
+
+#Region " Subtitle"
+
+    Private Sub LoadSubtitle()
+
+    End Sub
+
+    Private Sub btnSubtitleReset_Click(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub btnSelectPath_Click(sender As Object, e As EventArgs) Handles btnSubtitlePath.Click
+
+    End Sub
+
+    Private Sub btnSubtitleFont_Click(sender As Object, e As EventArgs) Handles btnSubtitleFont.Click
+
+    End Sub
+
+    Private Sub btnSubtitleCharset_Click(sender As Object, e As EventArgs) Handles btnSubtitleCharset.Click
+
+    End Sub
+
+    Private Sub btnSubtitleSearch_Click(sender As Object, e As EventArgs) Handles btnSubtitleSearch.Click
+
+    End Sub
+
+    Private Sub btnSubtitleTop_Click(sender As Object, e As EventArgs) Handles btnSubtitleTop.Click
+
+    End Sub
+
+    Private Sub tbSubtitleT_ValueChanged(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub tbSubtitleP_ValueChanged(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub txtSubtitle_TextChanged(sender As Object, e As EventArgs) Handles txtSubtitle.TextChanged
+
+    End Sub
+
+    Private Function GetTaskSubtitleInfo(path As String) As SubtitleInfo
+        Return Nothing
+    End Function
+
+    Private Sub SubtitleBtnsChecked(ck As String)
+
+    End Sub
+
+    Private Sub SubtitleBtnsEnabled(val As Boolean)
+
+    End Sub
+
+#End Region
+
+End Class

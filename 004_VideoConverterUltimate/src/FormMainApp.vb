@@ -1,0 +1,148 @@
+Partial Public Class FormMainApp
+    ''' <summary>
+    ''' When True, AppExit closes without asking. DirectExit sets it True so the close is not
+    ''' confirmed twice.
+    ''' </summary>
+    Protected Property DirectExiting As Boolean = True
+    Private log As log4net.ILog
+
+    Public Sub New()
+        MyBase.New()
+        Dim tpl = ConvertUtility.DecodeLic
+        With Me
+            .AllowDrop = True
+            .MinimumSize = New Size(998, 502)
+            log = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' RegStatus and the loaded licence are set before choosing registered or trial display. Any
+    ''' status other than Activated counts as trial.
+    ''' </summary>
+    Protected Sub CheckLicense(Optional ByVal ShowTrialWarn As Boolean = False)
+        Dim licManager = LicenseManager.GetInstance
+        Dim licStatus = licManager.CheckStatus(ShowTrialWarn)
+        Me.RegStatus = licStatus
+        Me.LoadMyLicense()
+        Select Case licStatus
+            Case TrialReg.Enumerations.EnumRegStatus.Activated
+                Me.SetRegisteredStatus()
+            Case Else
+                Me.SetTrialStatus()
+        End Select
+        Me.SetBitVersion()
+    End Sub
+    Protected Sub ActivateMe()
+        Try
+            ' The window is shown, maximized and licence-checked only when ActivateOnce.IsActOpen
+            ' is false.
+            If Not ActivateOnce.IsActOpen Then
+                Me.Show()
+
+                Me.WindowState = FormWindowState.Maximized
+
+                Me.tabctrlMain.Visible = False
+                Me.CheckLicense(False)
+
+                Me.lbTitle.Text = Xdoc.Lang.AppName
+                Me.BringToFront()
+            Else
+                '当第二个实例的开启试图
+            End If
+            ' Low power mode is checked in both branches, so the window is minimized and hidden
+            ' even right after being shown.
+            If Me.usrCtlTopMenu.CheckBoxIsActivated(XMenukey.XCheckboxAct.btnLowPowerMode) Then
+                Me.WindowState = FormWindowState.Minimized
+                Me.Hide()
+            End If
+        Catch ex As Exception
+            log.Error(ex.Message, ex)
+        End Try
+    End Sub
+    Protected Sub AppExit()
+        Try
+            If Not Me.DirectExiting Then
+                ' Only OK exits; Cancel keeps the app running.
+                Dim btn0 = MsgBox(Xdoc.Lang.Msg_sureexit, MsgBoxStyle.OkCancel, Xdoc.Lang.AppName)
+                If btn0 = MsgBoxResult.Ok Then
+                    Me.DirectExit()
+                End If
+            Else
+                Me.DirectExit()
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+    Protected Sub AppHideToTray()
+        ' Hiding to tray happens only in low power mode, and only from the Normal state.
+        If Not Me.usrCtlTopMenu.CheckBoxIsActivated(XMenukey.XCheckboxAct.btnLowPowerMode) Then Exit Sub
+        If Me.WindowState = FormWindowState.Normal Then
+            Me.WindowState = FormWindowState.Minimized
+            Me.Hide()
+        End If
+    End Sub
+    Protected Sub DirectExit()
+        Me.DirectExiting = True
+        Me.Close()
+    End Sub
+    Protected Sub CenterScreen()
+        Dim fX = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width
+        Dim fY = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height - 80 '80 Width of Taskbar
+        ' Example: a 1920x1080 screen gives a height of 1000. A 998x502 window then gets left 461
+        ' and top 249.
+        Dim left = (fX - Me.Width) / 2
+        Dim top = (fY - Me.Height) / 2
+
+        If Me.Left < 0 Then Me.Left = 0
+        If Me.Top < 0 Then Me.Top = 0
+        Me.Left = left
+        Me.Top = top
+    End Sub
+    Protected Overrides Sub OnLoad(e As EventArgs)
+        MyBase.OnLoad(e)
+        Me.RegisterHotkey(New Boolean, Xdoc.UserSetting.EnableHotkey)
+    End Sub
+
+    ''' <summary>
+    ''' needSetHotkey becomes True when no combination registers or the saved settings cannot be
+    ''' read. It is never reset to False here.
+    ''' </summary>
+    Protected Sub RegisterHotkey(ByRef needSetHotkey As Boolean, ByVal userSetting As Boolean)
+        Dim mkey As Integer
+        If Not userSetting Then
+            mkey = 29
+            ' Default key: tries Shift, then Ctrl+Shift, then Alt+Ctrl+Shift, and stops at the
+            ' first that registers.
+            If Not Core.RegisterGlobalHotKey(mkey, Me.Handle, False, False, True) Then
+                If Not Core.RegisterGlobalHotKey(mkey, Me.Handle, False, True, True) Then
+                    If Core.RegisterGlobalHotKey(mkey, Me.Handle, True, True, True) Then
+                    Else
+                        '"注册热键失败，点击设置里设置新热键"
+                        needSetHotkey = True
+
+                    End If
+                End If
+            End If
+        Else
+            Try
+                ' Any exception while reading or converting the saved key counts as a failed
+                ' registration.
+                Dim ky = CType(Xdoc.UserSetting.Key, System.Windows.Forms.Keys)
+                mkey = ky
+                Dim alt = Xdoc.UserSetting.Alt
+                Dim ctrl = Xdoc.UserSetting.Ctrl
+                Dim shf = Xdoc.UserSetting.Shift
+                If Not Core.RegisterGlobalHotKey(mkey, Me.Handle, alt, ctrl, shf) Then
+                    '"注册热键失败，点击设置里设置新热键"
+                    needSetHotkey = True
+                End If
+            Catch ex As Exception
+                needSetHotkey = True
+            End Try
+
+        End If
+    End Sub
+
+End Class

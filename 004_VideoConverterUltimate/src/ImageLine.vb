@@ -1,0 +1,17 @@
+Public Class ImageLine
+    Inherits PictureBox
+
+    ''' <summary>
+    ''' The three grey rows 8 to 10 form the line; the other pixels of a new Bitmap stay
+    ''' transparent.
+    ''' </summary>
+    Public Sub New()
+        Dim bmp As New Bitmap(16, 16)
+        For i As Integer = 0 To 15
+            bmp.SetPixel(i, 8, Drawing.Color.FromArgb(50, 50, 50))
+            bmp.SetPixel(i, 9, Drawing.Color.FromArgb(60, 60, 60))
+            bmp.SetPixel(i, 10, Drawing.Color.FromArgb(30, 30, 30))
+        Next
+        Image = bmp
+    End Sub
+End Class

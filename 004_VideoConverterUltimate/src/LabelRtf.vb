@@ -1,0 +1,142 @@
+Imports System.Runtime.InteropServices
+
+Public Class LabelRtf
+    Inherits RichTextBox
+
+    Private components As System.ComponentModel.IContainer
+
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        If disposing AndAlso (Not components Is Nothing) Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private Sub InitializeComponent()
+        components = New System.ComponentModel.Container()
+    End Sub
+
+
+#Region " Win32 API "
+
+
+#Region " WM_ENTER message "
+
+    ''' <summary>
+    ''' Both constants equal &amp;H7, so the WM_ENTER case handles the focus message.
+    ''' </summary>
+    Private Const WM_ENTER As Integer = &H7
+    Private Const WM_SETFOCUS As Integer = &H7
+
+#End Region
+
+#Region " WM_PAINT message "
+
+    Private Const WM_PAINT As Int32 = &HF
+    Private Const SWP_NOSIZE As Int32 = 1
+    Private Const SWP_NOZORDER As Int32 = 4
+    Private Const SWP_NOACTIVATE As Int32 = &H10
+
+#End Region
+
+#Region " WM_NOTIFY message "
+
+    Private Const WM_NOTIFY As Int32 = &H4E
+    Private Const WM_REFLECT As Int32 = &H2000
+    Private Const EN_MSGFILTER As Int32 = &H700
+
+    <StructLayout(LayoutKind.Sequential)> _
+    Private Structure NMHDR
+        Friend hwndFrom As IntPtr
+        Friend idFrom As Int32
+        Friend code As Int32
+    End Structure
+
+    <StructLayout(LayoutKind.Sequential)> _
+    Private Structure MSGFILTER
+        ''' <summary>
+        ''' MSGFILTER starts with NMHDR, so the same pointer can be read both ways.
+        ''' </summary>
+        Friend nmhdr As NMHDR
+        Friend msg As Int32
+        Friend wParam As IntPtr
+        Friend lParam As IntPtr
+    End Structure
+
+#End Region
+
+#Region " GetScrollPos message "
+
+    Private Const SB_HORZ As Int32 = &H0
+    Private Const SB_VERT As Int32 = &H1
+
+    <DllImport("user32.dll")> _
+    Private Shared Function GetScrollPos(ByVal hWnd As IntPtr, ByVal nBar As Int32) As Int32
+    End Function
+
+#End Region
+
+#End Region
+
+    Protected Overrides ReadOnly Property CreateParams As CreateParams
+        Get
+            'if we remember correctly something about dll loading order was the reason for LoadLibrary()
+            LoadLibrary("msftedit.dll")
+
+            'piece of the rich text box wrapper
+            Dim cp As CreateParams = MyBase.CreateParams
+            ' The RICHEDIT50W window class is registered by msftedit.dll, so the library must be
+            ' loaded before the handle is created.
+            cp.ClassName = "RICHEDIT50W"
+            Return cp
+        End Get
+    End Property
+
+#Region "message handling"
+
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        Select Case m.Msg
+
+            ' The message never reaches the base class, so the default focus handling is skipped.
+            Case WM_ENTER
+                'Cancel the default behavior, when the control gets focus and make focus on control without scroll
+                SetFocus()
+
+            Case WM_PAINT
+                'Default behavior for WM_PAINT message
+                MyBase.WndProc(m)
+
+                'Imitate SetWindowPos() with undocumented flag SWP_NOSENDCHANGING or'ed to prevent the scrollbars from reappearing
+                SetWindowPos(Handle, 0, 0, 0, 0, 0, SWP_NOSIZE Or SWP_NOZORDER Or SWP_NOACTIVATE Or 1024)
+
+            ' The reflected WM_NOTIFY equals &H204E.
+            Case WM_NOTIFY + WM_REFLECT
+                If CType(Marshal.PtrToStructure(m.LParam, GetType(NMHDR)), NMHDR).code = EN_MSGFILTER Then
+                    Dim msgfltr As MSGFILTER = CType(Marshal.PtrToStructure(m.LParam, GetType(MSGFILTER)), MSGFILTER)
+
+                    ' The scroll position is saved before default handling and written back
+                    ' afterwards. This is skipped only for a mouse move with wParam 1 and lParam
+                    ' between 0 and 65535.
+                    Dim pt As New Point(GetScrollPos(Handle, SB_HORZ), GetScrollPos(Handle, SB_VERT))
+
+                    'Default behavior
+                    MyBase.WndProc(m)
+
+                    'SetScrollPos combined with the preceding
+                    If msgfltr.msg <> WM_MOUSEMOVE OrElse msgfltr.wParam <> CType(1, IntPtr) OrElse msgfltr.lParam.ToInt64 < 0 OrElse msgfltr.lParam.ToInt64 > CType(65535, Long) Then
+                        SendMessage(Handle, 1070, New IntPtr(pt.X), IntPtr.Zero)
+                        SendMessage(Handle, 1070, New IntPtr(pt.Y), IntPtr.Zero)
+                    End If
+                Else
+                    ' Other notifications pass through unchanged.
+                    MyBase.WndProc(m)
+                End If
+
+            Case Else
+                MyBase.WndProc(m)
+        End Select
+    End Sub
+
+#End Region
+
+End Class

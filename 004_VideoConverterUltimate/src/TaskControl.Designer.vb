@@ -1,0 +1,32 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class TaskControl
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.miDoNothing = New VideoConverterUltimate.MainMenuItem()
+        Me.miShutdown = New VideoConverterUltimate.MainMenuItem()
+        Me.miLock = New VideoConverterUltimate.MainMenuItem()
+        Me.miSleep = New VideoConverterUltimate.MainMenuItem()
+        Me.miQuit = New VideoConverterUltimate.MainMenuItem()
+    End Sub
+    Friend WithEvents miDoNothing As VideoConverterUltimate.MainMenuItem
+    Friend WithEvents miShutdown As VideoConverterUltimate.MainMenuItem
+    Friend WithEvents miLock As VideoConverterUltimate.MainMenuItem
+    Friend WithEvents miSleep As VideoConverterUltimate.MainMenuItem
+    Friend WithEvents miQuit As VideoConverterUltimate.MainMenuItem
+
+End Class

@@ -1,0 +1,444 @@
+Imports System.ComponentModel
+Imports System.Drawing.Imaging
+Imports System.Drawing.Drawing2D
+Imports System.Drawing.Text
+Imports System.IO
+Imports System.Runtime.CompilerServices
+Imports System.Threading
+Imports Apowersoft.Media.FFMpeg
+Imports Apowersoft.Common.Interop
+Imports log4net
+Imports ProfileManager
+Imports PublicUntility.Helper
+Imports VideoConverterUltimate.Events
+Imports VideoConverterUltimate.Tasks
+
+Public Class TaskItem
+    Inherits BindableBase
+
+    ''' <summary>
+    ''' Validating is the zero value, so a new item reports Validating until ConvertState is first
+    ''' assigned.
+    ''' </summary>
+    Public Enum TaskState
+        Validating = 0
+        Invalid
+        Valid
+        Waiting
+        Converting
+        ConvertSuspend
+        ConvertSuccessful
+        ConvertFailed
+    End Enum
+
+    Public Event ConvertStateChanged As EventHandler
+    Public Event ConvertTaskChanged As EventHandler
+    Public Event StateChanged As EventHandler
+    Public Event ThumbChanged As EventHandler
+
+    Public Event ProgressChanged As EventHandler
+    ''' <summary>
+    ''' Both semaphores are shared by every TaskItem and allow one holder, so parameter setup and
+    ''' conversion each run for only one item at a time across the whole queue.
+    ''' </summary>
+    Private Shared ReadOnly SemaphoreInitialize As New SemaphoreSlim(1, 1)
+    Private Shared ReadOnly SemaphoreConvert As New SemaphoreSlim(1, 1)
+    Private ReadOnly _bwTaskInitialize As BackgroundWorker
+    Private ReadOnly _guid As Guid
+    Private Shared AnotarLogger As ILog
+    Public ReadOnly FileInfo As FileInfo
+    Public Property WatermarksSource As BindingSource
+
+    Public Property CustomAudioBitRate As Integer?
+    Public Property CustomVideoBitRate As Integer?
+    Public Property InitTime As DateTimeOffset
+    Public Property IsCrop As Boolean = True
+    Public Property IsCropOriginal As Boolean = True
+    Public Property IsTrimKeep As Boolean = True
+    Public Property NeedThumbnail As Boolean = True
+    Public Property Quality As Integer
+
+    Public Property OriginalConvertTask As ConvertTask
+    Public Property SettingTaskAudio As Boolean = True
+    Public Property SettingTaskSubtitle As Boolean = True
+
+    Private _videoConvertClass As VideoConvert
+    Private videoConverter As VideoConvert
+
+    Private _forConverter As Boolean
+    Private _inDuration As TimeSpan
+    Private _inFileSize As Long
+    Private _inFormat As String
+    Private _inResolution As String
+    Private _isAudio As Boolean
+    Private _isToAudio As Boolean
+    Private _outDuration As TimeSpan
+    Private _outFileSize As Long
+    Private _outFormat As String
+    Private _outResolution As String
+    Private _elapsedTime As TimeSpan
+    Private _progress As Double
+    Private _remainingTime As TimeSpan
+    Private _state As TaskState
+    Private _task As ConvertTask
+    Private _thumb As Image
+    Private _stopped As Boolean
+    Shared Sub New()
+        AnotarLogger = LogManager.GetLogger("VideoConverterUltimate.TaskItem")
+    End Sub
+
+    Public Sub New(ByVal filePath As String)
+        ' FileInfo throws for a null, empty or malformed path, but the file does not need to exist
+        ' yet.
+        FileInfo = New FileInfo(filePath)
+        _guid = Guid.NewGuid()
+        InitTime = DateTimeOffset.Now
+        _bwTaskInitialize = New BackgroundWorker()
+    End Sub
+
+
+    ''' <summary>
+    ''' This does not set Stopped. A DoConvert call still waiting for the slot will run unless
+    ''' Stopped is also set.
+    ''' </summary>
+    Public Sub StopConvert()
+        If Task IsNot Nothing Then Task.Abort()
+        Progress = 0
+    End Sub
+
+
+    ''' <summary>
+    ''' Setup runs under SemaphoreInitialize, then the item waits its turn under SemaphoreConvert. A
+    ''' setup failure is only logged, and the item still goes to Waiting and converts.
+    ''' </summary>
+    Public Sub DoConvert(Optional tempDir As String = Nothing)
+        ' [single thread] setting task param
+        SemaphoreInitialize.Wait()
+        Try
+            SetConvertOutParams(OriginalConvertTask)
+            OriginalConvertTask.SetProgressChangedHandler(AddressOf ConvertOnProgressChanged)
+
+            ' Nothing leaves the task's current temp folder unchanged.
+            If tempDir IsNot Nothing Then Task.AutoRunTempDir = tempDir
+
+
+        Catch ex As Exception
+            AnotarLogger.Error(ex)
+        Finally
+            ' StartConvert takes SemaphoreInitialize again. SemaphoreSlim is not reentrant, so it
+            ' must be released here before StartConvert runs, or the call would block forever.
+            SemaphoreInitialize.Release()
+        End Try
+
+        ConvertState = TaskState.Waiting
+        Thread.Sleep(1000)
+        ' Items queued through DoConvert block here until the running conversion releases the
+        ' slot.
+        SemaphoreConvert.Wait()
+        Try
+            ' Stopped is checked only after the slot is acquired, so an item stopped while queued
+            ' is skipped without converting.
+            If Stopped Then Exit Try
+            StartConvert()
+        Finally
+            SemaphoreConvert.Release()
+        End Try
+    End Sub
+
+    Private Sub OnProgressChanged()
+    End Sub
+
+    ''' <summary>
+    ''' This returns the value of OriginalConvertTask.Convert(). It does not take SemaphoreConvert,
+    ''' so a direct call is not queued behind other items.
+    ''' </summary>
+    Public Function StartConvert(Optional tempDir As String = Nothing, Optional handler As VideoProgressEventHandler = Nothing) As Integer
+        SemaphoreInitialize.Wait()
+        Try
+            SetConvertOutParams(OriginalConvertTask)
+            OriginalConvertTask.SetProgressChangedHandler(AddressOf ConvertOnProgressChanged)
+
+            If tempDir IsNot Nothing Then Task.AutoRunTempDir = tempDir
+
+
+        Catch ex As Exception
+            AnotarLogger.Error(ex)
+        Finally
+            SemaphoreInitialize.Release()
+        End Try
+
+        Return OriginalConvertTask.Convert()
+    End Function
+
+    <MethodImpl(MethodImplOptions.Synchronized)>
+    Private Shared Function IsValidMedia(convertTask As Object) As Boolean
+        Return True
+    End Function
+
+    Public Shared Function CheckMediaInfo(filePath As String) As Boolean
+        Dim converTask = New ConvertTask(filePath)
+        Return IsValidMedia(converTask)
+    End Function
+
+    Public Function IsValidMedia() As Boolean
+        Return IsValidMedia(Task)
+    End Function
+
+
+    Private Sub SetInParams(Optional showingOnly As Boolean = False)
+        _forConverter = True
+    End Sub
+
+    Private Sub SetOutParams(Optional showingOnly As Boolean = False)
+        _forConverter = False
+    End Sub
+
+    Public Property OutputMediaFileSize As Long
+
+    Private Sub SetOutParams1(Optional showingOnly As Boolean = False)
+        _forConverter = False
+    End Sub
+
+    ''' <summary>
+    ''' The folder is prepared only when output does not go beside the source file.
+    ''' </summary>
+    Private Sub SetConvertOutParams(convertTask As ConvertTask)
+        Dim savePath As String = Settings.SaveToFolderPath
+        Dim profile = OutProfile
+
+        If Not Settings.IsSaveToOriginalFolder AndAlso Not Directory.Exists(savePath) Then
+            Try
+                Directory.CreateDirectory(savePath)
+            Catch ex As Exception
+                AnotarLogger.Error("Create folder failed.", ex)
+                ' If the chosen save folder cannot be created, output falls back to the profile's
+                ' AutoFolder. An exception from creating that folder is not caught here and
+                ' reaches the caller.
+                savePath = profile.AutoFolder
+                If Not Directory.Exists(savePath) Then Directory.CreateDirectory(savePath)
+            End Try
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Synchronized on a Shared method locks on the type, so captures from all items run one at a
+    ''' time.
+    ''' </summary>
+    <MethodImpl(MethodImplOptions.Synchronized)>
+    <CLSCompliant(False)>
+    Public Shared Function CapturePicture(convertTask As ConvertTask, Optional pathOrExt As String = "png", Optional milliseconds As Long = -1, Optional autoDeleteFile As Boolean = True, Optional scaleToFitMainForm As Boolean = False) As Image
+        Dim screenFile = Utils.CaptureScreen(pathOrExt, convertTask, milliseconds)
+        ' If no frame file was produced, the result is Nothing rather than an exception.
+        If Not File.Exists(screenFile) Then Return Nothing
+        Dim capturedImage = Image.FromFile(screenFile)
+        If autoDeleteFile Then Utils.TryDelete(capturedImage, screenFile)
+
+        If Not scaleToFitMainForm Then Return capturedImage
+        Return Utils.ScaleRatioImageToFitWinform(capturedImage)
+    End Function
+
+    ''' <summary>
+    ''' Stopped is polled on every progress report, so a stop takes effect at the next report rather
+    ''' than immediately.
+    ''' </summary>
+    Private Sub ConvertOnProgressChanged(data As Progress_EventData, eventArgs As EventArgs)
+        If Stopped Then Task.Abort()
+    End Sub
+
+    <CLSCompliant(False)>
+    Protected Friend Sub SetTask(task As ConvertTask)
+        If Not Equals(task, Nothing) Then OriginalConvertTask = task
+    End Sub
+
+
+    <CLSCompliant(False)>
+    Public Property Task As ConvertTask
+        Get
+            Return _task
+        End Get
+        Set
+            ' Reassigning the same task is ignored, so handlers are not rewired and no change is
+            ' signalled.
+            If Equals(value, _task) Then Return
+            _task = value
+            OnConvertTaskChanged()
+        End Set
+    End Property
+
+
+    Public Property Thumb As Image
+        Get
+            Return _thumb
+        End Get
+        Private Set
+            If Equals(value, _thumb) Then Return
+            _thumb = value
+            RaiseEvent ThumbChanged(Me, EventArgs.Empty)
+        End Set
+    End Property
+
+    Public Property RemainingTime As TimeSpan
+        Get
+            Return _remainingTime
+        End Get
+        Private Set
+            SetProperty(_remainingTime, value)
+        End Set
+    End Property
+
+    Public Property ElapsedTime As TimeSpan
+        Get
+            Return _elapsedTime
+        End Get
+        Private Set
+            SetProperty(_elapsedTime, value)
+        End Set
+    End Property
+
+
+    Public Property InDuration As TimeSpan
+        Get
+            Return _inDuration
+        End Get
+        Private Set
+            SetProperty(_inDuration, value)
+        End Set
+    End Property
+
+    Public Property InFileSize As Long
+        Get
+            Return _inFileSize
+        End Get
+        Private Set
+            SetProperty(_inFileSize, value)
+        End Set
+    End Property
+
+    Public Property InFormat As String
+        Get
+            Return _inFormat
+        End Get
+        Private Set
+            SetProperty(_inFormat, value)
+        End Set
+    End Property
+
+    Public Property InResolution As String
+        Get
+            Return _inResolution
+        End Get
+        Private Set
+            SetProperty(_inResolution, value)
+        End Set
+    End Property
+
+    Public Property IsAudio As Boolean
+        Get
+            Return _isAudio
+        End Get
+        Private Set
+            SetProperty(_isAudio, value)
+        End Set
+    End Property
+
+    Public Property IsToAudio As Boolean
+        Get
+            Return _isToAudio
+        End Get
+        Private Set
+            SetProperty(_isToAudio, value)
+        End Set
+    End Property
+
+    Public Property OutDuration As TimeSpan
+        Get
+            Return _outDuration
+        End Get
+        Private Set
+            SetProperty(_outDuration, value)
+        End Set
+    End Property
+
+    Public Property OutFileSize As Long
+        Get
+            Return _outFileSize
+        End Get
+        Private Set
+            SetProperty(_outFileSize, value)
+        End Set
+    End Property
+
+    Public Property OutFormat As String
+        Get
+            Return _outFormat
+        End Get
+        Private Set
+            SetProperty(_outFormat, value)
+        End Set
+    End Property
+
+    Public Property OutResolution As String
+        Get
+            Return _outResolution
+        End Get
+        Private Set
+            SetProperty(_outResolution, value)
+        End Set
+    End Property
+
+    Public Property Progress As Double
+        Get
+            Return _progress
+        End Get
+        Private Set
+            SetProperty(_progress, value)
+            OnProgressChanged()
+        End Set
+    End Property
+
+    Private _inProfile As Profile
+
+    Public Property InProfile As Profile
+        Get
+            Return _inProfile
+        End Get
+        Private Set
+            _inProfile = value
+        End Set
+    End Property
+
+    Public Property OutProfile As Profile
+
+    Private _taskState As TaskState
+
+    Public Property ConvertState As TaskState
+        Get
+            Return _taskState
+        End Get
+        Set
+            ' ConvertStateChanged is raised on every assignment, even when the state is unchanged.
+            SetProperty(_taskState, value)
+            RaiseEvent ConvertStateChanged(Me, EventArgs.Empty)
+        End Set
+    End Property
+
+    Public Property Stopped As Boolean
+        Get
+            Return _stopped
+        End Get
+        Set
+            ' Assigning the current value is a no-op.
+            If value = _stopped Then Return
+            _stopped = value
+        End Set
+    End Property
+
+    Private Sub OnConvertTaskChanged()
+        If Task Is Nothing Then Return
+        ' Removing the handler before adding it keeps at most one subscription per task, so
+        ' progress is never handled twice.
+        RemoveHandler Task.ProgressChanged, AddressOf ConvertOnProgressChanged
+        AddHandler Task.ProgressChanged, AddressOf ConvertOnProgressChanged
+    End Sub
+
+End Class
