@@ -52,12 +52,12 @@ Public Class BuyInfo
 
 
         '先检查注册表中是否有注册信息
-        Dim rulbuyurl As String = masterregkey.GetRegVal(SOFTWARE + AppSetInfo.CompanyName + "\" + AppSetInfo.RegistryName + "\", RULBUYURL, rhutemppath)
+        Dim rulbuyurl As String = masterregkey.GetRegVal(SOFTWARE + AppSetInfo.CompanyName + "\" + AppSetInfo.RegistryName + "\", AppConst.RULBUYURL, rhutemppath)
         If Not String.IsNullOrEmpty(rulbuyurl) Then
             result = rulbuyurl
         Else
             Dim rootregkey As New RegistryKeys(CURRUUTKEY)
-            Dim rooturlbuyurl As String = masterregkey.GetRegVal(SOFTWARE + AppSetInfo.CompanyName + "\" + AppSetInfo.RegistryName + "\", RULBUYURL, rootpath)
+            Dim rooturlbuyurl As String = rootregkey.GetRegVal(SOFTWARE + AppSetInfo.CompanyName + "\" + AppSetInfo.RegistryName + "\", AppConst.RULBUYURL, rootpath)
             If Not String.IsNullOrEmpty(rooturlbuyurl) Then
                 result = rooturlbuyurl
             Else

@@ -44,11 +44,18 @@ Public Module CryptoString
     End Function
 
     Public Function Enctrypt(str As String) As String
+        Return Enctrypt(str, byte_Key)
+    End Function
+
+    ''' <summary>
+    ''' Utils.EncryptString passes its own 16-byte key here.
+    ''' </summary>
+    Friend Function Enctrypt(str As String, key As Byte()) As String
         Try
             Dim byteInput As Byte() = System.Text.Encoding.ASCII.GetBytes(str)
             Using sm As MemoryStream = New MemoryStream((byteInput.Length)), _
                 cryptsm As RijndaelManaged = New RijndaelManaged(), _
-                encryptor As ICryptoTransform = cryptsm.CreateEncryptor(byte_Key, byte_Vector), _
+                encryptor As ICryptoTransform = cryptsm.CreateEncryptor(key, byte_Vector), _
                 cs As CryptoStream = New CryptoStream(sm, encryptor, CryptoStreamMode.Write)
 
                 cs.Write(byteInput, 0, byteInput.Length)

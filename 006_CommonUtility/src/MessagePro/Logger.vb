@@ -13,7 +13,7 @@ Public Class Logger
     Friend Shared ReadOnly Property Instance() As Log
         Get
             If _logger Is Nothing Then
-                _logger.Check()
+                _logger = New Log(Config.CommUtilitiesLogFile, Application.ProductVersion)
             End If
             Return _logger
         End Get

@@ -12,7 +12,7 @@ namespace PublicUntility.Extension
         /// rather than one for the whole batch.
         /// </summary>
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static void AddRange<T>(BindingList<T> list, IEnumerable<T> objects)
+        public static void AddRange<T>(this BindingList<T> list, IEnumerable<T> objects)
         {
             IEnumerableExt.ForEach(objects, new Action<T>(list.Add));
         }

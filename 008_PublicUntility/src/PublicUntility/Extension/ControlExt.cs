@@ -35,7 +35,7 @@ namespace PublicUntility.Extension
         /// instead of throwing.
         /// </summary>
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static Binding AddDataBinding<TTarget, TTargetProperty, TSource, TSourceProperty>(TTarget control, Expression<Func<TTarget, TTargetProperty>> controlProperty, TSource @object, Expression<Func<TSource, TSourceProperty>> objectProperty) where TTarget : Control
+        public static Binding AddDataBinding<TTarget, TTargetProperty, TSource, TSourceProperty>(this TTarget control, Expression<Func<TTarget, TTargetProperty>> controlProperty, TSource @object, Expression<Func<TSource, TSourceProperty>> objectProperty) where TTarget : Control
         {
             Binding r;
             try
@@ -50,7 +50,7 @@ namespace PublicUntility.Extension
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static Binding AddDataBinding<TTarget, TTargetProperty, TSource, TSourceProperty>(TTarget control, Expression<Func<TTarget, TTargetProperty>> controlProperty, TSource @object, Expression<Func<TSource, TSourceProperty>> objectProperty, bool formattingEnabled, DataSourceUpdateMode updateMode) where TTarget : Control
+        public static Binding AddDataBinding<TTarget, TTargetProperty, TSource, TSourceProperty>(this TTarget control, Expression<Func<TTarget, TTargetProperty>> controlProperty, TSource @object, Expression<Func<TSource, TSourceProperty>> objectProperty, bool formattingEnabled, DataSourceUpdateMode updateMode) where TTarget : Control
         {
             Binding r;
             try
@@ -65,7 +65,7 @@ namespace PublicUntility.Extension
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static Binding AddDataBinding<TTarget, TTargetProperty, TSource, TSourceProperty>(TTarget control, Expression<Func<TTarget, TTargetProperty>> controlProperty, TSource @object, Expression<Func<TSource, TSourceProperty>> objectProperty, bool formattingEnabled, DataSourceUpdateMode updateMode, object nullValue, string formatString, IFormatProvider formatInfo) where TTarget : Control
+        public static Binding AddDataBinding<TTarget, TTargetProperty, TSource, TSourceProperty>(this TTarget control, Expression<Func<TTarget, TTargetProperty>> controlProperty, TSource @object, Expression<Func<TSource, TSourceProperty>> objectProperty, bool formattingEnabled, DataSourceUpdateMode updateMode, object nullValue, string formatString, IFormatProvider formatInfo) where TTarget : Control
         {
             Binding r;
             try

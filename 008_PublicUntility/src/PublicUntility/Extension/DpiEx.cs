@@ -825,4 +825,12 @@ namespace PublicUntility.Extension
 
         #endregion
     }
+
+    /// <summary>
+    /// Extension form of <see cref="DpiEx.GetScaledValue(float, DpiEx.ScaleXY)"/>, e.g. (4f).ScaleX(DpiEx.ScaleXY.X).
+    /// </summary>
+    public static class DpiScaleExt
+    {
+        public static float ScaleX(this float val, DpiEx.ScaleXY scaleXY) => DpiEx.GetScaledValue(val, scaleXY);
+    }
 }

@@ -9,7 +9,7 @@ namespace PublicUntility.Extension
     /// Extension methods for event raising.
     /// </summary>
     [global::Microsoft.VisualBasic.CompilerServices.StandardModule]
-    public sealed class EventExt
+    public static class EventExt
     {
         #region "Extension"
         #region "Delegate"
@@ -486,7 +486,7 @@ namespace PublicUntility.Extension
         /// The e.
         /// </param>
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static void Raise(PropertyChangedEventHandler del, object sender, PropertyChangedEventArgs e)
+        public static void Raise(this PropertyChangedEventHandler del, object sender, PropertyChangedEventArgs e)
         {
             // A null handler is skipped, so a class with no bindings can still raise change
             // notices.
@@ -510,7 +510,7 @@ namespace PublicUntility.Extension
         /// The e.
         /// </param>
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static void Raise(PropertyChangingEventHandler del, object sender, PropertyChangingEventArgs e)
+        public static void Raise(this PropertyChangingEventHandler del, object sender, PropertyChangingEventArgs e)
         {
             // A null handler is skipped; nothing is raised.
             if (del != null)

@@ -11,7 +11,7 @@ namespace PublicUntility.Extension
     /// Extension methods for expressions.
     /// </summary>
    [global::Microsoft.VisualBasic.CompilerServices.StandardModule]
-    public sealed class ExpressionExt
+    public static class ExpressionExt
     {
         /// <summary>
         /// Extracts the property.
@@ -62,7 +62,7 @@ namespace PublicUntility.Extension
         /// <param name="propertyExpression">The property expression.</param>
         /// <returns>The <see cref="System.String"/>.</returns>
         [MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-        public static string ExtractPropertyName<TDelegate>(Expression<TDelegate> propertyExpression)
+        public static string ExtractPropertyName<TDelegate>(this Expression<TDelegate> propertyExpression)
         {
             // This throws before returning, so a null result should not reach the next check.
             var propInfo = ExtractProperty(propertyExpression);

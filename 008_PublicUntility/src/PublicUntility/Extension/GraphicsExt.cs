@@ -14,7 +14,7 @@ namespace PublicUntility.Extension
     using System.Windows.Forms;
 
     [StandardModule]
-    public sealed class GraphicsExt
+    public static class GraphicsExt
     {
         private static readonly MethodInfo StatusCheckMethod;
         private static readonly FieldInfo NativeGraphicsField;
@@ -42,31 +42,31 @@ namespace PublicUntility.Extension
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static GraphicsPath CreateRoundPath(Rectangle rectangle, int allRadius, float scaleX = 1f, float scaleY = 1f)
+        public static GraphicsPath CreateRoundPath(this Rectangle rectangle, int allRadius, float scaleX = 1f, float scaleY = 1f)
         {
             return CreateRoundPath((RectangleF)rectangle, Convert.ToSingle(allRadius), scaleX, scaleY);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static GraphicsPath CreateRoundPath(Rectangle rectangle, ArcRadius arcRadius, float scaleX = 1f, float scaleY = 1f)
+        public static GraphicsPath CreateRoundPath(this Rectangle rectangle, ArcRadius arcRadius, float scaleX = 1f, float scaleY = 1f)
         {
             return CreateRoundPath((RectangleF)rectangle, arcRadius, scaleX, scaleY);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static GraphicsPath CreateRoundPath(Rectangle rectangle, ArcRadiusF arcRadius, float scaleX = 1f, float scaleY = 1f)
+        public static GraphicsPath CreateRoundPath(this Rectangle rectangle, ArcRadiusF arcRadius, float scaleX = 1f, float scaleY = 1f)
         {
             return CreateRoundPath((RectangleF)rectangle, arcRadius, scaleX, scaleY);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static GraphicsPath CreateRoundPath(RectangleF rectangle, float allRadius, float scaleX = 1f, float scaleY = 1f)
+        public static GraphicsPath CreateRoundPath(this RectangleF rectangle, float allRadius, float scaleX = 1f, float scaleY = 1f)
         {
             return CreateRoundPath(rectangle, new ArcRadiusF(allRadius), scaleX, scaleY);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static GraphicsPath CreateRoundPath(RectangleF rectangle, ArcRadius arcRadius, float scaleX = 1f, float scaleY = 1f)
+        public static GraphicsPath CreateRoundPath(this RectangleF rectangle, ArcRadius arcRadius, float scaleX = 1f, float scaleY = 1f)
         {
             return CreateRoundPath(rectangle, (ArcRadiusF)arcRadius, scaleX, scaleY);
         }
@@ -77,7 +77,7 @@ namespace PublicUntility.Extension
         /// path, and an empty radius gives a plain rectangle.
         /// </summary>
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static GraphicsPath CreateRoundPath(RectangleF rectangle, ArcRadiusF arcRadius, float scaleX = 1f, float scaleY = 1f)
+        public static GraphicsPath CreateRoundPath(this RectangleF rectangle, ArcRadiusF arcRadius, float scaleX = 1f, float scaleY = 1f)
         {
             GraphicsPath path1;
             GraphicsPath path = new GraphicsPath();
@@ -341,7 +341,7 @@ namespace PublicUntility.Extension
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static void DrawRoundRectangle(Graphics g, RoundRectangleArgs arg)
+        public static void DrawRoundRectangle(this Graphics g, RoundRectangleArgs arg)
         {
             RectangleF rectangle;
             if ((g != null) && !arg.Rectangle.IsEmpty)

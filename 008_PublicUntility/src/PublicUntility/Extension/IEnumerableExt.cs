@@ -654,7 +654,7 @@ namespace PublicUntility.Extension
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static void ForEach<TSource>(IEnumerable<TSource> source, Action<TSource> action)
+        public static void ForEach<TSource>(this IEnumerable<TSource> source, Action<TSource> action)
         {
             bool IsNull;
 

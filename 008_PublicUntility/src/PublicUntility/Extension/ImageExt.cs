@@ -81,7 +81,7 @@ namespace PublicUntility.Extension
                             new float[] { 1f, 0f, 0f, 0f, 0f },
                             new float[] { 0f, 1f, 0f, 0f, 0f },
                             new float[] { 0f, 0f, 1f, 0f, 0f },
-                            new float[] { 0f, 0f, 0f, alpha.Clamp(0, 255)/ 255f, 0f },
+                            new float[] { 0f, 0f, 0f, ((int)alpha).Clamp(0, 255)/ 255f, 0f },
                             new float[] { 0f, 0f, 0f, 0f, 1f } }), ColorMatrixFlag.Default, ColorAdjustType.Bitmap);
                             withBlock.DrawImage(image, new Rectangle(Point.Empty, bitmap.Size), 0, 0, image.Width, image.Height, GraphicsUnit.Pixel, withBlock1);
                         }

@@ -272,7 +272,7 @@ namespace PublicUntility.Extension
         ///     将 value 限定在 value1 ~ value2 的闭区间内
         /// </summary>
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static T Clamp<T>(T value, T value1, T value2) where T : IComparable<T>
+        public static T Clamp<T>(this T value, T value1, T value2) where T : IComparable<T>
         {
             // Bounds may come in either order; when value1 is greater, value2 acts as the lower
             // bound. A value equal to a bound comes back as itself. Example: Clamp(12, 10, 0)
@@ -286,7 +286,7 @@ namespace PublicUntility.Extension
         ///     判断 value 在不在 value1 ~ value2 的闭区间内
         /// </summary>
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static bool IsClamp<T>(T value, T value1, T value2) where T : IComparable<T>
+        public static bool IsClamp<T>(this T value, T value1, T value2) where T : IComparable<T>
         {
             // Closed range with the bounds in either order, so IsClamp(5, 10, 0) and IsClamp(5, 0,
             // 10) both return true, and so do both bounds themselves.
@@ -299,7 +299,7 @@ namespace PublicUntility.Extension
         ///     判断 value 在不在 value1 ~ value2 的开区间内
         /// </summary>
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static bool IsClampNeq<T>(T value, T value1, T value2) where T : IComparable<T>
+        public static bool IsClampNeq<T>(this T value, T value1, T value2) where T : IComparable<T>
         {
             // Open range with the bounds in either order; both bounds return false. Example:
             // IsClampNeq(10, 0, 10) is false.

@@ -121,7 +121,7 @@ namespace PublicUntility.Extension
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
-        public static object CreateInstance(Type type, params object[] parameters)
+        public static object CreateInstance(this Type type, params object[] parameters)
         {
             if (type == null)
                 return null;

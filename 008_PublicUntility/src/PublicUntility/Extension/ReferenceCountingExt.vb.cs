@@ -141,7 +141,7 @@ namespace PublicUntility.Extension
         /// Acquire a reference counting resource (shared mapping object), and create a new instance when reference counting is 0
         /// </summary>
 	    [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
-        public static TValue AcquireMapping<TKey, TValue>(TKey key, out bool isNew, IEqualityComparer<TKey> keyParameters = null, object[] valueParameters = null) where TValue : class
+        public static TValue AcquireMapping<TKey, TValue>(TKey key, out bool isNew, IEqualityComparer<TKey> keyParameters = null, params object[] valueParameters) where TValue : class
         {
             TValue AcquireMappingRet = default;
             isNew = false;
@@ -192,7 +192,7 @@ namespace PublicUntility.Extension
         /// release reference counting by a key pair, and remove the resource when reference counting is 0.
         /// </summary>
 	    [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
-	    public static TValue ReleaseMapping<TKey, TValue>(TKey key, IEqualityComparer<TKey> keyParameters = null, object[] valueParameters = null) where TValue : class
+	    public static TValue ReleaseMapping<TKey, TValue>(TKey key, IEqualityComparer<TKey> keyParameters = null, params object[] valueParameters) where TValue : class
         {
             TValue ReleaseMappingRet = default;
             Tuple<TValue, long> t;

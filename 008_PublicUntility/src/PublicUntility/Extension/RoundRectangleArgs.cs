@@ -298,7 +298,7 @@ namespace PublicUntility.Extension
 	}
 
 [Microsoft.VisualBasic.CompilerServices.StandardModule]
-public sealed class RuntimeExt
+public static class RuntimeExt
 {
     [MethodImpl(MethodImplOptions.NoInlining)]
     public static object GetValue(System.Reflection.FieldInfo info, object instance = null)
@@ -441,7 +441,7 @@ public sealed class RuntimeExt
     }
 
     [MethodImpl(MethodImplOptions.NoInlining)]
-    public static object InvokeStaticGetProperty(string methodName, System.Type targetType, params object[] args)
+    public static object InvokeStaticGetProperty(this string methodName, System.Type targetType, params object[] args)
     {
         object functionReturnValue = default(object);
         System.Type type = targetType;

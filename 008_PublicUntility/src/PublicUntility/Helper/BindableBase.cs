@@ -169,6 +169,23 @@ namespace PublicUntility.Helper
         } // ++ SetProperty ++
 
         /// <summary>
+        /// SetProperty named by the calling property itself, for callers that pass no expression.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        protected bool SetProperty<T>(ref T storage, T value, [CallerMemberName] string propertyName = null)
+        {
+            if (object.Equals(storage, value))
+            {
+                return false;
+            }
+
+            OnPropertyChanging(propertyName);
+            storage = value;
+            OnPropertyChanged(propertyName);
+            return true;
+        }
+
+        /// <summary>
         /// Static counterpart of SetProperty; it notifies through the shared static events instead
         /// of the instance events.
         /// </summary>

@@ -1,7 +1,9 @@
 Public Class RegistryKeys
-    Private Shared m_rootkey As Microsoft.Win32.RegistryKey
+    Private m_rootkey As Microsoft.Win32.RegistryKey
 
     Public Sub CloseRootKey()
+        If m_rootkey IsNot Nothing Then m_rootkey.Close()
+        m_rootkey = Nothing
     End Sub
 
     Public Function CreateRegKey(ByVal keypath As String) As Microsoft.Win32.RegistryKey
@@ -9,11 +11,13 @@ Public Class RegistryKeys
     End Function
 
     ''' <summary>
-    ''' RootKey is never read, and CloseRootKey has an empty body.
+    ''' RootKey names a Microsoft.Win32.RegistryHive, such as "CurrentUser"; any other name throws
+    ''' ArgumentException. CloseRootKey closes the key opened here.
     ''' </summary>
     Public Sub New(ByVal RootKey As String)
 
         Me.CloseRootKey()
+        m_rootkey = Microsoft.Win32.RegistryKey.OpenBaseKey(CType([Enum].Parse(GetType(Microsoft.Win32.RegistryHive), RootKey), Microsoft.Win32.RegistryHive), Microsoft.Win32.RegistryView.Default)
     End Sub
 
     ''' <summary>
@@ -33,10 +37,14 @@ Public Class RegistryKeys
     End Function
 
     ''' <summary>
-    ''' Returns Nothing rather than def when a value is missing.
+    ''' Reads keyname under keypath of the root key as text; returns def when the key or the value
+    ''' is missing.
     ''' </summary>
     Public Function GetRegVal(ByVal keypath As String, ByVal keyname As String, ByVal def As String) As String
-        Return Nothing
+        Using key = m_rootkey.OpenSubKey(keypath)
+            If key Is Nothing Then Return def
+            Return CStr(key.GetValue(keyname, def))
+        End Using
     End Function
 
     Public Function SetRegVal(ByVal keypath As String, ByVal keyname As String, ByVal keyval As String) As Boolean

@@ -1,0 +1,4 @@
+Friend Enum LicenseState
+    Unlicensed
+    Licensed
+End Enum

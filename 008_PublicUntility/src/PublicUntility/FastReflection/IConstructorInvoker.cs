@@ -1,0 +1,7 @@
+namespace PublicUntility.FastReflection
+{
+    public interface IConstructorInvoker
+    {
+        object Invoke(params object[] parameters);
+    }
+}

@@ -1,0 +1,7 @@
+namespace PublicUntility.FastReflection
+{
+    public interface IFastReflectionFactory<TKey, TValue>
+    {
+        TValue Create(TKey key);
+    }
+}

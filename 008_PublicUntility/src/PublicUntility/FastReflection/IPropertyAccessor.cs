@@ -1,0 +1,9 @@
+namespace PublicUntility.FastReflection
+{
+    public interface IPropertyAccessor
+    {
+        object GetValue(object instance);
+
+        void SetValue(object instance, object value);
+    }
+}
