@@ -1,7 +1,7 @@
 Imports CommonUtility
 
 Namespace Controls
-Public Class GPopup
+Partial Public Class GPopup
     Inherits ToolStripDropDown
 
     Private Class ToolStripCustomControlHost

@@ -26,7 +26,7 @@ Public Class ChannelInfo : Implements IEquatable(Of ChannelInfo)
     Shared Sub New()
         Try
             ' CloseInput makes disposing the XmlReader also close the StringReader.
-            Using xr As XmlReader = XmlReader.Create(New StringReader(profile), New XmlReaderSettings() With {.IgnoreComments = True,
+            Using xr As XmlReader = XmlReader.Create(New StringReader(Documents.profile), New XmlReaderSettings() With {.IgnoreComments = True,
                 .IgnoreWhitespace = True, .CloseInput = True})
                 ' If the root is some other type, TryCast gives Nothing and Channels stays
                 ' Nothing.
@@ -93,7 +93,7 @@ Public Class CodecInfo : Implements IEquatable(Of CodecInfo)
     ''' </summary>
     Shared Sub New()
         Try
-            Using xr As XmlReader = XmlReader.Create(New StringReader(profile), New XmlReaderSettings() With {.IgnoreComments = True,
+            Using xr As XmlReader = XmlReader.Create(New StringReader(Documents.profile), New XmlReaderSettings() With {.IgnoreComments = True,
                 .IgnoreWhitespace = True, .CloseInput = True})
                 Dim comp As XmlProfiles = TryCast(New XmlSerializer(GetType(XmlProfiles)).Deserialize(xr), XmlProfiles)
                 If comp IsNot Nothing Then

@@ -48,7 +48,15 @@ Partial Public Module Images
     ''' used, so Refresh has run before any image is read.
     ''' </summary>
     Sub New()
-        Refresh()
+        Try
+            Refresh()
+        Catch ex As System.Resources.MissingManifestResourceException
+            ' No image set ships (its keys stay behind ResourceKeys), so the images the profile
+            ' lists draw get one blank placeholder.
+            profile_mp4 = New Bitmap(16, 16)
+            profile_mp4_same_as_source = profile_mp4
+            profile_arrow_in = profile_mp4
+        End Try
     End Sub
 End Module
 End Namespace

@@ -140,6 +140,7 @@ Partial Class ProfileBox
         Me.btnRecently.Name = "btnRecently"
         Me.btnRecently.Size = New System.Drawing.Size(136, 54)
         Me.btnRecently.TabIndex = 0
+        Me.btnRecently.Text = "Recently"
         '
         'listPreset
         '

@@ -70,8 +70,8 @@ Public Class ProfileBox
     End Sub
 
     Private Sub InitEven()
-
-
+        ' Opens on the video filter, so the box shows profiles and the first one's presets.
+        btnVideo_Click(btnVideo, EventArgs.Empty)
     End Sub
 
 #End Region
@@ -153,7 +153,7 @@ Public Class ProfileBox
         End If
     End Sub
 
-    Private Sub btnRecently_Click(sender As Object, e As EventArgs) Handles btnVideo.Click
+    Private Sub btnVideo_Click(sender As Object, e As EventArgs) Handles btnVideo.Click
 
         Try
             ' Profiles is Nothing when loading failed, and the list then gets Nothing.
@@ -179,6 +179,12 @@ Public Class ProfileBox
 
     End Sub
 
+
+    Private Sub btnRecently_Click(sender As Object, e As EventArgs) Handles btnRecently.Click
+        ' Only the last choice is kept, so this filter lists the profile of CurProfile.
+        listProfile.Items = If(Profiles Is Nothing, Nothing, Profiles.Where(Function(p) p = CurProfile).ToArray())
+        If listProfile.Items.Length > 0 Then listProfile.SelectedIndex = 0
+    End Sub
 
     Private Sub btnAudio_Click(sender As Object, e As EventArgs) Handles btnAudio.Click
         Dim fPresetInfos As Profile() = If((Profiles Is Nothing), Nothing, Profiles.Where(Function(p) p.Type = Profile.FormatType.Audio).ToArray())

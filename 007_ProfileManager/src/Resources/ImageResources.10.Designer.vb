@@ -37,7 +37,7 @@ Namespace Resources
         '''<summary>
         '''  查找 System.Drawing.Bitmap 类型的本地化资源。
         '''</summary>
-        Friend Shared Function GetResourceBitmap05() As System.Drawing.Bitmap
+        Friend Shared Function GetTutorialNormal() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(25944), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function
@@ -45,7 +45,7 @@ Namespace Resources
         '''<summary>
         '''  查找 System.Drawing.Bitmap 类型的本地化资源。
         '''</summary>
-        Friend Shared Function GetResourceBitmap06() As System.Drawing.Bitmap
+        Friend Shared Function GetVideoBar() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(25978), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function
@@ -69,7 +69,7 @@ Namespace Resources
         '''<summary>
         '''  查找 System.Drawing.Bitmap 类型的本地化资源。
         '''</summary>
-        Friend Shared Function GetResourceBitmap09() As System.Drawing.Bitmap
+        Friend Shared Function GetVolumeControl() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(26064), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function
@@ -77,7 +77,7 @@ Namespace Resources
         '''<summary>
         '''  查找 System.Drawing.Bitmap 类型的本地化资源。
         '''</summary>
-        Friend Shared Function GetResourceBitmap10() As System.Drawing.Bitmap
+        Friend Shared Function GetVolumeControlBar() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(26096), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function
@@ -85,7 +85,7 @@ Namespace Resources
         '''<summary>
         '''  查找 System.Drawing.Bitmap 类型的本地化资源。
         '''</summary>
-        Friend Shared Function GetResourceBitmap11() As System.Drawing.Bitmap
+        Friend Shared Function GetVolumeControlBg() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(26136), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function
@@ -181,7 +181,7 @@ Namespace Resources
         '''<summary>
         '''  查找 System.Drawing.Bitmap 类型的本地化资源。
         '''</summary>
-        Friend Shared Function GetResourceBitmap23() As System.Drawing.Bitmap
+        Friend Shared Function GetZoomLargeNormal() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(26554), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function

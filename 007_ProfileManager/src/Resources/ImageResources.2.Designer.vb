@@ -88,7 +88,7 @@ Namespace Resources
         ''' <summary>
         '''   Looks up a localized resource of type System.Drawing.Bitmap.
         ''' </summary>
-        Friend Shared ReadOnly Property LoadImage09() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetEditPlayPreFile() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.DecodeString(3660), _resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -128,7 +128,7 @@ Namespace Resources
         ''' <summary>
         '''   Looks up a localized resource of type System.Drawing.Bitmap.
         ''' </summary>
-        Friend Shared ReadOnly Property LoadImage13() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetEditPlayPreVideo() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.DecodeString(3858), _resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -268,7 +268,7 @@ Namespace Resources
         ''' <summary>
         '''   Looks up a localized resource of type System.Drawing.Bitmap.
         ''' </summary>
-        Friend Shared ReadOnly Property LoadImage27() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetEditSubtitleDisable() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.DecodeString(4448), _resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -308,7 +308,7 @@ Namespace Resources
         ''' <summary>
         '''   Looks up a localized resource of type System.Drawing.Bitmap.
         ''' </summary>
-        Friend Shared ReadOnly Property LoadImage31() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetEditWatermarkFoldDown() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.DecodeString(4598), _resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -328,7 +328,7 @@ Namespace Resources
         ''' <summary>
         '''   Looks up a localized resource of type System.Drawing.Bitmap.
         ''' </summary>
-        Friend Shared ReadOnly Property LoadImage33() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetEditWatermarkFont() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.DecodeString(4708), _resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -378,7 +378,7 @@ Namespace Resources
         ''' <summary>
         '''   Looks up a localized resource of type System.Drawing.Bitmap.
         ''' </summary>
-        Friend Shared ReadOnly Property LoadImage38() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetForumHover() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.DecodeString(4942), _resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -388,7 +388,7 @@ Namespace Resources
         ''' <summary>
         '''   Looks up a localized resource of type System.Drawing.Bitmap.
         ''' </summary>
-        Friend Shared ReadOnly Property LoadImage39() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetForumNormal() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.DecodeString(4968), _resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)

@@ -29,7 +29,7 @@ Namespace Resources
         '''<summary>
         '''  查找 System.Drawing.Bitmap 类型的本地化资源。
         '''</summary>
-        Friend Shared Function GetBitmap7610() As System.Drawing.Bitmap
+        Friend Shared Function GetMirrorRight() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.Du2D6HrmKt(7610), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function
@@ -173,7 +173,7 @@ Namespace Resources
         '''<summary>
         '''  查找 System.Drawing.Bitmap 类型的本地化资源。
         '''</summary>
-        Friend Shared Function GetBitmap8302() As System.Drawing.Bitmap
+        Friend Shared Function GetMvEffectDoorClose() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.Du2D6HrmKt(8302), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function
@@ -213,7 +213,7 @@ Namespace Resources
         '''<summary>
         '''  查找 System.Drawing.Bitmap 类型的本地化资源。
         '''</summary>
-        Friend Shared Function GetBitmap8508() As System.Drawing.Bitmap
+        Friend Shared Function GetMvEffectMarbles() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.Du2D6HrmKt(8508), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function

@@ -113,7 +113,7 @@ Namespace Resources
         '<summary>
         '  Looks up a localized resource of type System.Drawing.Bitmap.
         '</summary>
-        Friend Shared Function GetBitmap10046() As System.Drawing.Bitmap
+        Friend Shared Function GetPlayerNoloopDown() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(10046), _resourceCulture)
             Return CType(obj,System.Drawing.Bitmap)
         End Function
@@ -289,7 +289,7 @@ Namespace Resources
         '<summary>
         '  Looks up a localized resource of type System.Drawing.Bitmap.
         '</summary>
-        Friend Shared Function GetBitmap11100() As System.Drawing.Bitmap
+        Friend Shared Function GetPlayerZoomLargeNormal() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(11100), _resourceCulture)
             Return CType(obj,System.Drawing.Bitmap)
         End Function

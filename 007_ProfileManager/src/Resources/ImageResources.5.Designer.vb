@@ -58,7 +58,7 @@ Namespace Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared ReadOnly Property ImageResource11890() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetProfileApple13gs() As System.Drawing.Bitmap
             Get
                 Dim objectValue As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(11890), _resourceCulture)
                 Return CType(objectValue, System.Drawing.Bitmap)
@@ -188,7 +188,7 @@ Namespace Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared ReadOnly Property ImageResource12454() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetProfileAppleIphone13gs() As System.Drawing.Bitmap
             Get
                 Dim objectValue As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(12454), _resourceCulture)
                 Return CType(objectValue, System.Drawing.Bitmap)
@@ -378,7 +378,7 @@ Namespace Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared ReadOnly Property ImageResource13410() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetProfileAppleTv2() As System.Drawing.Bitmap
             Get
                 Dim objectValue As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(13410), _resourceCulture)
                 Return CType(objectValue, System.Drawing.Bitmap)
@@ -498,7 +498,7 @@ Namespace Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared ReadOnly Property ImageResource13886() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetProfileAsfSameAsSource() As System.Drawing.Bitmap
             Get
                 Dim objectValue As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(13886), _resourceCulture)
                 Return CType(objectValue, System.Drawing.Bitmap)
@@ -538,7 +538,7 @@ Namespace Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared ReadOnly Property ImageResource14058() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetProfileAudioAc3() As System.Drawing.Bitmap
             Get
                 Dim objectValue As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(14058), _resourceCulture)
                 Return CType(objectValue, System.Drawing.Bitmap)

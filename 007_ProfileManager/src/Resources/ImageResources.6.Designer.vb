@@ -113,7 +113,7 @@ Partial Friend Class ImageResources
         End Get
     End Property
 
-    Friend Shared ReadOnly Property BitmapResource17() As System.Drawing.Bitmap
+    Friend Shared ReadOnly Property GetProfileAviMobileQuality() As System.Drawing.Bitmap
         Get
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(14708), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
@@ -316,7 +316,7 @@ Partial Friend Class ImageResources
         End Get
     End Property
 
-    Friend Shared ReadOnly Property BitmapResource46() As System.Drawing.Bitmap
+    Friend Shared ReadOnly Property GetProfileGif() As System.Drawing.Bitmap
         Get
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(15972), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)

@@ -59,7 +59,7 @@ Namespace Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared Function GetBitmap07() As System.Drawing.Bitmap
+        Friend Shared Function GetProfileHtcAria() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(16594), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function
@@ -131,7 +131,7 @@ Namespace Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared Function GetBitmap16() As System.Drawing.Bitmap
+        Friend Shared Function GetProfileHtcSensation() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(16952), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function
@@ -139,7 +139,7 @@ Namespace Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared Function GetBitmap17() As System.Drawing.Bitmap
+        Friend Shared Function GetProfileHtcSurround() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(16998), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function
@@ -147,7 +147,7 @@ Namespace Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared Function GetBitmap18() As System.Drawing.Bitmap
+        Friend Shared Function GetProfileHtcVivid() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(17042), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function
@@ -283,7 +283,7 @@ Namespace Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared Function GetBitmap35() As System.Drawing.Bitmap
+        Friend Shared Function GetProfileM4vMobileQuality() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(17732), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function
@@ -347,7 +347,7 @@ Namespace Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared Function GetBitmap43() As System.Drawing.Bitmap
+        Friend Shared Function GetProfileMkvHevc() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(18080), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function
@@ -411,7 +411,7 @@ Namespace Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared Function GetBitmap51() As System.Drawing.Bitmap
+        Friend Shared Function GetProfileMkvSameAsSource() As System.Drawing.Bitmap
             Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(18522), _resourceCulture)
             Return CType(obj, System.Drawing.Bitmap)
         End Function

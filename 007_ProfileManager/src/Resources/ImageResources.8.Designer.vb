@@ -153,7 +153,7 @@ Namespace Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared ReadOnly Property ResourceBitmap15() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetProfileWmvHd720() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject(ResourceKeys.GetString(21800), _resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -163,7 +163,7 @@ Namespace Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared ReadOnly Property ResourceBitmap16() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetProfileWmvMobileQuality() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject(ResourceKeys.GetString(21838), _resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -283,7 +283,7 @@ Namespace Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared ReadOnly Property ResourceBitmap28() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetRadiusCheckSelected() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject(ResourceKeys.GetString(22438), _resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)

@@ -294,7 +294,7 @@ Namespace Resources
         '''<summary>
         '''  Finds a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared ReadOnly Property BitmapResource24868() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetRegisterOk() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject((ResourceKeys.ResourceKeys.Du2D6HrmKt(24868)), _resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -494,7 +494,7 @@ Namespace Resources
         '''<summary>
         '''  Finds a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared ReadOnly Property BitmapResource25546() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetSubtitleCharsetNormal() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject((ResourceKeys.ResourceKeys.Du2D6HrmKt(25546)), _resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
@@ -514,7 +514,7 @@ Namespace Resources
         '''<summary>
         '''  Finds a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend Shared ReadOnly Property BitmapResource25642() As System.Drawing.Bitmap
+        Friend Shared ReadOnly Property GetTopMenuAccountHover() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject((ResourceKeys.ResourceKeys.Du2D6HrmKt(25642)), _resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)

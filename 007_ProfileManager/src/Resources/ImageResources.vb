@@ -6,7 +6,7 @@ Partial Friend Class ImageResources
     ''' loaders in this class share this shape and differ only in the index passed to
     ''' ResourceKeys.ResourceKeys.GetString.
     ''' </summary>
-    Friend Shared Function LoadBitmap01() As System.Drawing.Bitmap
+    Friend Shared Function GetListProgramBarBg() As System.Drawing.Bitmap
         ' The key string is looked up again on every call; nothing is cached in this class. The
         ' index must name the entry that holds this image's key, because a wrong index silently
         ' loads a different resource or none.
@@ -131,7 +131,7 @@ Partial Friend Class ImageResources
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
-    Friend Shared Function LoadBitmap24() As System.Drawing.Bitmap
+    Friend Shared Function GetMenuConvertNormal() As System.Drawing.Bitmap
         Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(6294), _resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -156,7 +156,7 @@ Partial Friend Class ImageResources
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
-    Friend Shared Function LoadBitmap29() As System.Drawing.Bitmap
+    Friend Shared Function GetMenuEditPopDown() As System.Drawing.Bitmap
         Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(6526), _resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -211,7 +211,7 @@ Partial Friend Class ImageResources
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
-    Friend Shared Function LoadBitmap40() As System.Drawing.Bitmap
+    Friend Shared Function GetMenuPlayPopHover() As System.Drawing.Bitmap
         Dim obj As Object = ResourceManager.GetObject(ResourceKeys.ResourceKeys.GetString(6912), _resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function

@@ -3,7 +3,7 @@ Imports System.Linq.Expressions
 Imports System.Runtime.CompilerServices
 Imports CustTypes
 Imports PublicUntility.Extension
-Imports Controls.GControl.GPopup
+Imports Controls.GPopup
 
 Namespace Controls.GControl
 ''' <summary>
@@ -129,6 +129,9 @@ Public Class GComboBox(Of TItem)
             Return _disabled
         End Get
         Set(value As Boolean)
+            ' The button's Disabled binding writes its value back here; Mono's Binding has no
+            ' re-entry guard, so an unchanged value must stop here or the two setters recurse.
+            If _disabled = value Then Exit Property
             _disabled = value
 
             ' Before the handle exists, only the field is set and notifications are sent. The
@@ -150,7 +153,7 @@ Public Class GComboBox(Of TItem)
             End If
 
             ' PropertyChanged drives the button's Disabled binding. DisabledChanged is raised
-            ' after it, on every set.
+            ' after it, on every change.
             OnPropertyChanged(Function() Disabled)
             RaiseEvent DisabledChanged(Me, EventArgs.Empty)
         End Set
@@ -859,7 +862,7 @@ Public Class GComboBox(Of TItem)
         AddHandler BtnBackground.AddDataBinding(Function(b) b.Text, Me, Function(C) C.Text, True, DataSourceUpdateMode.Never).Format,
             Sub(sender As Object, args As ConvertEventArgs)
                 Dim dpiX As Single, dpiY As Single
-                Zenvitor.Infrastructure.Utility.DpiEx.RefreshDpi(BtnBackground, dpiX, dpiY)
+                PublicUntility.Extension.DpiEx.RefreshDpi(BtnBackground, dpiX, dpiY)
 
                 Dim itemText = Convert.ToString(args.Value)
                 ' The tooltip always gets the full, unshortened text. The call is queued with
@@ -884,7 +887,7 @@ Public Class GComboBox(Of TItem)
         If DroppedDown = False Then
             '1.
             Dim dpiX As Single, dpiY As Single
-            Zenvitor.Infrastructure.Utility.DpiEx.RefreshDpi(TryCast(o, Control), dpiX, dpiY)
+            PublicUntility.Extension.DpiEx.RefreshDpi(TryCast(o, Control), dpiX, dpiY)
 
             'GImageListBox
             Dim popupList As New GImageListBox With
@@ -1079,7 +1082,7 @@ Public Class GComboBox(Of TItem)
             Dim r = btn.ClientRectangle
             If ArrowImage IsNot Nothing Then
                 Dim dpiX As Single, dpiY As Single
-                Zenvitor.Infrastructure.Utility.DpiEx.RefreshDpi(btn, dpiX, dpiY)
+                PublicUntility.Extension.DpiEx.RefreshDpi(btn, dpiX, dpiY)
                 Dim g = args.Graphics
                 ' The three points are the upper-left, upper-right and lower-left corners of the
                 ' destination. With the top and bottom swapped, the arrow is drawn upside down
