@@ -73,6 +73,10 @@ Public Class ComboBoxEx
         End Set
     End Property
 
+    '' Background colours of the selected item
+    Public Property SelectedColor As Color
+    Public Property SelectedColor2 As Color
+
 #End Region
 
 #Region " Methods "

@@ -5,6 +5,7 @@ Imports ProfileManager
 Imports System.IO
 Imports System.Runtime.CompilerServices
 Imports log4net
+Imports ui = VideoConverterUltimate.UIGlobalization.Helper
 
 Public Class ConverterManager
     Inherits BindableBase
@@ -71,7 +72,7 @@ Public Class ConverterManager
     ''' </summary>
     Public Sub StartConvert(Optional MergeFiles As Boolean = False)
         ' An empty source list returns quietly, with no message shown.
-        If Converttp.lv_source.Items.Count <= 0 Then
+        If Converttp.lv_source.ItemsList.Count <= 0 Then
             Exit Sub
         ElseIf Not Directory.Exists(Converttp.targetPath) OrElse String.IsNullOrWhiteSpace(Converttp.targetPath) Then
             ui.PopupDialogue(Resource.String_Result_SavePath_Error)

@@ -104,4 +104,92 @@ Public Class CustCheckBox
 
 #End Region
 
+#Region "Skin"
+
+    Public Enum enumState
+        StateUnchecked
+        StateChecked
+    End Enum
+
+    ''' <summary>
+    ''' Unchecked, unchecked with the pointer over it, checked, checked with the pointer over it.
+    ''' </summary>
+    Public Property ButtonImage1 As Image
+    Public Property ButtonImage2 As Image
+    Public Property ButtonImage3 As Image
+    Public Property ButtonImage4 As Image
+
+    Public Property Spacing As Integer
+
+    Public Property TextMarginLeft As Integer
+
+    ''' <summary>
+    ''' Colour of the text; Color.Empty uses ForeColor.
+    ''' </summary>
+    Public Property TextColor As Color
+
+    ''' <summary>
+    ''' Checked as an enumState.
+    ''' </summary>
+    Public Property State As enumState
+        Get
+            Return If(Me.Checked, enumState.StateChecked, enumState.StateUnchecked)
+        End Get
+        Set(ByVal value As enumState)
+            Me.Checked = (value = enumState.StateChecked)
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The caption: TextStr when set, otherwise Text.
+    ''' </summary>
+    Private ReadOnly Property Caption As String
+        Get
+            Return If(Me.textStr_, Me.Text)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' With AutoSize, the control is as wide as the image, the spacing and the caption.
+    ''' </summary>
+    Private Sub UpdateWidth()
+        If Not Me.AutoSize Then Return
+        Dim textWidth As Integer = TextRenderer.MeasureText(If(Me.Caption, ""), Me.Font).Width
+        Me.Width = imageSize.Width + imageTextSpacing + textWidth
+    End Sub
+
+    Protected Overrides Sub OnClick(ByVal e As EventArgs)
+        Me.Checked = Not Me.Checked
+        MyBase.OnClick(e)
+    End Sub
+
+    Protected Overrides Sub OnMouseEnter(ByVal e As EventArgs)
+        mouseIsOn = True
+        Invalidate()
+        MyBase.OnMouseEnter(e)
+    End Sub
+
+    Protected Overrides Sub OnMouseLeave(ByVal e As EventArgs)
+        mouseIsOn = False
+        Invalidate()
+        MyBase.OnMouseLeave(e)
+    End Sub
+
+    Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+        MyBase.OnTextChanged(e)
+        UpdateWidth()
+        Invalidate()
+    End Sub
+
+    Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+        MyBase.OnPaint(e)
+        Dim img As Image = If(Me.Checked, If(mouseIsOn, Me.ButtonImage4, Me.ButtonImage3), If(mouseIsOn, Me.ButtonImage2, Me.ButtonImage1))
+        If img IsNot Nothing Then e.Graphics.DrawImage(img, GetImageRect())
+        Using brush As New SolidBrush(If(Me.TextColor.IsEmpty, Me.ForeColor, Me.TextColor))
+            e.Graphics.DrawString(Me.Caption, Me.Font, brush, GetTextRect(), textStrFormat)
+        End Using
+    End Sub
+
+#End Region
+
 End Class

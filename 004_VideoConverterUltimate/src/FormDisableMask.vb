@@ -33,6 +33,14 @@ Public Class FormDisableMask
             graphics.FillRectangle(bkgBrush, rectDest1)
         End If
     End Sub
+    ''' <summary>
+    ''' Shows the mask over owner. A sub-owner is owned by the mask, so it stays above it.
+    ''' </summary>
+    Public Overloads Sub Show(ByVal owner As IWin32Window, ByVal subOwner As Form)
+        MyBase.Show(owner)
+        If subOwner IsNot Nothing Then subOwner.Owner = Me
+    End Sub
+
     Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
         MyBase.OnVisibleChanged(e)
     End Sub

@@ -1106,7 +1106,6 @@ Partial Class FormEdit
         '
         Me.cmbSubtitleStyle.AccessibleRole = System.Windows.Forms.AccessibleRole.None
         resources.ApplyResources(Me.cmbSubtitleStyle, "cmbSubtitleStyle")
-        Me.cmbSubtitleStyle.Items.AddRange(New Object() {resources.GetString("cmbSubtitleStyle.Items"), resources.GetString("cmbSubtitleStyle.Items1")})
         Me.cmbSubtitleStyle.SelectedStyle = Nothing
         Me.cmbSubtitleStyle.Name = "cmbSubtitleStyle"
         Me.cmbSubtitleStyle.RealPBVisible = True

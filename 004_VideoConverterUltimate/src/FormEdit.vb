@@ -3,6 +3,7 @@ Imports Apowersoft.Media.FFMpeg
 Imports PublicUntility.Helper
 Imports VideoConverterUltimate.Language
 Imports VideoConverterUltimate.SkinClass
+Imports VideoConverterUltimate.MediaPlayer
 
 ''' <summary>
 ''' Edits one queued TaskItem. Crop, rotation, effect, volume and watermark changes are written into
@@ -104,9 +105,8 @@ Public Class FormEdit
 #Region " Bindings"
 
     Private Sub BindingControlData()
-        ' This reads the output profile's rotation (EnumVideoFilter), not EditConfig.Rotation,
-        ' which the rotate buttons write.
-        Select Case ConvertTask.Chapter.Converter.OutProfile.Video.Rotate.RotateStyle
+        ' This reads EditConfig.Rotation, which the rotate buttons write.
+        Select Case ConvertTask.EditConfig.Rotation.RotateStyle
             Case EnumVideoFilter.Rotate180
                 btnRotateH180.Checked = True
             Case EnumVideoFilter.RotateMode1
@@ -390,10 +390,10 @@ Public Class FormEdit
         ' Crop takes width and height before x and y.
         ConvertTask.EditConfig.Crop = New Crop(targetRectangle.Width, targetRectangle.Height, targetRectangle.X, targetRectangle.Y)
 
-        udCropX.SettingValue(ConvertTask.EditConfig.Crop.X)
-        udCropY.SettingValue(ConvertTask.EditConfig.Crop.Y)
-        udCropH.SettingValue(ConvertTask.EditConfig.Crop.Height)
-        udCropW.SettingValue(ConvertTask.EditConfig.Crop.Width)
+        udCropX.SetValueNoChanged(ConvertTask.EditConfig.Crop.X)
+        udCropY.SetValueNoChanged(ConvertTask.EditConfig.Crop.Y)
+        udCropH.SetValueNoChanged(ConvertTask.EditConfig.Crop.Height)
+        udCropW.SetValueNoChanged(ConvertTask.EditConfig.Crop.Width)
 
     End Sub
 
@@ -571,7 +571,7 @@ Public Class FormEdit
             Return
         End If
 
-        ConvertTask.CustomWatermarks.Add(New Watermark(WatermarkStyles.Image, imageFile))
+        ConvertTask.CustomWatermarks.Add(New Watermark(Watermark.WatermarkType.Image, imageFile))
 
     End Sub
 

@@ -3,7 +3,7 @@ Imports System.Runtime.InteropServices
 Imports com.zenvitor.mvc.resource
 Imports log4net
 Imports VideoConverterUltimate.LanguageSettings
-Imports VideoConverterUltimate.ConvertManager
+Imports VideoConverterUltimate.ConverterManager
 Imports PublicUntility
 Imports CommonUtility
 Imports CommonUtility.Utility
@@ -16,7 +16,7 @@ Public Class FormMain
     Private Class PageCtrls
         Public Property Page As MainTabPage
         Public Property Statusbar As Control
-        Public Property Ni As VideoConvertPro.NavigationItem
+        Public Property Ni As NavigationItem
     End Class
     Private log As ILog
 
@@ -53,6 +53,15 @@ Public Class FormMain
     End Sub
 
     Private tabPageCtrls As Dictionary(Of MainPageIndex, PageCtrls)
+
+    ''' <summary>
+    ''' Sets the window title, which the header shows.
+    ''' </summary>
+    Private Sub SetText(ByVal text As String)
+        Me.Text = text
+        Me.Invalidate()
+    End Sub
+
     Private Sub LoadSkins()
     End Sub
 
@@ -224,7 +233,7 @@ Public Class FormMain
     End Sub
 
     Private Sub tsmiSettings_Click(sender As Object, e As EventArgs)
-        Using fs As New FormSettings
+        Using fs As New FormSetting
             fs.ShowDialog()
         End Using
 

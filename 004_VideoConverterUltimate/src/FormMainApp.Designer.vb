@@ -17,12 +17,40 @@ Partial Class FormMainApp
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.tabctrlMain = New System.Windows.Forms.TabControl()
+        Me.lbTitle = New System.Windows.Forms.Label()
+        Me.usrCtlTopMenu = New VideoConverterUltimate.TopMenuControl()
         Me.SuspendLayout()
+        '
+        'tabctrlMain
+        '
+        Me.tabctrlMain.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tabctrlMain.Name = "tabctrlMain"
+        '
+        'lbTitle
+        '
+        Me.lbTitle.AutoSize = True
+        Me.lbTitle.BackColor = System.Drawing.Color.Transparent
+        Me.lbTitle.Location = New System.Drawing.Point(20, 10)
+        Me.lbTitle.Name = "lbTitle"
+        '
+        'usrCtlTopMenu
+        '
+        Me.usrCtlTopMenu.Location = New System.Drawing.Point(300, 10)
+        Me.usrCtlTopMenu.Name = "usrCtlTopMenu"
+        Me.usrCtlTopMenu.Size = New System.Drawing.Size(200, 24)
         '
         'FormMainApp
         '
+        Me.Controls.Add(Me.lbTitle)
+        Me.Controls.Add(Me.usrCtlTopMenu)
+        Me.Controls.Add(Me.tabctrlMain)
         Me.Name = "FormMainApp"
         Me.ResumeLayout(False)
+        Me.PerformLayout()
     End Sub
+    Friend WithEvents tabctrlMain As System.Windows.Forms.TabControl
+    Friend WithEvents lbTitle As System.Windows.Forms.Label
+    Friend WithEvents usrCtlTopMenu As TopMenuControl
 
 End Class

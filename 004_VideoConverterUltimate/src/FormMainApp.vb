@@ -33,6 +33,41 @@ Partial Public Class FormMainApp
         End Select
         Me.SetBitVersion()
     End Sub
+    ''' <summary>
+    ''' The registration status found by the last licence check.
+    ''' </summary>
+    Protected Property RegStatus As TrialReg.Enumerations.EnumRegStatus
+
+    ''' <summary>
+    ''' The saved licence as the last licence check read it; Nothing when there is none.
+    ''' </summary>
+    Protected Property License As String
+
+    ''' <summary>
+    ''' 32 or 64: the bitness of the running program.
+    ''' </summary>
+    Protected Property BitVersion As Integer
+
+    Protected Sub LoadMyLicense()
+        Me.License = ConvertUtility.DecodeLic()
+    End Sub
+
+    Protected Sub SetRegisteredStatus()
+        AppInfo.IsRegistered = True
+        AppInfo.IsTrial = False
+        Me.Invalidate()
+    End Sub
+
+    Protected Sub SetTrialStatus()
+        AppInfo.IsRegistered = False
+        AppInfo.IsTrial = True
+        Me.Invalidate()
+    End Sub
+
+    Protected Sub SetBitVersion()
+        Me.BitVersion = If(Environment.Is64BitProcess, 64, 32)
+    End Sub
+
     Protected Sub ActivateMe()
         Try
             ' The window is shown, maximized and licence-checked only when ActivateOnce.IsActOpen
@@ -102,7 +137,7 @@ Partial Public Class FormMainApp
     End Sub
     Protected Overrides Sub OnLoad(e As EventArgs)
         MyBase.OnLoad(e)
-        Me.RegisterHotkey(New Boolean, Xdoc.UserSetting.EnableHotkey)
+        Me.RegisterHotkey(New Boolean, AppSettings.EnableHotkey)
     End Sub
 
     ''' <summary>
@@ -129,11 +164,11 @@ Partial Public Class FormMainApp
             Try
                 ' Any exception while reading or converting the saved key counts as a failed
                 ' registration.
-                Dim ky = CType(Xdoc.UserSetting.Key, System.Windows.Forms.Keys)
+                Dim ky = CType(AppSettings.HotkeyKey, System.Windows.Forms.Keys)
                 mkey = ky
-                Dim alt = Xdoc.UserSetting.Alt
-                Dim ctrl = Xdoc.UserSetting.Ctrl
-                Dim shf = Xdoc.UserSetting.Shift
+                Dim alt = AppSettings.HotkeyAlt
+                Dim ctrl = AppSettings.HotkeyCtrl
+                Dim shf = AppSettings.HotkeyShift
                 If Not Core.RegisterGlobalHotKey(mkey, Me.Handle, alt, ctrl, shf) Then
                     '"注册热键失败，点击设置里设置新热键"
                     needSetHotkey = True

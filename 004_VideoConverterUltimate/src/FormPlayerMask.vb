@@ -117,9 +117,10 @@ Public Class FormPlayerMask : Inherits ShadowWindow
             ' Both fields are written before the event, so handlers that read TargetRectangle see
             ' the new value. The event and repaint happen on every assignment, even when the value
             ' is unchanged.
+            Dim oldValue As RectangleF = _targetRectangle
             _targetRectangle = value
             _targetRectangleReal = value
-            RaiseEvent TargetRectangleChanged(Me, New TargetRectangleChangedEventArgs(_targetRectangle))
+            RaiseEvent TargetRectangleChanged(Me, New TargetRectangleChangedEventArgs(oldValue, _targetRectangle))
             Refresh()
         End Set
     End Property
@@ -127,6 +128,10 @@ Public Class FormPlayerMask : Inherits ShadowWindow
 
     Public Property Transparent As Boolean = True
 #End Region
+
+    Public Sub New(parentControl As Control)
+        MyBase.New(parentControl)
+    End Sub
 
     Protected Overrides Sub PerformPaint(g As Graphics, rcOuter As RectangleF, rcInner As RectangleF, Optional scaleX As Single = 1F, Optional scaleY As Single = 1F)
 
@@ -292,8 +297,8 @@ Public Class FormPlayerMask : Inherits ShadowWindow
         ' overlap, LeftTop wins because it is checked first.
         Dim target As RectangleF = Nothing
         target = Me.TargetRectangle
-        Dim widthCorner As Single = Me.EdgeThickness.Width + 10
-        Dim heightCorner As Single = Me.EdgeThickness.Height + 10
+        Dim widthCorner As Single = Me.EdgeThickness.Left + 10
+        Dim heightCorner As Single = Me.EdgeThickness.Top + 10
 
         ' The frame extends the target outward by EdgeThickness on each side. With the default
         ' Padding(15) and a target at (20, 20) sized 100 x 80, rcBounds is at (5, 5) sized 130 x
@@ -325,8 +330,8 @@ Public Class FormPlayerMask : Inherits ShadowWindow
     Private Function TestCornerRotate180FlipXY(pt As Point) As NativeMethods.HitTests
         Dim target As RectangleF = Nothing
         target = Me.TargetRectangle
-        Dim widthCorner As Single = Me.EdgeThickness.Width + 10
-        Dim heightCorner As Single = Me.EdgeThickness.Height + 10
+        Dim widthCorner As Single = Me.EdgeThickness.Left + 10
+        Dim heightCorner As Single = Me.EdgeThickness.Top + 10
 
         Dim rcBounds As RectangleF = New RectangleF(target.Left - Me.EdgeThickness.Left, target.Top - Me.EdgeThickness.Top,
                                                           target.Width + Me.EdgeThickness.Horizontal,
@@ -355,8 +360,8 @@ Public Class FormPlayerMask : Inherits ShadowWindow
     Private Function TestCornerRotate180FlipNone(pt As Point) As NativeMethods.HitTests
         Dim target As RectangleF = Nothing
         target = Me.TargetRectangle
-        Dim widthCorner As Single = Me.EdgeThickness.Width + 10
-        Dim heightCorner As Single = Me.EdgeThickness.Height + 10
+        Dim widthCorner As Single = Me.EdgeThickness.Left + 10
+        Dim heightCorner As Single = Me.EdgeThickness.Top + 10
 
         Dim rcBounds As RectangleF = New RectangleF(target.Left - Me.EdgeThickness.Left, target.Top - Me.EdgeThickness.Top,
                                                           target.Width + Me.EdgeThickness.Horizontal,
@@ -390,29 +395,29 @@ Public Class FormPlayerMask : Inherits ShadowWindow
         ' Contains never matches.
         Dim target As RectangleF = Nothing
         target = Me.TargetRectangle
-        Dim widthCorner As Single = Me.EdgeThickness.Width + 10
-        Dim heightCorner As Single = Me.EdgeThickness.Height + 10
+        Dim widthCorner As Single = Me.EdgeThickness.Left + 10
+        Dim heightCorner As Single = Me.EdgeThickness.Top + 10
 
         Dim rcBounds As RectangleF = New RectangleF(target.Left - Me.EdgeThickness.Left, target.Top - Me.EdgeThickness.Top,
                                                           target.Width + Me.EdgeThickness.Horizontal,
                                                           target.Height + Me.EdgeThickness.Vertical)
 
         Dim rc As RectangleF = New RectangleF(rcBounds.Left, rcBounds.Top + heightCorner,
-                                                    Me.EdgeThickness.Width,
+                                                    Me.EdgeThickness.Left,
                                                     rcBounds.Height - (2 * heightCorner))
         If rc.Contains(pt) Then Return NativeMethods.HitTests.Left
 
-        rc = New RectangleF(rcBounds.Right - Me.EdgeThickness.Width, rcBounds.Top + heightCorner,
-                                  Me.EdgeThickness.Width,
+        rc = New RectangleF(rcBounds.Right - Me.EdgeThickness.Left, rcBounds.Top + heightCorner,
+                                  Me.EdgeThickness.Left,
                                   rcBounds.Height - (2 * heightCorner))
         If rc.Contains(pt) Then Return NativeMethods.HitTests.Right
 
         rc = New RectangleF(rcBounds.Left + widthCorner, rcBounds.Top,
-                                  rcBounds.Width - (2 * widthCorner), Me.EdgeThickness.Height)
+                                  rcBounds.Width - (2 * widthCorner), Me.EdgeThickness.Top)
         If rc.Contains(pt) Then Return NativeMethods.HitTests.Top
 
-        rc = New RectangleF(rcBounds.Left + widthCorner, rcBounds.Bottom - Me.EdgeThickness.Height,
-                                  rcBounds.Width - (2 * widthCorner), Me.EdgeThickness.Height)
+        rc = New RectangleF(rcBounds.Left + widthCorner, rcBounds.Bottom - Me.EdgeThickness.Top,
+                                  rcBounds.Width - (2 * widthCorner), Me.EdgeThickness.Top)
         If rc.Contains(pt) Then Return NativeMethods.HitTests.Bottom
 
         Return Nothing
@@ -425,29 +430,29 @@ Public Class FormPlayerMask : Inherits ShadowWindow
     Private Function TestEdgeRotate180FlipXY(pt As Point) As NativeMethods.HitTests
         Dim target As RectangleF = Nothing
         target = Me.TargetRectangle
-        Dim widthCorner As Single = Me.EdgeThickness.Width + 10
-        Dim heightCorner As Single = Me.EdgeThickness.Height + 10
+        Dim widthCorner As Single = Me.EdgeThickness.Left + 10
+        Dim heightCorner As Single = Me.EdgeThickness.Top + 10
 
         Dim rcBounds As RectangleF = New RectangleF(target.Left - Me.EdgeThickness.Left, target.Top - Me.EdgeThickness.Top,
                                                           target.Width + Me.EdgeThickness.Horizontal,
                                                           target.Height + Me.EdgeThickness.Vertical)
 
         Dim rc As RectangleF = New RectangleF(rcBounds.Left, rcBounds.Top + heightCorner,
-                                                    Me.EdgeThickness.Width,
+                                                    Me.EdgeThickness.Left,
                                                     rcBounds.Height - (2 * heightCorner))
         If rc.Contains(pt) Then Return NativeMethods.HitTests.Right
 
-        rc = New RectangleF(rcBounds.Right - Me.EdgeThickness.Width, rcBounds.Top + heightCorner,
-                                  Me.EdgeThickness.Width,
+        rc = New RectangleF(rcBounds.Right - Me.EdgeThickness.Left, rcBounds.Top + heightCorner,
+                                  Me.EdgeThickness.Left,
                                   rcBounds.Height - (2 * heightCorner))
         If rc.Contains(pt) Then Return NativeMethods.HitTests.Left
 
         rc = New RectangleF(rcBounds.Left + widthCorner, rcBounds.Top,
-                                  rcBounds.Width - (2 * widthCorner), Me.EdgeThickness.Height)
+                                  rcBounds.Width - (2 * widthCorner), Me.EdgeThickness.Top)
         If rc.Contains(pt) Then Return NativeMethods.HitTests.Bottom
 
-        rc = New RectangleF(rcBounds.Left + widthCorner, rcBounds.Bottom - Me.EdgeThickness.Height,
-                                  rcBounds.Width - (2 * widthCorner), Me.EdgeThickness.Height)
+        rc = New RectangleF(rcBounds.Left + widthCorner, rcBounds.Bottom - Me.EdgeThickness.Top,
+                                  rcBounds.Width - (2 * widthCorner), Me.EdgeThickness.Top)
         If rc.Contains(pt) Then Return NativeMethods.HitTests.Top
 
         Return Nothing
@@ -459,29 +464,29 @@ Public Class FormPlayerMask : Inherits ShadowWindow
     Private Function TestEdgeRotate180FlipNone(pt As Point) As NativeMethods.HitTests
         Dim target As RectangleF = Nothing
         target = Me.TargetRectangle
-        Dim widthCorner As Single = Me.EdgeThickness.Width + 10
-        Dim heightCorner As Single = Me.EdgeThickness.Height + 10
+        Dim widthCorner As Single = Me.EdgeThickness.Left + 10
+        Dim heightCorner As Single = Me.EdgeThickness.Top + 10
 
         Dim rcBounds As RectangleF = New RectangleF(target.Left - Me.EdgeThickness.Left, target.Top - Me.EdgeThickness.Top,
                                                           target.Width + Me.EdgeThickness.Horizontal,
                                                           target.Height + Me.EdgeThickness.Vertical)
 
         Dim rc As RectangleF = New RectangleF(rcBounds.Left, rcBounds.Top + heightCorner,
-                                                    Me.EdgeThickness.Width,
+                                                    Me.EdgeThickness.Left,
                                                     rcBounds.Height - (2 * heightCorner))
         If rc.Contains(pt) Then Return NativeMethods.HitTests.Left
 
-        rc = New RectangleF(rcBounds.Right - Me.EdgeThickness.Width, rcBounds.Top + heightCorner,
-                                  Me.EdgeThickness.Width,
+        rc = New RectangleF(rcBounds.Right - Me.EdgeThickness.Left, rcBounds.Top + heightCorner,
+                                  Me.EdgeThickness.Left,
                                   rcBounds.Height - (2 * heightCorner))
         If rc.Contains(pt) Then Return NativeMethods.HitTests.Right
 
         rc = New RectangleF(rcBounds.Left + widthCorner, rcBounds.Top,
-                                  rcBounds.Width - (2 * widthCorner), Me.EdgeThickness.Height)
+                                  rcBounds.Width - (2 * widthCorner), Me.EdgeThickness.Top)
         If rc.Contains(pt) Then Return NativeMethods.HitTests.Top
 
-        rc = New RectangleF(rcBounds.Left + widthCorner, rcBounds.Bottom - Me.EdgeThickness.Height,
-                                  rcBounds.Width - (2 * widthCorner), Me.EdgeThickness.Height)
+        rc = New RectangleF(rcBounds.Left + widthCorner, rcBounds.Bottom - Me.EdgeThickness.Top,
+                                  rcBounds.Width - (2 * widthCorner), Me.EdgeThickness.Top)
         If rc.Contains(pt) Then Return NativeMethods.HitTests.Bottom
 
         Return Nothing

@@ -15,7 +15,7 @@ Public Class FormScheduleTaskCountDown
 
     Public Sub New(task As AppSettings.FinishTask)
         InitializeComponent()
-        Me.countDown = AppSettings.Instance.ExeOperationTime
+        Me.countDown = AppSettings.ExeOperationTime
         ' The parameterless constructor leaves this at 0, so its first tick closes with OK.
         Me.tickCount = Me.countDown
 
@@ -71,7 +71,7 @@ Public Class FormScheduleTaskCountDown
 
     Private Sub UpdateDesc()
         ' PadLeft(2, "0") turns 5 into "05"; three digits stay unchanged.
-        Me.lbDesc.RichText = If(Me.FinishTask.Task = FinishTask.ExecuteTask.None, ResStrings.lbScheduleTaskMessageNONE,
+        Me.lbDesc.RichText = If(Me.FinishTask = AppSettings.FinishTask.None, ResStrings.lbScheduleTaskMessageNONE,
              ResStrings.lbScheduleTaskMessage.Replace("<time>", "<<|br|Underline:true|FontColor:#FF5500>>" + Me.FinishTask.ToText() + "<</br>>").
              Replace("<countdown>", "<<|br|Underline:true|FontColor:#FF5500>>" + tickCount.ToString().PadLeft(2, "0") + "<</br>>"))
     End Sub

@@ -16,6 +16,7 @@ Public Class FormSettingPreset
     Private Shared ReadOnly DefaultVideoResolution As String()
     Private Shared ReadOnly DefaultVideoFrameRate As String()
     Private Shared ReadOnly DefaultVideoBitRate As String()
+    Private Shared ReadOnly DefaultAudioChannel As DisplayString()
     Private Shared ReadOnly DefaultAudioSampleRate As String()
     Private Shared ReadOnly DefaultAudioBitRate As String()
 

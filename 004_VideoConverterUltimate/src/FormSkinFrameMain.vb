@@ -23,6 +23,11 @@ Public Class FormSkinFrameMain
     Private mouseHoverBtnAccount_ As Boolean
     Private mouseDownBtnStore_ As Boolean
     Private mouseHoverBtnStore_ As Boolean
+    ''' <summary>
+    ''' The header's menu box holds the menu and store buttons, with this spacing between them.
+    ''' </summary>
+    Private ReadOnly MenuBoxSizes As New List(Of Size) From {buttonSize, buttonSize}
+    Private buttonSeparateSpacing As Integer = 4
 
     Private Overloads ReadOnly Property CompanyNameFont As Font
         Get
@@ -133,14 +138,14 @@ Public Class FormSkinFrameMain
             AutoDisableMask = True
 
             ' Any change to the UI preference collection reapplies user settings to this window.
-            AddHandler AppContext.Current.Settings.UIPreference.CollectionChanged, Sub(ByVal sender As Object, ByVal e As EventArgs)
+            AddHandler AppSettings.UIPreference.CollectionChanged, Sub(ByVal sender As Object, ByVal e As EventArgs)
                                                                                         ApplyUserSettings()
                                                                                     End Sub
 
             AddHandler Me.FormClosed, Sub(ByVal sender As Object, ByVal e As FormClosedEventArgs)
                                           ' On close, watching of UI preferences stops before
                                           ' settings are pushed to the UI.
-                                          PreferenceSelector.Current.WatchProperties(AppContext.Current.Settings.UIPreference).StopListen()
+                                          PreferenceSelector.Current.WatchProperties(AppSettings.UIPreference).StopListen()
                                           UpdateUIFromSettings()
                                       End Sub
 
@@ -149,6 +154,35 @@ Public Class FormSkinFrameMain
             System.Diagnostics.Debug.WriteLine(ex.Message+ex.StackTrace)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Applies the user's settings to the window; a window with more settings adds its own.
+    ''' </summary>
+    Protected Overridable Sub ApplyUserSettings()
+        Me.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' Brings the window's controls in line with the settings; a window with controls for settings
+    ''' overrides it.
+    ''' </summary>
+    Protected Overridable Sub UpdateUIFromSettings()
+    End Sub
+
+    ''' <summary>
+    ''' The part of the window below the header.
+    ''' </summary>
+    Protected Function GetClientBounds() As Rectangle
+        Return New Rectangle(0, HEADER_HEIGHT, ClientSize.Width, Math.Max(0, ClientSize.Height - HEADER_HEIGHT))
+    End Function
+
+    ''' <summary>
+    ''' The store button sits left of the menu button, in the same row.
+    ''' </summary>
+    Protected Function GetStoreButtonRect() As Rectangle
+        Dim menuRect As Rectangle = Me.GetMenuButtonRect
+        Return New Rectangle(menuRect.Left - buttonSeparateSpacing - FormSkinFrameMain.buttonSize.Width, menuRect.Top, FormSkinFrameMain.buttonSize.Width, FormSkinFrameMain.buttonSize.Height)
+    End Function
 
     Private Sub DrawButtonAlert(ByVal graphics As Graphics, ByVal btnRect As Rectangle, ByVal img As Image, ByVal num As Integer)
         If MyBase.DesignMode Then

@@ -10,6 +10,10 @@ Public Class FormTrim
 #Region "Member variables"
     Public Property ConvertTask As TaskItem
     Private Property EditTask As Apowersoft.Media.FFMpeg.ConvertTask
+    ''' <summary>
+    ''' The segments added so far.
+    ''' </summary>
+    Private ReadOnly clips As New ClipRangeList
 
     Private Shared ReadOnly AnotarLogger As log4net.ILog = log4net.LogManager.GetLogger(GetType(FormTrim))
 
@@ -109,10 +113,10 @@ Public Class FormTrim
         lbTotalTime.Text = ConvertTask.FormattedDuration
         ConvertTask.Reset()
         ' The start and stop boxes work in milliseconds, so their range is the whole duration.
-        UpDownTrimStart.Maximum = ConvertTask.TotalDuration.TotalMilliseconds
-        UpDownTrimStart.Minimum = 0
-        UpDownTrimStop.Maximum = ConvertTask.TotalDuration.TotalMilliseconds
-        UpDownTrimStop.Minimum = 0
+        UpDownTrimStart.MaxValue = ConvertTask.TotalDuration.TotalMilliseconds
+        UpDownTrimStart.MinValue = 0
+        UpDownTrimStop.MaxValue = ConvertTask.TotalDuration.TotalMilliseconds
+        UpDownTrimStop.MinValue = 0
         'Init the Keep/Remove
         If isTrimKeep Then
             EditTask.CutClipsStyle = CutClipsStyle.Keep

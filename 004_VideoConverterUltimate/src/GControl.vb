@@ -4,6 +4,11 @@ Public Class GControl
 
     Public Event BSelected As EventHandler
 
+    ''' <summary>
+    ''' Raised after a click has gone through OnClick.
+    ''' </summary>
+    Public Event Clicked As EventHandler
+
     Private isSelected_, isHovered_ As Boolean
 
 
@@ -30,11 +35,25 @@ Public Class GControl
         End Set
     End Property
 
+    ''' <summary>
+    ''' The same value as IsSelected.
+    ''' </summary>
+    <DefaultValue(False)>
+    Public Property Selected As Boolean
+        Get
+            Return IsSelected
+        End Get
+        Set(value As Boolean)
+            IsSelected = value
+        End Set
+    End Property
+
     <DefaultValue(False)>
     Public Property SuspendBeSelected As Boolean
 
     Protected Overrides Sub OnClick(ByVal e As System.EventArgs)
         MyBase.OnClick(e)
+        RaiseEvent Clicked(Me, e)
         ' A click can only select, never deselect. SuspendBeSelected blocks selection by click,
         ' but assigning IsSelected directly still works.
         If Me.IsSelected OrElse Me.SuspendBeSelected Then

@@ -4,4 +4,10 @@
 Public Class GImageComboBox
     Inherits Global.Controls.GControl.GComboBox(Of Object)
 
+    Public Property DrawMode As DrawMode
+
+    Public Property DropDownHeight As Integer
+
+    Public Property SelectedText As String
+
 End Class

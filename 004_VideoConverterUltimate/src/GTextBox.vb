@@ -99,6 +99,13 @@ Partial Public Class GTextBox
         Me.Focus()
     End Sub
 
+    ''' <summary>
+    ''' Keeps the skin image of the input box as the background image.
+    ''' </summary>
+    Public Sub SetSkinImage(ByVal skin As Image)
+        Me.BackgroundImage = skin
+    End Sub
+
     Public Shadows Sub PerformClick()
 
     End Sub

@@ -13,6 +13,8 @@ Public Partial Class HtmlLabel
 
 #End Region
 
+    Property NoTextPadding As Boolean
+
 #Region "ColorProperty"
 
     ''' <summary>

@@ -9,6 +9,111 @@ Imports System.ComponentModel
     Public Property ImageHover As Image
     Public Property ImageNormal As Image
 
+    ''' <summary>
+    ''' Shown while the button is disabled; without it the disabled button shows ImageNormal.
+    ''' </summary>
+    Public Property ImageDisabled As Image
+
+    ''' <summary>The same value as ImageNormal.</summary>
+    Public Property Image As Image
+        Get
+            Return ImageNormal
+        End Get
+        Set(value As Image)
+            ImageNormal = value
+        End Set
+    End Property
+
+    ''' <summary>The same value as ImageNormal.</summary>
+    Public Property NormalImage As Image
+        Get
+            Return ImageNormal
+        End Get
+        Set(value As Image)
+            ImageNormal = value
+        End Set
+    End Property
+
+    ''' <summary>The same value as ImageNormal.</summary>
+    Public Property ImageEnabled As Image
+        Get
+            Return ImageNormal
+        End Get
+        Set(value As Image)
+            ImageNormal = value
+        End Set
+    End Property
+
+    ''' <summary>The same value as ImageHover.</summary>
+    Public Property MouseMoveImage As Image
+        Get
+            Return ImageHover
+        End Get
+        Set(value As Image)
+            ImageHover = value
+        End Set
+    End Property
+
+    ''' <summary>The same value as ImageHover.</summary>
+    Public Property OverImage As Image
+        Get
+            Return ImageHover
+        End Get
+        Set(value As Image)
+            ImageHover = value
+        End Set
+    End Property
+
+    ''' <summary>The same value as ImageDown.</summary>
+    Public Property MouseDownImage As Image
+        Get
+            Return ImageDown
+        End Get
+        Set(value As Image)
+            ImageDown = value
+        End Set
+    End Property
+
+    ''' <summary>The same value as ImageDown.</summary>
+    Public Property MouseClickImage As Image
+        Get
+            Return ImageDown
+        End Get
+        Set(value As Image)
+            ImageDown = value
+        End Set
+    End Property
+
+    ''' <summary>The same value as ImageDown.</summary>
+    Public Property ImageSelected As Image
+        Get
+            Return ImageDown
+        End Get
+        Set(value As Image)
+            ImageDown = value
+        End Set
+    End Property
+
+    Public Property Icon As Image
+
+    Public Property IconAlign As ContentAlignment
+
+    Public Property DrawText As Boolean
+
+    Public Property BreakColor As Color
+
+    Public Property OverBackColor As Color
+
+    Public Property OverForeColor As Color
+
+    Public Property FillByBorderColor As Boolean
+
+    Public Property DrawAngle As Integer
+
+    Public Property DrawWidth As Integer
+
+    Public Property GlowStep As Integer
+
     <DefaultValue(GetType(Size), "24, 24")>
     Public Property ImageSize() As Size
         Get
@@ -89,9 +194,9 @@ Imports System.ComponentModel
         Dim g = e.Graphics
         Dim img_ As Image = ImageNormal
 
-        ' Disabled always shows the idle image, whatever hover or press flags remain.
+        ' Disabled shows ImageDisabled, or else the idle image, whatever hover or press flags remain.
         If Not Me.Enabled Then
-            img_ = ImageNormal
+            img_ = If(ImageDisabled, ImageNormal)
         Else
             If MouseIsOn Then img_ = ImageHover
             ' Checked after hover so the pressed image wins when the pointer is both over and

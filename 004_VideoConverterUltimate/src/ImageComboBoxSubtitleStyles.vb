@@ -33,12 +33,28 @@ Public Class ImageComboBoxSubtitleStyles
     <Browsable(False)>
     Public Shadows Property Items As ReadOnlyCollection(Of SubtitleStyleColors)
         Get
-            Return MyBase.Items
+            Return New ReadOnlyCollection(Of SubtitleStyleColors)(MyBase.Items)
         End Get
         Set
-            MyBase.Items = Value
+            ' The base list is read-only as a property, so its content is replaced instead.
+            MyBase.Items.Clear()
+            Value.ToList().ForEach(AddressOf MyBase.Items.Add)
         End Set
     End Property
+
+    ''' <summary>
+    ''' The style picked in the list.
+    ''' </summary>
+    Public Property SelectedStyle As SubtitleStyleColors
+        Get
+            Return SelectedItem
+        End Get
+        Set(value As SubtitleStyleColors)
+            SelectedItem = value
+        End Set
+    End Property
+
+    Public Property RealPBVisible As Boolean
 
     Public Property SampleTextColor As Color
 

@@ -1,6 +1,7 @@
+Namespace Controls
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ImageDropDownButton
-    Inherits System.Windows.Forms.UserControl
+    Inherits ImageButton
 
     'UserControl overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -33,3 +34,4 @@ Partial Class ImageDropDownButton
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
 
 End Class
+End Namespace

@@ -1,6 +1,7 @@
 Imports System.Drawing.Drawing2D
 Imports System.ComponentModel
 
+Namespace Controls
 ''' <summary>
 ''' Double-clicking the control in the designer creates a Click handler.
 ''' </summary>
@@ -191,3 +192,4 @@ Public Class ImageDropDownButton
 #End Region
 
 End Class
+End Namespace

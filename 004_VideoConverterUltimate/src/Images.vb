@@ -42,4 +42,13 @@ Public Module Images
 
     '得到或设置主界面上会员的背景色
     Public Property MainTheme2Color As Color = Color.FromArgb(123, 77, 188)
+
+    ''' <summary>
+    ''' Colours a new ToolStripMenuItemEx starts with, so items added to a context menu do not take
+    ''' the system colours.
+    ''' </summary>
+    Public Property DefaultMenuItemNormalBackColor As Color = Color.FromArgb(61, 57, 58)
+    Public Property DefaultMenuItemNormalForeColor As Color = Color.White
+    Public Property DefaultMenuItemHoverForeColor As Color = Color.FromArgb(255, 108, 0)
+    Public Property DefaultMenuItemDisabledForeColor As Color = Color.Gray
 End Module

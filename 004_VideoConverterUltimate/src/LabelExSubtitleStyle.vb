@@ -3,7 +3,7 @@ Imports System.Drawing.Drawing2D
 Imports CustTypes
 Imports PublicUntility.Extension.DpiEx
 
-Partial Public Class LabelExSubtitleStyle
+Partial Friend Class LabelExSubtitleStyle
     Inherits VideoConverterUltimate.Controls.LabelEx
 
 #Region "Variables"
@@ -51,10 +51,10 @@ Partial Public Class LabelExSubtitleStyle
     End Sub
 
     Protected Overrides Sub OnPaint(e As PaintEventArgs)
-        Dim borderColor = StyleColors.BorderColor
+        Dim borderColor = StyleColors.TextBorderColor
 
         If _mouseEntered Then
-            borderColor = StyleColors.BorderColorAtMouseEnter
+            borderColor = Me.BorderColor
         End If
         ' Set before any drawing so both the rounded shape and the text are smoothed.
         e.Graphics.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
@@ -66,7 +66,7 @@ Partial Public Class LabelExSubtitleStyle
         ' inside the client area.
         Dim borderRectangle = New ArcRectangleF(rectangle.X, rectangle.Y, rectangle.Width - 1, rectangle.Height - 0.5)
         Dim radius = New ArcRadiusF(Ix(5))
-        Using borderPen = New Pen(borderColor, Ix(1)), backgroundBrush = New SolidBrush(StyleColors.BackgroundColor), textBrush = New SolidBrush(StyleColors.TextColor)
+        Using borderPen = New Pen(borderColor, Ix(1)), backgroundBrush = New SolidBrush(StyleColors.TextBackColor), textBrush = New SolidBrush(TextColor)
             ' Fill comes before the border, so the stroke lies on top of the fill's edge.
             e.Graphics.FillRoundedRectangle(backgroundBrush, borderRectangle, radius)
             e.Graphics.DrawRoundedRectangle(borderPen, borderRectangle, radius)

@@ -1,4 +1,5 @@
 Imports System.Runtime.InteropServices
+Imports System.Text.RegularExpressions
 
 Public Class LabelRtf
     Inherits RichTextBox
@@ -76,7 +77,63 @@ Public Class LabelRtf
 
 #End Region
 
+    Private Const WM_MOUSEMOVE As Int32 = &H200
+
+    <DllImport("kernel32.dll", CharSet:=CharSet.Unicode)> _
+    Private Shared Function LoadLibrary(ByVal lpFileName As String) As IntPtr
+    End Function
+
+    <DllImport("user32.dll")> _
+    Private Shared Function SetWindowPos(ByVal hWnd As IntPtr, ByVal hWndInsertAfter As IntPtr, ByVal x As Int32, ByVal y As Int32, ByVal cx As Int32, ByVal cy As Int32, ByVal uFlags As Int32) As Boolean
+    End Function
+
+    <DllImport("user32.dll")> _
+    Private Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal msg As Int32, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
+    End Function
+
+    <DllImport("user32.dll", EntryPoint:="SetFocus")> _
+    Private Shared Function SetFocusWindow(ByVal hWnd As IntPtr) As IntPtr
+    End Function
+
 #End Region
+
+    ''' <summary>
+    ''' Text with formatted runs written as &lt;&lt;|br|Key:value|...&gt;&gt;run&lt;&lt;/br&gt;&gt;; a run
+    ''' reads the keys Underline (true or false) and FontColor (#RRGGBB).
+    ''' </summary>
+    Public WriteOnly Property RichText As String
+        Set(value As String)
+            Clear()
+            value = If(value, "")
+            Dim pos As Integer = 0
+            For Each m As Match In Regex.Matches(value, "<<\|br\|(.*?)>>(.*?)<</br>>")
+                AppendText(value.Substring(pos, m.Index - pos))
+                Dim start As Integer = TextLength
+                AppendText(m.Groups(2).Value)
+                [Select](start, m.Groups(2).Length)
+                For Each setting In m.Groups(1).Value.Split("|"c)
+                    Dim pair = setting.Split(":"c)
+                    If pair.Length <> 2 Then Continue For
+                    Select Case pair(0)
+                        Case "Underline"
+                            If Boolean.Parse(pair(1)) Then SelectionFont = New Font(Font, FontStyle.Underline)
+                        Case "FontColor"
+                            SelectionColor = ColorTranslator.FromHtml(pair(1))
+                    End Select
+                Next
+                pos = m.Index + m.Length
+            Next
+            AppendText(value.Substring(pos))
+            [Select](0, 0)
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Gives the window the focus directly, without the default handling of the focus message.
+    ''' </summary>
+    Private Sub SetFocus()
+        SetFocusWindow(Handle)
+    End Sub
 
     Protected Overrides ReadOnly Property CreateParams As CreateParams
         Get

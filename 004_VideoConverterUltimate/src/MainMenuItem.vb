@@ -12,7 +12,7 @@ Public Class MainMenuItem
     Private mouseIsOn_ As Boolean
     Private isChecked_ As Boolean
     <DefaultValue(False)>
-    Public Property IsChecked As Boolean
+    Public Property Checked As Boolean
         Get
             Return isChecked_
         End Get
@@ -21,7 +21,7 @@ Public Class MainMenuItem
             ' nothing.
             If isChecked_ <> value Then
                 isChecked_ = value
-                RaiseEvent IsCheckedChanged(Me, EventArgs.Empty)
+                RaiseEvent CheckedChanged(Me, EventArgs.Empty)
             End If
         End Set
     End Property
@@ -34,7 +34,7 @@ Public Class MainMenuItem
                 mouseIsOn_ = value
                 ' A checked item is already drawn highlighted, so hovering over it changes nothing
                 ' on screen and no repaint is needed.
-                If Not IsChecked Then
+                If Not Checked Then
                     Me.Invalidate()
                 End If
             End If
@@ -108,5 +108,13 @@ Public Class MainMenuItem
         End Set
     End Property
 
-    Public Event IsCheckedChanged As EventHandler
+    ''' <summary>
+    ''' Sets the item's text and shows it.
+    ''' </summary>
+    Public Sub ChangeText(ByVal text As String)
+        Me.TextStr = text
+        Me.Invalidate()
+    End Sub
+
+    Public Event CheckedChanged As EventHandler
 End Class

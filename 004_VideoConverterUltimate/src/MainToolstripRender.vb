@@ -93,9 +93,9 @@ Public Class MainToolstripRender
         ' The base check is drawn first, so the border and fill here are painted on top of it.
         MyBase.OnRenderItemCheck(e)
 #If Not BaseTools Then
-        ' The highlighted box is drawn only while the active form is MainForm. Otherwise only the
+        ' The highlighted box is drawn only while the active form is FormMain. Otherwise only the
         ' base check is drawn.
-        If TypeOf ApplicationDiagnose.Current.ActiveForm Is MainForm Then
+        If TypeOf Form.ActiveForm Is FormMain Then
             e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
             ' The border is one pixel larger than the image area and the fill is offset by one, so
             ' the fill sits just inside the border. For a 16x16 area at (2,2), the border spans 2

@@ -58,9 +58,22 @@ Partial Public Class NavigationItem
 	Private Sub timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 	End Sub
 
+	Protected Overrides Sub OnClick(ByVal e As System.EventArgs)
+		MyBase.OnClick(e)
+		RaiseEvent Clicked(Me, e)
+	End Sub
+
 
 #Region "Variables"
 	Public Event IsSelectedChanged As EventHandler
+	''' <summary>
+	''' Raised when the item is clicked, with the item as sender.
+	''' </summary>
+	Public Event Clicked As EventHandler
+	''' <summary>
+	''' The page holder in which this item selects its page.
+	''' </summary>
+	Public Property NTabControl As NavigationTabControl
 	''' <summary>
 	''' Browsable(True) and EditorBrowsable(Always) make this property show in the designer's
 	''' property grid and in IntelliSense.

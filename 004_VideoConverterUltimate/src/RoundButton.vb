@@ -23,7 +23,7 @@ Partial Public Class RoundButton
 			Using sp As Pen = New Pen(GetBorderColor())
 				Using b As Brush = New SolidBrush(GetBackColor())
 					graphics.FillPath(b, GenerateRectPath(Me.ClientRectangle))
-					graphics.DrawPath(sp, GenerateRectPath(Me.ClientRectangle))
+					If FlatAppearance.BorderSize > 0 Then graphics.DrawPath(sp, GenerateRectPath(Me.ClientRectangle))
 				End Using
 			End Using
 		End If
@@ -39,13 +39,15 @@ Partial Public Class RoundButton
 		End If
 	End Sub
 	Protected Overridable Sub DrawText(ByVal graphics As Graphics)
-		If Me.TextStr IsNot Nothing AndAlso Me.TextStr.Length > 0 Then
+		' TextStr wins; without it the control's Text is drawn.
+		Dim str As String = If(Me.TextStr, Me.Text)
+		If str IsNot Nothing AndAlso str.Length > 0 Then
 			' Alignment is reset to Center on every paint, so changes made through TextFormat
 			' do not last.
 			textStrFormat.Alignment = StringAlignment.Center
 			textStrFormat.LineAlignment = StringAlignment.Center
 			Using sb As New SolidBrush(GetForeColor())
-				graphics.DrawString(Me.TextStr, Me.Font, sb, Me.ClientRectangle, textStrFormat)
+				graphics.DrawString(str, Me.Font, sb, Me.ClientRectangle, textStrFormat)
 			End Using
 		End If
 	End Sub
@@ -66,6 +68,7 @@ Partial Public Class RoundButton
 
 
 	Private Function GetBorderColor() As Color
+		If Not Me.BorderColor.IsEmpty Then Return Me.BorderColor
 		Return GenerateTriColor(GetBackColor())(2)
 	End Function
 
@@ -98,6 +101,134 @@ Partial Public Class RoundButton
 		OnClick(EventArgs.Empty)
 	End Sub
 	Public Event RegionClick As EventHandler
+
+	''' <summary>
+	''' Fill colours of the three button types of the trial reminder.
+	''' </summary>
+	Public Enum BtnTypeEnum
+		Grey
+		Orange
+		Green
+	End Enum
+
+	''' <summary>
+	''' Border settings of the flat button; a BorderSize of 0 leaves the outline undrawn.
+	''' </summary>
+	Public Class ButtonFlatAppearance
+		Public Property BorderSize As Integer = 1
+	End Class
+
+	Public ReadOnly Property FlatAppearance As New ButtonFlatAppearance()
+
+	Public Property FlatStyle As FlatStyle
+
+	Public Property UseVisualStyleBackColor As Boolean
+
+	''' <summary>
+	''' Fill colour when neither FillColor nor NormalBgColor is set.
+	''' </summary>
+	Public Property BtnType As BtnTypeEnum
+
+	''' <summary>
+	''' Outline colour; Color.Empty derives it from the fill.
+	''' </summary>
+	Public Property BorderColor As Color
+
+	''' <summary>
+	''' Fill colour of the normal state.
+	''' </summary>
+	Public Property FillColor As Color
+
+	''' <summary>
+	''' Fill colour of the normal state when FillColor is not set.
+	''' </summary>
+	Public Property NormalBgColor As Color
+
+	''' <summary>
+	''' Fill colour while the pointer is over the button; Color.Empty lightens the normal fill.
+	''' </summary>
+	Public Property MouseOverFillColor As Color
+
+	Public Property MousePressFillColor As Color
+
+	Public Property MousePressForeColor As Color
+
+	Public Property NormalTextColor As Color
+
+	Public Property TextColor As Color
+
+	Public Property CircleColor As Color
+
+	Public Property FighterColor As Color
+
+	Public Property DoNotReposition As Boolean
+
+	''' <summary>
+	''' The same value as NormalImage.
+	''' </summary>
+	Public Property ImgNormal As Image
+		Get
+			Return Me.NormalImage
+		End Get
+		Set(ByVal value As Image)
+			Me.NormalImage = value
+		End Set
+	End Property
+
+	''' <summary>
+	''' The skin image becomes the normal image, drawn over the whole button.
+	''' </summary>
+	Public Sub SetSkinImage(ByVal skin As Image)
+		Me.NormalImage = skin
+		Invalidate()
+	End Sub
+
+	Protected ReadOnly Property HoverState As Boolean
+		Get
+			Return Me.MouseInRegion
+		End Get
+	End Property
+
+	Protected ReadOnly Property DownState As Boolean
+		Get
+			Return Me.MouseDownRegion
+		End Get
+	End Property
+
+	Private Function GetNormalColor() As Color
+		If Not Me.FillColor.IsEmpty Then Return Me.FillColor
+		If Not Me.NormalBgColor.IsEmpty Then Return Me.NormalBgColor
+		Select Case Me.BtnType
+			Case BtnTypeEnum.Orange
+				Return Color.FromArgb(255, 108, 0)
+			Case BtnTypeEnum.Green
+				Return Color.FromArgb(76, 175, 80)
+			Case Else
+				Return Color.FromArgb(224, 224, 224)
+		End Select
+	End Function
+
+	Private Function GetHoverColor() As Color
+		If Not Me.MouseOverFillColor.IsEmpty Then Return Me.MouseOverFillColor
+		Return ControlPaint.Light(GetNormalColor())
+	End Function
+
+	Private Function GetDisableColor() As Color
+		Return ControlPaint.LightLight(GetNormalColor())
+	End Function
+
+	Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
+		MyBase.OnMouseMove(e)
+		UpdateMouseInRegion()
+	End Sub
+
+	Protected Overrides Sub OnMouseInRegionChanged()
+		Invalidate()
+	End Sub
+
+	Protected Overrides Sub OnMouseDownRegionChanged()
+		Invalidate()
+	End Sub
 	Dim myDialogResult As DialogResult
 	<DefaultValue(True)> Public Property AutoWidth() As Boolean
 		Get
@@ -254,7 +385,10 @@ Partial Public Class RoundButton
 	''' Down beats Hover, and each falls back to NormalImage when its own image is null. A
 	''' disabled button returns Nothing, so callers must handle a null image.
 	''' </summary>
-	Protected ReadOnly Property [Image]() As Image
+	Public Property [Image]() As Image
+		Set(ByVal value As Image)
+			Me.NormalImage = value
+		End Set
 		Get
 			If Me.Enabled Then
 				If Me.DownState AndAlso Me.DownImage IsNot Nothing Then

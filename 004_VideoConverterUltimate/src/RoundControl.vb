@@ -60,9 +60,74 @@ Public Class RoundControl
             Me.UpdateRegion()
         End Set
     End Property
+    ''' <summary>
+    ''' The corner radius; the same value as Radius.
+    ''' </summary>
+    Public Property RoundRectRadius() As Single
+        Get
+            Return Me.Radius
+        End Get
+        Set(rhs As Single)
+            Me.Radius = rhs
+        End Set
+    End Property
+    ''' <summary>
+    ''' Diameter of the corners, twice the radius.
+    ''' </summary>
+    Protected ReadOnly Property DoCornerDiameter() As Single
+        Get
+            Return Me.radius_ * 2
+        End Get
+    End Property
+    ''' <summary>
+    ''' Whether a derived control fills its rounded background.
+    ''' </summary>
+    <DefaultValue(False)> _
+    Public Property ShowRoundBG() As Boolean
+    ''' <summary>
+    ''' Whether a derived control draws its rounded border.
+    ''' </summary>
+    <DefaultValue(True)> _
+    Public Property ShowBorder() As Boolean = True
 #End Region
 
 #Region "Protected Method"
+    ''' <summary>
+    ''' Outline of rect with the control's corner radius.
+    ''' </summary>
+    Protected Function GenerateRectPath(rect As Rectangle) As Drawing2D.GraphicsPath
+        Return GetRoundRectangle(New Rectangle(rect.X, rect.Y, rect.Width - 1, rect.Height - 1), Me.radius_)
+    End Function
+    ''' <summary>
+    ''' Rounded outline of rect; a radius of 0 or less gives the plain rectangle.
+    ''' </summary>
+    Protected Shared Function GetRoundRectangle(rect As Rectangle, radius As Single) As Drawing2D.GraphicsPath
+        Dim path As New Drawing2D.GraphicsPath()
+        Dim d As Single = Math.Min(radius * 2, Math.Min(rect.Width, rect.Height))
+        If d <= 0 Then
+            path.AddRectangle(rect)
+        Else
+            path.AddArc(rect.X, rect.Y, d, d, 180, 90)
+            path.AddArc(rect.Right - d, rect.Y, d, d, 270, 90)
+            path.AddArc(rect.Right - d, rect.Bottom - d, d, d, 0, 90)
+            path.AddArc(rect.X, rect.Bottom - d, d, d, 90, 90)
+            path.CloseFigure()
+        End If
+        Return path
+    End Function
+    Protected Function RoundBG(rect As Rectangle, radius As Single) As Drawing2D.GraphicsPath
+        Return GetRoundRectangle(rect, radius)
+    End Function
+    ''' <summary>
+    ''' Draws the rounded border of the box at x, y of the given size. The native border stays as
+    ''' style says, so with BorderStyle.None only this rounded line shows.
+    ''' </summary>
+    Protected Sub RoundCorner(pen As Pen, g As Graphics, style As BorderStyle, radius As Single, x As Integer, y As Integer, width As Integer, height As Integer)
+        g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+        Using path As Drawing2D.GraphicsPath = GetRoundRectangle(New Rectangle(x, y, width - 1, height - 1), radius)
+            g.DrawPath(pen, path)
+        End Using
+    End Sub
     Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
         MyBase.OnMouseDown(e)
         ' The outline stays Nothing until Radius is set or the size changes, so until then no

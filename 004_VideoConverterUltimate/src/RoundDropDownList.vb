@@ -33,6 +33,101 @@ Public Class RoundDropDownList
 
     End Property
 
+    ''' <summary>
+    ''' Raised when the embedded combo box changes its selection.
+    ''' </summary>
+    Public Event SelectedIndexChanged As EventHandler
+
+    Public ReadOnly Property Items As ComboBox.ObjectCollection
+        Get
+            Return ComboBoxEx1.Items
+        End Get
+    End Property
+
+    Public Property SelectedIndex As Integer
+        Get
+            Return ComboBoxEx1.SelectedIndex
+        End Get
+        Set(value As Integer)
+            ComboBoxEx1.SelectedIndex = value
+        End Set
+    End Property
+
+    Public Property DrawMode As DrawMode
+        Get
+            Return ComboBoxEx1.DrawMode
+        End Get
+        Set(value As DrawMode)
+            ComboBoxEx1.DrawMode = value
+        End Set
+    End Property
+
+    Public Property DropDownHeight As Integer
+        Get
+            Return ComboBoxEx1.DropDownHeight
+        End Get
+        Set(value As Integer)
+            ComboBoxEx1.DropDownHeight = value
+        End Set
+    End Property
+
+    Public Property DropDownWidth As Integer
+        Get
+            Return ComboBoxEx1.DropDownWidth
+        End Get
+        Set(value As Integer)
+            ComboBoxEx1.DropDownWidth = value
+        End Set
+    End Property
+
+    Public Property DropDownStyle As ComboBoxStyle
+        Get
+            Return ComboBoxEx1.DropDownStyle
+        End Get
+        Set(value As ComboBoxStyle)
+            ComboBoxEx1.DropDownStyle = value
+        End Set
+    End Property
+
+    Public Property FormattingEnabled As Boolean
+        Get
+            Return ComboBoxEx1.FormattingEnabled
+        End Get
+        Set(value As Boolean)
+            ComboBoxEx1.FormattingEnabled = value
+        End Set
+    End Property
+
+    Public Property ItemHeight As Integer
+        Get
+            Return ComboBoxEx1.ItemHeight
+        End Get
+        Set(value As Integer)
+            ComboBoxEx1.ItemHeight = value
+        End Set
+    End Property
+
+    Public Property Sorted As Boolean
+        Get
+            Return ComboBoxEx1.Sorted
+        End Get
+        Set(value As Boolean)
+            ComboBoxEx1.Sorted = value
+        End Set
+    End Property
+
+    Public Property ArrowBackColor As Color
+
+    Public Property ArrowForeColor As Color
+
+    Public Property SelectFlatBorderColor As Color
+
+    Public Property SelectFlatInsideBorderColor As Color
+
+    Private Sub ComboBoxEx1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxEx1.SelectedIndexChanged
+        RaiseEvent SelectedIndexChanged(Me, e)
+    End Sub
+
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
         MyBase.OnLoad(e)
 

@@ -7,6 +7,7 @@ Imports System.Linq.Expressions
 Imports Apowersoft.Infrastructure.NativeMethod
 Imports Apowersoft.Infrastructure.Extension
 Imports System.Timers
+Imports CustTypes
 
 Public Class ShadowWindow
     Implements INotifyPropertyChanged

@@ -10,6 +10,15 @@ Public Class SubtitleStyleColors
     ''' </summary>
     Public Shared [Empty] As New SubtitleStyleColors
 
+    Public Sub New()
+    End Sub
+
+    Public Sub New(textBackColor As Color, textBorderColor As Color, textShadowColor As Color)
+        Me.TextBackColor = textBackColor
+        Me.TextBorderColor = textBorderColor
+        Me.TextShadowColor = textShadowColor
+    End Sub
+
     Public ReadOnly Property IsEmpty() As Boolean
         Get
             ' IsEmpty goes through Equals, so any change to what Equals compares also changes

@@ -22,6 +22,16 @@ Partial Class TaskControl
         Me.miLock = New VideoConverterUltimate.MainMenuItem()
         Me.miSleep = New VideoConverterUltimate.MainMenuItem()
         Me.miQuit = New VideoConverterUltimate.MainMenuItem()
+        Me.miDoNothing.Name = "miDoNothing"
+        Me.miDoNothing.Tag = VideoConverterUltimate.AppSettings.FinishTask.None
+        Me.miShutdown.Name = "miShutdown"
+        Me.miShutdown.Tag = VideoConverterUltimate.AppSettings.FinishTask.Shutdown
+        Me.miLock.Name = "miLock"
+        Me.miLock.Tag = VideoConverterUltimate.AppSettings.FinishTask.Lock
+        Me.miSleep.Name = "miSleep"
+        Me.miSleep.Tag = VideoConverterUltimate.AppSettings.FinishTask.Sleep
+        Me.miQuit.Name = "miQuit"
+        Me.miQuit.Tag = VideoConverterUltimate.AppSettings.FinishTask.Quit
     End Sub
     Friend WithEvents miDoNothing As VideoConverterUltimate.MainMenuItem
     Friend WithEvents miShutdown As VideoConverterUltimate.MainMenuItem

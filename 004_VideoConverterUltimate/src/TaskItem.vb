@@ -390,7 +390,7 @@ Public Class TaskItem
         Get
             Return _progress
         End Get
-        Private Set
+        Friend Set
             SetProperty(_progress, value)
             OnProgressChanged()
         End Set
@@ -432,6 +432,129 @@ Public Class TaskItem
             _stopped = value
         End Set
     End Property
+
+#Region "Row, edit and trim members (SubConvertItem, FormEdit, FormTrim, FormPlayer)"
+
+    ''' <summary>
+    ''' The item as FormEdit and Watermark read it: the converting item and its source's video.
+    ''' </summary>
+    Public ReadOnly Property Chapter As TaskChapter
+        Get
+            Return New TaskChapter(Me)
+        End Get
+    End Property
+
+    Public Property EditConfig As New EditConfig
+    Public Property CustomWatermarks As New List(Of Watermark)
+    Public Property Override_Profile As Boolean
+    ''' <summary>
+    ''' Tag of the FormEdit tab that opens first.
+    ''' </summary>
+    Public Property EditTabSelectKey As String
+    Public Property EditTag As Boolean
+    Public Property DurationStart As Double
+    Public Property DurationEnd As Double
+    Public Property HasProcessedMiniute As Double
+
+    Public Property StartTime As TimeSpan
+    Public Property StopTime As TimeSpan
+    ''' <summary>
+    ''' The trim segments as text.
+    ''' </summary>
+    Public Property ClipText As String
+
+    ''' <summary>
+    ''' The output file of the conversion.
+    ''' </summary>
+    Public Property TargetFile As String
+
+    Public ReadOnly Property Name As String
+        Get
+            Return FileInfo.Name
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Size of the source in megabytes.
+    ''' </summary>
+    Public ReadOnly Property FileSize As Double
+        Get
+            Return InFileSize / (1024 * 1024)
+        End Get
+    End Property
+
+    Public ReadOnly Property VideoResolusion As String
+        Get
+            Return InResolution
+        End Get
+    End Property
+
+    Public ReadOnly Property SourceFormat As String
+        Get
+            Return InFormat
+        End Get
+    End Property
+
+    Public ReadOnly Property TotalDuration As TimeSpan
+        Get
+            Return InDuration
+        End Get
+    End Property
+
+    Public ReadOnly Property FormattedDuration As String
+        Get
+            Return TotalDuration.ToString("hh\:mm\:ss")
+        End Get
+    End Property
+
+    Public Function GetPlayDurationString() As String
+        Return TotalDuration.ToString("hh\:mm\:ss\.fff")
+    End Function
+
+    ''' <summary>
+    ''' Length of the output in seconds.
+    ''' </summary>
+    Public ReadOnly Property Duration As Double
+        Get
+            Return OutDuration.TotalSeconds
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' File name of the output, or Nothing before it is set.
+    ''' </summary>
+    Public ReadOnly Property NewName As String
+        Get
+            Return Path.GetFileName(TargetFile)
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The output as the row shows it; a bit rate is known only where a custom one is set.
+    ''' </summary>
+    Public ReadOnly Property OutputSetting As OutputSetting
+        Get
+            Return New OutputSetting(OutFormat, OutResolution, CustomVideoBitRate.GetValueOrDefault(), CustomAudioBitRate.GetValueOrDefault())
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Drops the trim choice: the whole source, with no segments.
+    ''' </summary>
+    Public Sub Reset()
+        StartTime = TimeSpan.Zero
+        StopTime = TotalDuration
+        ClipText = String.Empty
+    End Sub
+
+    ''' <summary>
+    ''' A run keeps its intermediate files only in AutoRunTempDir, which belongs to the caller of
+    ''' DoConvert, so the item itself has none to delete.
+    ''' </summary>
+    Public Sub DeleteTempFiles()
+    End Sub
+
+#End Region
 
     Private Sub OnConvertTaskChanged()
         If Task Is Nothing Then Return

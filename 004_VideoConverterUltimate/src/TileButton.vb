@@ -54,14 +54,80 @@ Public Class TileButton
     ''' </summary>
     Public Property ImageSelected As Image
 
+    ''' <summary>
+    ''' Caption under the icon; while no title is set, Text is shown.
+    ''' </summary>
     Public Property Title As String
         Get
-            Return Me.title_
+            Return If(Me.title_, Me.Text)
         End Get
         Set(value As String)
             Me.title_ = value
         End Set
     End Property
+
+    ''' <summary>
+    ''' The same value as ImageNormal.
+    ''' </summary>
+    Public Property Imeg As Image
+        Get
+            Return Me.ImageNormal
+        End Get
+        Set(value As Image)
+            Me.ImageNormal = value
+            Me.Invalidate()
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The same value as ImageHover.
+    ''' </summary>
+    Public Property ImegHover As Image
+        Get
+            Return Me.ImageHover
+        End Get
+        Set(value As Image)
+            Me.ImageHover = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The same value as ImageSelected.
+    ''' </summary>
+    Public Property ImegChecked As Image
+        Get
+            Return Me.ImageSelected
+        End Get
+        Set(value As Image)
+            Me.ImageSelected = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Shown instead of ImageNormal while the tile is disabled.
+    ''' </summary>
+    Public Property ImegDisable As Image
+
+    Public Property ImegHammer As Image
+
+    Public Property Icon As Image
+
+    Public Property Checked As Boolean
+
+    ''' <summary>
+    ''' A number above 0 is drawn in a red circle at the top right corner.
+    ''' </summary>
+    Public Property BadgeValue As Integer
+
+    ''' <summary>
+    ''' Font size of the badge number.
+    ''' </summary>
+    Public Property BadgeSize As Single = 10.0F
+
+    ''' <summary>
+    ''' Caption colour of the selected or hovered tile; Color.Empty keeps the default orange.
+    ''' </summary>
+    Public Property SelectColor As Color
 
     Public Sub SetImages(imgNormal As Image, imgHover As Image, imgSelected As Image)
         Me.ImageNormal = imgNormal
@@ -147,11 +213,27 @@ Public Class TileButton
 
                 ' The caption box starts at x=16 and leaves 15 px on the right; a 100 px wide tile
                 ' gets 16..85, 42 px high from y=39.
-                g.DrawString(Me.Title, Me.Font, selectedTextBrush, New RectangleF(16, 39, Me.Width - 31, 42), textFmt)
+                If Me.SelectColor.IsEmpty Then
+                    g.DrawString(Me.Title, Me.Font, selectedTextBrush, New RectangleF(16, 39, Me.Width - 31, 42), textFmt)
+                Else
+                    Using brush As New SolidBrush(Me.SelectColor)
+                        g.DrawString(Me.Title, Me.Font, brush, New RectangleF(16, 39, Me.Width - 31, 42), textFmt)
+                    End Using
+                End If
             Else
-                g.DrawImage(Me.ImageNormal, 11, 9)
+                g.DrawImage(If(Me.Enabled OrElse Me.ImegDisable Is Nothing, Me.ImageNormal, Me.ImegDisable), 11, 9)
 
                 g.DrawString(Me.Title, Me.Font, If(Me.IsHovered, hoverTextBrush, normalTextBrush), New RectangleF(16, 39, Me.Width - 31, 42), textFmt)
+            End If
+
+            If Me.BadgeValue > 0 Then
+                Using badgeFont As New Font(Me.Font.FontFamily, Me.BadgeSize, FontStyle.Bold, GraphicsUnit.Pixel)
+                    Dim text As String = Me.BadgeValue.ToString()
+                    Dim d As Single = Math.Max(badgeFont.Height, g.MeasureString(text, badgeFont).Width) + 2
+                    Dim badge As New RectangleF(Me.Width - d - 2, 2, d, d)
+                    g.FillEllipse(Brushes.Red, badge)
+                    g.DrawString(text, badgeFont, Brushes.White, badge, textFmt)
+                End Using
             End If
         End If
     End Sub

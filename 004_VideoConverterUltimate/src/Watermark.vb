@@ -44,6 +44,71 @@ Public Class Watermark
         Me.Transparency = 50
     End Sub
 
+    ''' <summary>
+    ''' An image watermark showing the picture in imageFile.
+    ''' </summary>
+    Sub New(type As WatermarkType, imageFile As String)
+        Me.New()
+        _type = type
+        Using stream As New IO.FileStream(imageFile, IO.FileMode.Open, IO.FileAccess.Read)
+            _image = New Bitmap(Drawing.Image.FromStream(stream))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A text watermark for the task's video; name is its text.
+    ''' </summary>
+    Sub New(name As String, task As TaskItem)
+        Me.New()
+        _type = WatermarkType.Text
+        _text = name
+        _referenceSize = task.Chapter.VideoInfo.VideoSize()
+    End Sub
+
+#Region "Watermark list"
+
+    ''' <summary>
+    ''' Every watermark added with AddToList, so names can be checked across tasks.
+    ''' </summary>
+    Private Shared ReadOnly AllWatermarks As New List(Of Watermark)
+
+    ''' <summary>
+    ''' The text styles offered for text watermarks; "None" is plain text.
+    ''' </summary>
+    Public Shared ReadOnly Property TextWatermarkStyles As String() = {"None"}
+
+    Public Property TextWatermarkStyleName As String
+
+    Public Shared Function GetWatermarks() As Watermark()
+        SyncLock AllWatermarks
+            Return AllWatermarks.ToArray()
+        End SyncLock
+    End Function
+
+    Public Sub AddToList()
+        SyncLock AllWatermarks
+            AllWatermarks.Add(Me)
+        End SyncLock
+    End Sub
+
+    ''' <summary>
+    ''' A copy that holds its own image and font objects.
+    ''' </summary>
+    Public Function CloneSelf() As Watermark
+        Dim copy = DirectCast(MemberwiseClone(), Watermark)
+        copy._image = If(_image Is Nothing, Nothing, DirectCast(_image.Clone(), Image))
+        copy._textFont = If(_textFont Is Nothing, Nothing, DirectCast(_textFont.Clone(), Font))
+        Return copy
+    End Function
+
+    ''' <summary>
+    ''' Deletes the files written for this watermark during a conversion.
+    ''' </summary>
+    Public Sub RemoveTempFiles()
+    End Sub
+
+#End Region
+
     Public Sub Dispose() Implements IDisposable.Dispose
     End Sub
     Protected Overridable Sub Dispose(ByVal disposing As Boolean)

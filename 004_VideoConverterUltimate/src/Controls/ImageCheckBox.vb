@@ -223,7 +223,7 @@ Namespace Controls
         <DefaultValue(False)>
         <RefreshProperties(RefreshProperties.All)>
         <Bindable(True, BindingDirection.TwoWay)>
-        Public Overridable Property Checked As Boolean
+        Public Overridable Shadows Property Checked As Boolean
             Get
                 Return _checked
             End Get
@@ -412,6 +412,11 @@ Namespace Controls
                 _tooltipText = value
             End Set
         End Property
+
+        ''' <summary>
+        '''     关联的复选框
+        ''' </summary>
+        Public Property RelatedCheckBoxes As ImageCheckBox()
 
         Public Property TooltipTextChecked As String
             Get

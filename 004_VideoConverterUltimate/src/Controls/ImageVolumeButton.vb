@@ -24,6 +24,13 @@ Partial Public Class ImageVolumeButton
     Private _disableImageMuted As Image
     Private _disableBackgroundImageMuted As Image
     Private _volume As Integer
+    Private _dropDownForm As Form
+
+    ''' <summary>
+    ''' True while the sound is off; read when the images are chosen.
+    ''' </summary>
+    <DefaultValue(False)>
+    Public Property Muted As Boolean
 
     <Browsable(False)> _
     Public Property DropDownForm() As Form
@@ -86,6 +93,19 @@ Partial Public Class ImageVolumeButton
         End Get
         Set 
             Me._volume = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The same value as Volume.
+    ''' </summary>
+    <Browsable(False)>
+    Public Property Value As Integer
+        Get
+            Return Volume
+        End Get
+        Set(value As Integer)
+            Volume = value
         End Set
     End Property
 

@@ -137,6 +137,28 @@ class LabelEx
 
     End Sub
 
+	''' <summary>
+	''' Places a box of the given size inside bounds less padding, as TextAlign says.
+	''' </summary>
+	Private Function ContentAlignToRectangleF(size As Size, padding As Padding, bounds As RectangleF) As RectangleF
+		Dim area As New RectangleF(bounds.X + padding.Left, bounds.Y + padding.Top, bounds.Width - padding.Horizontal, bounds.Height - padding.Vertical)
+		Dim x As Single = area.X
+		Dim y As Single = area.Y
+		Select Case TextAlign
+			Case ContentAlignment.TopCenter, ContentAlignment.MiddleCenter, ContentAlignment.BottomCenter
+				x = area.X + (area.Width - size.Width) / 2
+			Case ContentAlignment.TopRight, ContentAlignment.MiddleRight, ContentAlignment.BottomRight
+				x = area.Right - size.Width
+		End Select
+		Select Case TextAlign
+			Case ContentAlignment.MiddleLeft, ContentAlignment.MiddleCenter, ContentAlignment.MiddleRight
+				y = area.Y + (area.Height - size.Height) / 2
+			Case ContentAlignment.BottomLeft, ContentAlignment.BottomCenter, ContentAlignment.BottomRight
+				y = area.Bottom - size.Height
+		End Select
+		Return New RectangleF(x, y, size.Width, size.Height)
+	End Function
+
 	Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
 		MyBase.OnTextChanged(e)
 		' OnPaint draws the text itself, so every text change forces a repaint.

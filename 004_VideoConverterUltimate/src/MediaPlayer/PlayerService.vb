@@ -83,6 +83,34 @@ Namespace MediaPlayer
             Return Servers(DirectCast(picPlayer, PlayerComponents)).VideoPlayClass
         End Function
 
+        ''' <summary>
+        ''' Runs a window's command on the player in that window: Load hands it the task, StopPreview
+        ''' stops it. A window without a registered player is ignored.
+        ''' </summary>
+        Public Sub participant_Operate(sender As Object, e As EventPlayerOperateTask)
+            Dim server As PlayerServer = Servers.Where(Function(pair) TypeOf pair.Key.PicPlayer Is Control AndAlso
+                                                           DirectCast(pair.Key.PicPlayer, Control).FindForm() Is sender).
+                                                 Select(Function(pair) pair.Value).FirstOrDefault()
+            If server Is Nothing Then Return
+            Select Case e.Cmd
+                Case PlayerCmd.Load
+                    server.ToPlayTask = e.Task
+                Case PlayerCmd.StopPreview
+                    server.Stop()
+            End Select
+        End Sub
+
+        ''' <summary>
+        ''' Stops every player and takes its frame off the screen.
+        ''' </summary>
+        Public Sub participant_clearPreview()
+            For Each pair In Servers
+                pair.Value.Stop(True)
+                Dim picture = TryCast(pair.Key.PicPlayer, PictureBox)
+                If picture IsNot Nothing Then picture.Image = Nothing
+            Next
+        End Sub
+
         Public Sub CloseAll()
             ' Servers are disposed but stay in the dictionary.
             For Each server In Servers

@@ -49,6 +49,26 @@ Public Class VolumeVertical
     End Set
   End Property
 
+  ''' <summary>The volume, as the volume button reads and writes it; the same as VolumeValue.</summary>
+  Property Value As Integer
+    Get
+      Return VolumeValue
+    End Get
+    Set(value As Integer)
+      VolumeValue = value
+    End Set
+  End Property
+
+  ''' <summary>False shows the slider inside a container instead of as its own window.</summary>
+  Property ShowAsForm As Boolean
+    Get
+      Return TopLevel
+    End Get
+    Set(value As Boolean)
+      TopLevel = value
+    End Set
+  End Property
+
   Public Overloads Sub SetLocation(bottomCenter As Point)
     ' Point (200,500), size 30x100: Y = 500-100-12 = 388, X = 200-15 = 185.
     bottomCenter.Y = bottomCenter.Y - Me.Height - VolumeVerticalBkg.ToOwnerPadding.Bottom

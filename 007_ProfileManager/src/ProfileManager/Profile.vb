@@ -38,6 +38,50 @@ Namespace ProfileManager
         Subtitles = DeepCopyHelper.DeepClone(Of ProfileSubtitle())(other.Subtitles)
     End Sub
 
+    ''' <summary>
+    ''' ffmpeg video output options of the first preset (in a picked profile, the chosen one): encoder,
+    ''' frame size, frame rate and bit rate in kbps. An audio format drops the video stream.
+    ''' </summary>
+    Public ReadOnly Property Vf As String
+        Get
+            If [Type] = FormatType.Audio Then Return "-vn"
+            Dim v = If(Presets IsNot Nothing AndAlso Presets.Length > 0, Presets(0).Video, Nothing)
+            If v Is Nothing Then Return Nothing
+            Dim size = If(String.IsNullOrEmpty(v.Width) OrElse String.IsNullOrEmpty(v.Height), Nothing, v.Width & "x" & v.Height)
+            Return JoinOptions("-c:v", v.Codec, "-s", size, "-r", v.FrameRate, "-b:v", If(String.IsNullOrEmpty(v.BitRate), Nothing, v.BitRate & "k"))
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' ffmpeg audio output options of the first preset: encoder, channels, sample rate and bit rate in kbps.
+    ''' </summary>
+    Public ReadOnly Property Af As String
+        Get
+            Dim a = If(Presets IsNot Nothing AndAlso Presets.Length > 0, Presets(0).Audio, Nothing)
+            If a Is Nothing Then Return Nothing
+            Return JoinOptions("-c:a", a.Codec, "-ac", a.Channels, "-ar", a.SampleRate, "-b:a", If(String.IsNullOrEmpty(a.BitRate), Nothing, a.BitRate & "k"))
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The folder output of this format goes to when no other folder can be used: a folder named after
+    ''' the format in the user's videos folder.
+    ''' </summary>
+    Public ReadOnly Property AutoFolder As String
+        Get
+            Return IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyVideos), If(Name, String.Empty))
+        End Get
+    End Property
+
+    ''' <summary>Pairs of option and value; a pair whose value is empty is left out.</summary>
+    Private Shared Function JoinOptions(ParamArray pairs As String()) As String
+        Dim parts As New List(Of String)
+        For i = 0 To pairs.Length - 2 Step 2
+            If Not String.IsNullOrEmpty(pairs(i + 1)) Then parts.Add(pairs(i) & " " & pairs(i + 1))
+        Next
+        Return String.Join(" ", parts)
+    End Function
+
     Public Overloads Function Equals(other As Profile) As Boolean Implements IEquatable(Of Profile).Equals
         If other Is Nothing Then Return False
         If Object.ReferenceEquals(Me, other) Then Return True

@@ -6,6 +6,7 @@ Imports CustTypes
 Imports System.Timers
 Imports PublicUntility.Helper
 Imports ui = VideoConverterUltimate.UIGlobalization.Helper
+Imports Zenvitor.Media.FFMpeg
 #End Region
 
 Namespace Controls.Custom
@@ -138,7 +139,7 @@ Namespace Controls.Custom
 				Return _CornerRadius
 			End Get
 			Set(ByVal value As ArcRadiusF)
-				If _CornerRadius <> value Then
+				If Not _CornerRadius.Equals(value) Then
 					_CornerRadius = value
 					Refresh()
 				End If
@@ -224,6 +225,17 @@ Namespace Controls.Custom
 		#Region "Increment"
 
 		Public Property Increment As TValue
+
+		#End Region
+
+		#Region "Designer"
+
+		''' <summary>
+		'''     The panel that holds the box.
+		''' </summary>
+		Public Property ContainerControl As Control
+
+		Public Property Number As Integer
 
 		#End Region
 
@@ -515,4 +527,63 @@ Namespace Controls.Custom
 		Inherits UpDownBox(Of Int64)
 
 	End Class
+
+    <System.CLSCompliant(False)>
+    Public Class UpDownBoxTime
+        Inherits UpDownBox(Of Long)
+
+        ''' <summary>
+        ''' Whole seconds shown as hh:mm:ss. The colons are escaped because TimeSpan custom formats
+        ''' throw FormatException on unescaped literal characters.
+        ''' </summary>
+        Protected Overrides Function Format(value As Long) As String
+            Dim span = TimeSpan.FromSeconds(value)
+            Return span.ToString("hh\:mm\:ss")
+        End Function
+
+        ''' <summary>
+        ''' Every key is accepted here, so malformed text is caught only when Parse runs.
+        ''' </summary>
+        Protected Overrides Function KeyPressCanUse(keyChar As Char) As Boolean
+            Return True
+        End Function
+
+        ''' <summary>
+        ''' Expects exactly three colon-separated integer fields and throws otherwise. Example:
+        ''' "01:02:03" gives 3600 + 120 + 3 = 3723 seconds.
+        ''' </summary>
+        Protected Overrides Function Parse(text As String) As Long
+            Dim arrs = text.Split(":")
+            Dim hour As Int32 = Integer.Parse(arrs(0))
+            Dim minute As Int32 = Integer.Parse(arrs(1))
+            Dim second As Int32 = Integer.Parse(arrs(2))
+            Return hour * 3600 + minute * 60 + second
+        End Function
+
+    End Class
+
+    <System.CLSCompliant(False)>
+    Public Class UpDownBoxTimeDelay
+        Inherits UpDownBox(Of Long)
+
+
+        Protected Overrides Function Format(value As Long) As String
+
+            Dim span = TimeSpan.FromSeconds(value)
+            Return span.ToString("ss")
+
+        End Function
+
+        Protected Overrides Function KeyPressCanUse(keyChar As Char) As Boolean
+            Return True
+        End Function
+
+        Protected Overrides Function Parse(text As String) As Long
+            Return Long.Parse(text)
+        End Function
+
+        Protected Overrides Function Truncate(value As Long) As Long
+            Return MyBase.Truncate(value)
+        End Function
+    End Class
 End Namespace

@@ -1,0 +1,34 @@
+Imports Apowersoft.Media.FFMpeg
+
+''' <summary>
+''' The segments chosen in FormTrim, held as ClipRange values in 100 ns ticks; Clips gives them in
+''' the media library's form for ConvertTask.CutClips.
+''' </summary>
+Public Class ClipRangeList
+
+    Private ReadOnly _ranges As New List(Of ClipRange)
+
+    Public ReadOnly Property Clips As IEnumerable(Of CutClip)
+        Get
+            Return _ranges.Select(Function(r) New CutClip(TimeSpan.FromTicks(r.Left), TimeSpan.FromTicks(r.Right)))
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The segments as text, e.g. "00:00:02-00:00:05, 00:00:07-00:00:08".
+    ''' </summary>
+    Public ReadOnly Property ClipText As String
+        Get
+            Return String.Join(", ", Clips.Select(Function(c) c.Start.ToString("hh\:mm\:ss") & "-" & c.Stop.ToString("hh\:mm\:ss")))
+        End Get
+    End Property
+
+    Public Sub AddClip(start As TimeSpan, [stop] As TimeSpan)
+        _ranges.Add(New ClipRange With {.Left = start.Ticks, .Right = [stop].Ticks})
+    End Sub
+
+    Public Sub Clear()
+        _ranges.Clear()
+    End Sub
+
+End Class

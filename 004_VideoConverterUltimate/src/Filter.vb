@@ -1,0 +1,23 @@
+''' <summary>
+''' A kind of file the user can be asked to pick, by its file-name patterns.
+''' </summary>
+Public NotInheritable Class Filter
+
+    Public Shared ReadOnly ImageFiles As New Filter("*.bmp;*.jpg;*.jpeg;*.png;*.gif")
+
+    Private ReadOnly _patterns As String
+
+    Private Sub New(patterns As String)
+        _patterns = patterns
+    End Sub
+
+    ''' <summary>
+    ''' Asks the user for one file of this kind; Nothing when the dialog is cancelled.
+    ''' </summary>
+    Public Function BrowseMediaFile() As String
+        Using dialog As New OpenFileDialog With {.Filter = _patterns & "|" & _patterns}
+            Return If(dialog.ShowDialog() = DialogResult.OK, dialog.FileName, Nothing)
+        End Using
+    End Function
+
+End Class

@@ -1,0 +1,9 @@
+Namespace ListWatermarkStyle
+    ''' <summary>
+    ''' Data of ImageFlowLayoutPanel.ControlToAdd.
+    ''' </summary>
+    Public Class ControlToAddEventArgs
+        Inherits EventArgs
+
+    End Class
+End Namespace
