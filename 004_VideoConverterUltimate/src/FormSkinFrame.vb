@@ -93,7 +93,7 @@ Partial Public Class FormSkinFrame
 
     Protected Overrides ReadOnly Property CreateParams As CreateParams
         Get
-            Return Nothing
+            Return MyBase.CreateParams
         End Get
     End Property
 
@@ -335,7 +335,7 @@ Partial Public Class FormSkinFrame
     ''' override win32 message
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As Message)
-
+        MyBase.WndProc(m)
     End Sub
 
 #End Region
