@@ -31,6 +31,13 @@ Public Module AppConfig
     ''' <summary>
     ''' The setters only store paths. Each folder is created later, when its getter is read.
     ''' </summary>
+    ''' <summary>
+    ''' Declared so that the fields wait for the first access: without it the runtime may set the
+    ''' module up as soon as a method that reads it is compiled, before the names are set.
+    ''' </summary>
+    Sub New()
+    End Sub
+
     Sub Initilize()
         Try
             '检测临时文件目录

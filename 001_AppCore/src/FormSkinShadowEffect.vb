@@ -12,6 +12,17 @@ Public Class FormSkinShadowEffect
 
     Private ReadOnly _shadowSize As Padding = New Padding(8, 8, 8, 8)
 
+    ''' <summary>
+    ''' Set when the shadow cannot be drawn (Mono has no layered windows, and a Region does not
+    ''' shape a window there): it would be an opaque box that may lie over its owner, so it is
+    ''' never shown.
+    ''' </summary>
+    Private unlayered As Boolean
+
+    Protected Overrides Sub SetVisibleCore(value As Boolean)
+        MyBase.SetVisibleCore(value AndAlso Not unlayered)
+    End Sub
+
     Protected Overrides ReadOnly Property ShowWithoutActivation As Boolean
         Get
             Return True
@@ -60,7 +71,7 @@ Public Class FormSkinShadowEffect
         If Width <= 0 OrElse Height <= 0 Then
             Return
         End If
-        ' As in FormSkinNoActiveShadowEffect, a failed render leaves the window without an update.
+        ' A failed render or update leaves the window without one, so the shadow stays hidden.
         Try
             Using bmp As New Bitmap(Width, Height)
                 Using g = Graphics.FromImage(bmp)
@@ -72,6 +83,8 @@ Public Class FormSkinShadowEffect
                 UpdateLayeredWindow(bmp)
             End Using
         Catch
+            unlayered = True
+            Hide()
         End Try
     End Sub
 End Class

@@ -80,6 +80,8 @@ Public Module AppSettings
         ConfirmOnClose = True
         CloseToTray = False
         useSystemFont = False
+        OutputDirectory_Convert = Path.Combine(GetFolderPath(SpecialFolder.MyVideos), AppInfo.ProductName)
+        OutputDirectory_SnapShot = Path.Combine(GetFolderPath(SpecialFolder.MyPictures), AppInfo.ProductName)
     End Sub
 
     ''' <summary>
@@ -141,32 +143,79 @@ Public Module AppSettings
         End Select
     End Function
 
+    ''' <summary>
+    ''' Performs the action: shuts down, locks or suspends the computer (CommonUtility's
+    ''' SystemOperations), or quits the program; None does nothing.
+    ''' </summary>
+    <Extension()>
+    Public Sub ExecuteTask(ByVal task As FinishTask)
+        Select Case task
+            Case FinishTask.Shutdown
+                Systems.SystemOperations.Shutdown()
+            Case FinishTask.Lock
+                Systems.SystemOperations.Lock()
+            Case FinishTask.Sleep
+                Systems.SystemOperations.Sleep()
+            Case FinishTask.Quit
+                FormMain.QuitApp()
+        End Select
+    End Sub
+
     Public Sub Initilize()
 #If DEBUG Then
         Console.WriteLine("initilizing settings")
 #End If
     End Sub
 
-    Public Sub Load()
+    ''' <summary>
+    ''' Reads the settings saved in file (ConfigFile when omitted); without the file the defaults stay.
+    ''' </summary>
+    Public Sub Load(Optional ByVal file As String = Nothing)
 #If DEBUG Then
         Console.WriteLine("loading settings config")
 #End If
+        file = If(file, ConfigFile)
+        If Not IO.File.Exists(file) Then Return
+        Dim root As XElement = XElement.Load(file)
+        For Each e As XElement In root.Elements()
+            Dim p = GetType(AppSettings).GetProperty(e.Name.LocalName)
+            If p IsNot Nothing AndAlso p.CanWrite Then p.SetValue(Nothing, Convert.ChangeType(e.Value, p.PropertyType))
+        Next
+        ConvertFinishTask = CInt(Val(root.Element(NameOf(ConvertFinishTask))?.Value))
     End Sub
 
-    Public Sub Save()
+    ''' <summary>
+    ''' Writes the settings, the action after converting and the main window's handle to file
+    ''' (ConfigFile when omitted).
+    ''' </summary>
+    Public Sub Save(Optional ByVal file As String = Nothing)
 #If DEBUG Then
         Console.WriteLine("saving settings config")
 #End If
+        Dim root As New XElement("ProgramData", From p In GetType(AppSettings).GetProperties()
+                                                Where p.CanWrite AndAlso p.GetValue(Nothing) IsNot Nothing
+                                                Select New XElement(p.Name, p.GetValue(Nothing)))
+        root.Add(New XElement(NameOf(ConvertFinishTask), ConvertFinishTask), New XElement("MainWindowHandle", mainWindowHandle_))
+        root.Save(If(file, ConfigFile))
     End Sub
 
+    Private mainWindowHandle_ As Integer
+
+    ''' <summary>
+    ''' The main window's handle as the running program saved it in ConfigFile, so a second start
+    ''' finds the first one's window; 0 when none is saved.
+    ''' </summary>
     Public Function GetMainWindowHandle() As Integer
-        Return 0
+        If Not IO.File.Exists(ConfigFile) Then Return 0
+        Return CInt(Val(XElement.Load(ConfigFile).Element("MainWindowHandle")?.Value))
     End Function
 
     Public Sub SaveMainWindowHandle(ByVal mainWindowHandle As Integer)
 #If DEBUG Then
         Console.WriteLine("saving main window hanle settings config")
 #End If
+        mainWindowHandle_ = mainWindowHandle
+        Save()
     End Sub
 
     Public Property OutputDirectory_SnapShot As String

@@ -23,8 +23,11 @@ Public Class ClipRangeList
         End Get
     End Property
 
+    ''' <summary>
+    ''' A start after the stop gives the same segment as the two the other way round.
+    ''' </summary>
     Public Sub AddClip(start As TimeSpan, [stop] As TimeSpan)
-        _ranges.Add(New ClipRange With {.Left = start.Ticks, .Right = [stop].Ticks})
+        _ranges.Add(New ClipRange With {.Left = Math.Min(start.Ticks, [stop].Ticks), .Right = Math.Max(start.Ticks, [stop].Ticks)})
     End Sub
 
     Public Sub Clear()

@@ -104,6 +104,8 @@ Public Class ComboBoxEx
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Protected Overrides Sub OnDrawItem(ByVal e As DrawItemEventArgs)
+        e.DrawBackground()
+        If e.Index >= 0 Then e.Graphics.DrawString(GetItemText(Items(e.Index)), e.Font, textBrush, e.Bounds, strFormat)
     End Sub
 
     ''' <summary>

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' One row of the convert list (ConvertPage): a source file and the output it is converted to. The
-''' row's controls are those of UserControl1.
+''' row's controls are those of UserControl1; it shows its TaskItem's in/out info and progress, and
+''' its buttons open the trim, edit, player and size screens for that TaskItem.
 ''' </summary>
 Public Class ConvertItem
     Inherits UserControl1
@@ -19,11 +20,46 @@ Public Class ConvertItem
 
     Public Property isShowMetaBtn As Boolean = True
 
+    Private _taskItem As TaskItem
+
+    Public Sub New()
+        SelectOnClick(Me)
+        ContextMenuStrip = New ContextMenuStrip()
+        ContextMenuStrip.Items.Add(TxtResource.GetResString("MoveUp"), Nothing, Sub() RaiseEvent MoveUpItem(Me, EventArgs.Empty))
+        ContextMenuStrip.Items.Add(TxtResource.GetResString("MoveDown"), Nothing, Sub() RaiseEvent MoveDownItem(Me, EventArgs.Empty))
+    End Sub
+
     ''' <summary>
-    ''' Marks the row as selected (a border) or not.
+    ''' A click anywhere on the row selects it, as a click on the row itself does.
+    ''' </summary>
+    Private Sub SelectOnClick(parent As Control)
+        For Each c As Control In parent.Controls
+            AddHandler c.Click, Sub(sender, e) OnClick(e)
+            SelectOnClick(c)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The conversion of the row's source. Its changes, which a conversion raises on its own
+    ''' thread, are shown on the row's thread.
+    ''' </summary>
+    Public Property TaskItem As TaskItem
+        Get
+            Return _taskItem
+        End Get
+        Set(value As TaskItem)
+            _taskItem = value
+            AddHandler value.PropertyChanged, AddressOf TaskItem_Changed
+            ShowInfo()
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Marks the row as selected (a light blue background) or not. A border would make Mono create
+    ''' the row's window again, which loses the click that selects it.
     ''' </summary>
     Public Overloads Sub [Select](selected As Boolean)
-        BorderStyle = If(selected, BorderStyle.FixedSingle, BorderStyle.None)
+        BackColor = If(selected, Color.FromArgb(232, 246, 253), Color.White)
     End Sub
 
     ''' <summary>
@@ -36,13 +72,66 @@ Public Class ConvertItem
         Next
     End Sub
 
+    Private Sub ShowInfo()
+        lbInpFileName.Text = Text
+        lblInDuration.Text = TaskItem.GetPlayDurationString()
+        lblInResolution.Text = TaskItem.VideoResolusion
+        lbOutFileName.Text = TaskItem.NewName
+        lbOutFormat.Text = TaskItem.OutputSetting.Format
+        lbOutResolution.Text = TaskItem.OutputSetting.VideoSetting.NewVideoSize
+        lbOutDuration.Text = TimeSpan.FromSeconds(TaskItem.Duration).ToString("hh\:mm\:ss")
+        lbOutFileSize.Text = (TaskItem.OutFileSize / (1024 * 1024)).ToString("0.00") & " MB"
+        lblProgress.Text = String.Format("{0} {1:0}%", TaskItem.ConvertState, TaskItem.Progress)
+        lblElapsedTime.Text = TaskItem.ElapsedTime.ToString("hh\:mm\:ss")
+        lblRemainingTime.Text = TaskItem.RemainingTime.ToString("hh\:mm\:ss")
+    End Sub
+
+    Private Sub TaskItem_Changed(sender As Object, e As EventArgs)
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf TaskItem_Changed), sender, e) : Return
+        ShowInfo()
+    End Sub
+
+
     Protected Overrides Sub OnEnter(e As EventArgs)
         MyBase.OnEnter(e)
         [Select](True)
     End Sub
 
     Private Sub btnRemove_Click(sender As Object, e As EventArgs) Handles btnRemove.Click
+        If AppSettings.ConfirmOnDelete AndAlso FormMsgBox.Show(FindForm(), GetSysString("Remove this file from the list?"), AppInfo.ProductName, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) <> DialogResult.OK Then Return
         RaiseEvent DeleteItem(Me, EventArgs.Empty)
+    End Sub
+
+    Private Sub btnConvert_Click(sender As Object, e As EventArgs) Handles btnConvert.Click
+        ConverterManager.StartConvertOne(Me)
+    End Sub
+
+    Private Sub btnTrim_Click(sender As Object, e As EventArgs) Handles btnTrim.Click
+        Using f As New FormTrim(TaskItem)
+            f.ShowDialog()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The editor opens on the tab of the pressed button.
+    ''' </summary>
+    Private Sub btnCrop_Click(sender As Object, e As EventArgs) Handles btnCrop.Click, btnEffect.Click
+        TaskItem.EditTabSelectKey = If(sender Is btnCrop, "Crop", "Effect")
+        Using f As New FormEdit(TaskItem)
+            f.ShowDialog()
+        End Using
+    End Sub
+
+    Private Sub btnPlay_Click(sender As Object, e As EventArgs) Handles btnPlay.Click
+        Using f As New FormPlayer With {.PlayTask = TaskItem}
+            f.ShowDialog()
+        End Using
+    End Sub
+
+    Private Sub btnSize_Click(sender As Object, e As EventArgs) Handles btnSize.Click
+        Using f As New FormConvertSizeLimit(TaskItem)
+            f.ShowDialog()
+        End Using
     End Sub
 
 End Class

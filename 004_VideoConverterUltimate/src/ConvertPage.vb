@@ -84,6 +84,7 @@ Partial Public Class ConvertPage
         End Get
         Set(value As ConvertItem)
             _selectedItem = value
+            RaiseEvent SelectedItemChanged(Me, EventArgs.Empty)
         End Set
     End Property
 #End Region
@@ -101,8 +102,8 @@ Partial Public Class ConvertPage
         pli.FilePath = filePath
         pli.Width = Me.Width - 10
         pli.Text = SetItemName(PublicAPI.GetFileName(filePath))
-        _items.Add(pli)
         pli.Location = New Point(_scrollWidth, _itemsCount * (pli.Height + _elementLineSpacing))
+        _items.Add(pli)
         AddHandler pli.Click, AddressOf listItem_Click
         AddHandler pli.DeleteItem, AddressOf listItem_DeleteItem
         AddHandler pli.MoveDownItem, AddressOf listItem_MoveDownItem
@@ -115,8 +116,13 @@ Partial Public Class ConvertPage
         End If
     End Sub
 
+    ''' <summary>
+    ''' Every entry follows the page's width, as AddItem sets it.
+    ''' </summary>
     Private Sub ChangeWidth(ByVal contrls As List(Of Control))
-
+        For Each pli In Controls.OfType(Of ConvertItem)()
+            pli.Width = Me.Width - 10
+        Next
     End Sub
 
     Public Sub ClearItems()
@@ -166,7 +172,7 @@ Partial Public Class ConvertPage
         pli = TryCast(sender, ConvertItem)
         If pli IsNot Nothing Then
             SelectedItem = pli
-            For Each item As ConvertItem In _controlItems
+            For Each item As ConvertItem In _items
                 If item IsNot Me._selectedItem Then
                     ' Only the clicked entry stays selected; every other entry in the list is
                     ' deselected.
@@ -209,15 +215,15 @@ Partial Public Class ConvertPage
 
 
 #Region "Page_Event"
-    Private Sub ConvertPage_ControlAdded(sender As Object, e As ControlEventArgs)
+    Private Sub ConvertPage_ControlAdded(sender As Object, e As ControlEventArgs) Handles Me.ControlAdded
         ChangeWidth(_controlItems)
     End Sub
 
-    Private Sub ConvertPage_ControlRemoved(sender As Object, e As ControlEventArgs)
+    Private Sub ConvertPage_ControlRemoved(sender As Object, e As ControlEventArgs) Handles Me.ControlRemoved
         ChangeWidth(_controlItems)
     End Sub
 
-    Private Sub ConvertPage_Load(sender As Object, e As EventArgs)
+    Private Sub ConvertPage_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' _items is only created here, so AddItem, DeleteItem, MoveItems and SetItemName need this
         ' handler to have run first.
         _items = New List(Of ConvertItem)
@@ -227,12 +233,12 @@ Partial Public Class ConvertPage
         ConvertPage_ControlAdded(sender, Nothing)
     End Sub
 
-    Private Sub ConvertPage_Resize(sender As Object, e As EventArgs)
+    Private Sub ConvertPage_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         ChangeWidth(_controlItems)
 
     End Sub
 
-    Private Sub ConvertPage_SelectedItemChanged(sender As Object, e As EventArgs)
+    Private Sub ConvertPage_SelectedItemChanged(sender As Object, e As EventArgs) Handles Me.SelectedItemChanged
         If Me.isShowMetaBtn Then
             For Each pli In _items
                 pli.isShowMetaBtn = True

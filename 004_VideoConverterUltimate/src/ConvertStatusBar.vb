@@ -12,6 +12,8 @@ Public Class ConvertStatusBar
 
     Public Sub New()
         Controls.Add(lbStatus)
+        ' The action after converting is chosen from the bar.
+        Controls.Add(TaskControl.CreateDropDownLink())
         UpdateLanguage()
     End Sub
 

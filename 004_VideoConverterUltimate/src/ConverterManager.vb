@@ -62,6 +62,12 @@ Public Class ConverterManager
     ''' 转换一个文件,不添加到任务（没有重命名）
     ''' </summary>
     Public Shared Sub StartConvertOne(item As ConvertItem)
+        RemoveHandler item.TaskItem.ConvertStateChanged, AddressOf TaskItem_ConvertStateChanged
+        AddHandler item.TaskItem.ConvertStateChanged, AddressOf TaskItem_ConvertStateChanged
+        item.TaskItem.Stopped = False
+        item.TaskItem.ConvertState = TaskItem.TaskState.Waiting
+        Dim worker As New Threading.Thread(Sub() item.TaskItem.DoConvert()) With {.IsBackground = True}
+        worker.Start()
     End Sub
 #End Region
 
@@ -78,6 +84,34 @@ Public Class ConverterManager
             ui.PopupDialogue(Resource.String_Result_SavePath_Error)
             Exit Sub
         End If
+        IsConverting = True
+        IsSuccess = False
+        Converttp.InitConvertStatusbar()
+        RaiseEvent ConvertStateChanged(Nothing, EventArgs.Empty)
+        ' Each item converts on its own thread; TaskItem's semaphores run them one at a time.
+        For Each item In Converttp.lv_source.ItemsList
+            StartConvertOne(item)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A finished item, converted or not, counts off one task in the main window's status bar. When
+    ''' no listed item waits or converts any more, the run is over: IsSuccess tells whether every
+    ''' item converted.
+    ''' </summary>
+    Private Shared Sub TaskItem_ConvertStateChanged(sender As Object, e As EventArgs)
+        RaiseEvent ConvertOnStateChanged(sender, e)
+        Dim state = DirectCast(sender, TaskItem).ConvertState
+        If state = TaskItem.TaskState.ConvertSuccessful OrElse state = TaskItem.TaskState.ConvertFailed Then Converttp.BeginInvoke(New Action(AddressOf FormMain.ConvertFinishTask))
+        SyncLock Converttp
+            Dim states = Converttp.lv_source.ItemsList.Select(Function(i) i.TaskItem.ConvertState).ToList()
+            If Not IsConverting OrElse states.Any(Function(s) s = TaskItem.TaskState.Waiting OrElse s = TaskItem.TaskState.Converting) Then Return
+            IsConverting = False
+            IsSuccess = states.All(Function(s) s = TaskItem.TaskState.ConvertSuccessful)
+        End SyncLock
+        RaiseEvent ConvertStateChanged(Nothing, EventArgs.Empty)
+        ' The run is over: the action chosen for after converting follows its countdown.
+        Converttp.BeginInvoke(New Action(Sub() FormScheduleTaskCountDown.CountDownFinishTask(Converttp.FindForm()).ExecuteTask()))
     End Sub
 
     Private Function GetNameFilefirst() As String
@@ -91,9 +125,13 @@ Public Class ConverterManager
 
 #Region "停止处理文件"
     Public Sub StopConvertAll()
+        For Each item In Converttp.lv_source.ItemsList
+            StopConverterOne(item)
+        Next
     End Sub
 
     Public Shared Sub StopConverterOne(item As ConvertItem)
+        item.TaskItem.StopConvert()
     End Sub
 
 #End Region

@@ -5,6 +5,8 @@ Public NotInheritable Class Filter
 
     Public Shared ReadOnly ImageFiles As New Filter("*.bmp;*.jpg;*.jpeg;*.png;*.gif")
 
+    Public Shared ReadOnly SubtitleFiles As New Filter("*.srt;*.ass;*.ssa")
+
     Private ReadOnly _patterns As String
 
     Private Sub New(patterns As String)

@@ -9,6 +9,27 @@ Public Class FormConvertSizeLimit
         InitializeComponent()
     End Sub
 
+    Private ReadOnly task As TaskItem
+    Private ReadOnly seconds As Double
+    Private ReadOnly audioKbps As Double
+
+    ''' <summary>
+    ''' The output size of task. The bounds are the sizes at the lowest and highest video bit rate a
+    ''' custom preset offers (64 and 102400 kbps) plus the profile's audio; OK gives the task the
+    ''' video bit rate that lands its output near the chosen size.
+    ''' </summary>
+    Public Sub New(ByVal task As TaskItem)
+        Me.New()
+        Me.task = task
+        seconds = If(task.OutDuration > TimeSpan.Zero, task.OutDuration, task.InDuration).TotalSeconds
+        audioKbps = Val(task.OutProfile?.Presets?.FirstOrDefault()?.Audio?.BitRate)
+        CustomSizeMin = UtilTool.ConvertToMBFromBitRate(64 + audioKbps, seconds)
+        CustomSizeMax = UtilTool.ConvertToMBFromBitRate(102400 + audioKbps, seconds)
+        CustomSize = Math.Max(CustomSizeMin, Math.Min(CustomSizeMax, task.FileSize))
+        If task.CustomVideoBitRate.HasValue Then CustomSize = UtilTool.ConvertToMBFromBitRate(task.CustomVideoBitRate.Value + audioKbps, seconds)
+        TxtSize.Text = UtilTool.ConvertToBytesFromMB(CustomSize)
+    End Sub
+
 #Region "皮肤加载及语言更新"
     Private Sub LoadSkins()
     End Sub
@@ -42,12 +63,16 @@ Public Class FormConvertSizeLimit
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' The dialog is hidden rather than closed, so callers can still read Custom and CustomSize
-        ' afterwards.
+        ' afterwards. Shown modally it also ends with its result, as Mono keeps the modal loop of a
+        ' dialog that is only hidden.
+        If Me.Modal AndAlso Me.DialogResult = DialogResult.None Then Me.DialogResult = DialogResult.Cancel
         Me.Visible = False
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Me.Custom = Me.radCustom.Checked
+        If task IsNot Nothing Then task.CustomVideoBitRate = If(Custom, CInt(UtilTool.ConvertToBitRateFromMB(CustomSize, seconds) - audioKbps), New Integer?)
+        If Me.Modal Then Me.DialogResult = DialogResult.OK
         Me.btnCancel_Click(Nothing, Nothing)
     End Sub
 

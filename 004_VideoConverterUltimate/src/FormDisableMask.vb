@@ -41,7 +41,32 @@ Public Class FormDisableMask
         If subOwner IsNot Nothing Then subOwner.Owner = Me
     End Sub
 
+    ''' <summary>
+    ''' Set when the layer cannot be drawn (Mono has no layered windows): the mask would be an opaque
+    ''' box over its owner and the dialog, so it is not shown.
+    ''' </summary>
+    Private unlayered As Boolean
+
+    Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
+        MyBase.SetVisibleCore(value AndAlso Not unlayered)
+    End Sub
+
+    ''' <summary>
+    ''' On showing, the mask's layer gets its background.
+    ''' </summary>
     Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
         MyBase.OnVisibleChanged(e)
+        If Not Visible OrElse Width <= 0 OrElse Height <= 0 Then Return
+        Try
+            Using bmp As New Bitmap(Width, Height)
+                Using g As Graphics = Graphics.FromImage(bmp)
+                    DrawBackground(g)
+                End Using
+                UpdateLayeredWindow(bmp)
+            End Using
+        Catch
+            unlayered = True
+            Hide()
+        End Try
     End Sub
 End Class

@@ -255,12 +255,25 @@ Partial Class FormEdit
         Me.tbRotate.BackColor = System.Drawing.Color.White
         resources.ApplyResources(Me.tbRotate, "tbRotate")
         Me.tbRotate.Name = "tbRotate"
+        Me.tbRotate.Controls.Add(Me.lbRotation)
+        Me.tbRotate.Controls.Add(Me.btnL90)
+        Me.tbRotate.Controls.Add(Me.btnR90)
+        Me.tbRotate.Controls.Add(Me.btnRotateH180)
+        Me.tbRotate.Controls.Add(Me.btnRotateV180)
+        Me.tbRotate.Controls.Add(Me.btnRotateReset)
         '
         'pnlCrop
         '
         resources.ApplyResources(Me.pnlCrop, "pnlCrop")
         Me.pnlCrop.Controls.Add(Me.chkCrop)
         Me.pnlCrop.Controls.Add(Me.lbSynchronize)
+        Me.pnlCrop.Controls.Add(Me.lbCropLocation)
+        Me.pnlCrop.Controls.Add(Me.udCropX)
+        Me.pnlCrop.Controls.Add(Me.udCropY)
+        Me.pnlCrop.Controls.Add(Me.lbCropSize)
+        Me.pnlCrop.Controls.Add(Me.udCropW)
+        Me.pnlCrop.Controls.Add(Me.udCropH)
+        Me.pnlCrop.Controls.Add(Me.btnCropReset)
         Me.pnlCrop.Name = "pnlCrop"
         '
         'chkCrop
@@ -300,30 +313,66 @@ Partial Class FormEdit
         Me.tbEffect.BackColor = System.Drawing.Color.White
         resources.ApplyResources(Me.tbEffect, "tbEffect")
         Me.tbEffect.Name = "tbEffect"
+        Me.tbEffect.Controls.Add(Me.lbSpeed)
+        Me.tbEffect.Controls.Add(Me.tbSpeed)
+        Me.tbEffect.Controls.Add(Me.lbBrightness)
+        Me.tbEffect.Controls.Add(Me.tbBrightness)
+        Me.tbEffect.Controls.Add(Me.lbContrast)
+        Me.tbEffect.Controls.Add(Me.tbContrast)
+        Me.tbEffect.Controls.Add(Me.lbSaturation)
+        Me.tbEffect.Controls.Add(Me.tbSaturation)
+        Me.tbEffect.Controls.Add(Me.btneffectReset)
         '
         'tbWaterMark
         '
         Me.tbWaterMark.BackColor = System.Drawing.Color.White
         resources.ApplyResources(Me.tbWaterMark, "tbWaterMark")
         Me.tbWaterMark.Name = "tbWaterMark"
+        Me.tbWaterMark.Controls.Add(Me.btnWatermarkAddImage)
+        Me.tbWaterMark.Controls.Add(Me.btnWatermarkAddText)
+        Me.tbWaterMark.Controls.Add(Me.btnWatermarkRemove)
+        Me.tbWaterMark.Controls.Add(Me.btnWaterMarkReset)
+        Me.tbWaterMark.Controls.Add(Me.lbWaterMarkTV)
+        Me.tbWaterMark.Controls.Add(Me.tbWaterMarkT)
+        Me.tbWaterMark.Controls.Add(Me.pnlWaterMark)
         '
         'tbSubtitle
         '
         Me.tbSubtitle.BackColor = System.Drawing.Color.White
         resources.ApplyResources(Me.tbSubtitle, "tbSubtitle")
         Me.tbSubtitle.Name = "tbSubtitle"
+        Me.tbSubtitle.Controls.Add(Me.lbSubtitle)
+        Me.tbSubtitle.Controls.Add(Me.txtSubtitle)
+        Me.tbSubtitle.Controls.Add(Me.btnSubtitlePath)
+        Me.tbSubtitle.Controls.Add(Me.btnSubtitleSearch)
+        Me.tbSubtitle.Controls.Add(Me.btnSubtitleCharset)
+        Me.tbSubtitle.Controls.Add(Me.btnSubtitleFont)
+        Me.tbSubtitle.Controls.Add(Me.btnSubtitleTop)
+        Me.tbSubtitle.Controls.Add(Me.btnSubtitleMiddle)
+        Me.tbSubtitle.Controls.Add(Me.btnSubtitleBottom)
+        Me.tbSubtitle.Controls.Add(Me.cmbSubtitleStyle)
+        Me.tbSubtitle.Controls.Add(Me.btnSubtitleReset)
+        Me.tbSubtitle.Controls.Add(Me.lbSubTitlePV)
+        Me.tbSubtitle.Controls.Add(Me.tbSubtitleP)
+        Me.tbSubtitle.Controls.Add(Me.lbSubtitleTV)
+        Me.tbSubtitle.Controls.Add(Me.tbSubtitleT)
         '
         'tbAudio
         '
         Me.tbAudio.BackColor = System.Drawing.Color.White
         resources.ApplyResources(Me.tbAudio, "tbAudio")
         Me.tbAudio.Name = "tbAudio"
+        Me.tbAudio.Controls.Add(Me.lbVolume)
+        Me.tbAudio.Controls.Add(Me.tbVolume)
+        Me.tbAudio.Controls.Add(Me.btnAudioReset)
         '
         'pnlBottom
         '
         Me.pnlBottom.BackColor = System.Drawing.Color.White
         resources.ApplyResources(Me.pnlBottom, "pnlBottom")
         Me.pnlBottom.Name = "pnlBottom"
+        Me.pnlBottom.Controls.Add(Me.btnOK)
+        Me.pnlBottom.Controls.Add(Me.btnCancel)
         '
         'btnRotateV180
         '
@@ -1210,6 +1259,7 @@ Partial Class FormEdit
         Me.Controls.Add(Me.pnlTop)
         Me.Controls.Add(Me.pnlBottom)
         Me.Controls.Add(Me.pnlPlayer)
+        Me.Controls.Add(Me.pnlTabControl)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.KeyPreview = True
         Me.Name = "FormEdit"

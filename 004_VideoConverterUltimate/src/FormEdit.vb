@@ -33,6 +33,11 @@ Public Class FormEdit
 
     Private SubtitleBtnBottomChecked As Boolean
 
+    ''' <summary>
+    ''' The task's edits as they were when the form opened; Cancel puts them back.
+    ''' </summary>
+    Private ReadOnly originEditConfig As EditConfig
+
 #End Region
 
 #Region " Property"
@@ -61,6 +66,7 @@ Public Class FormEdit
         End If
 
         ConvertTask = editTask_
+        originEditConfig = ConvertTask.EditConfig.CloneSelf()
 
         InitializeComponent()
 
@@ -74,6 +80,13 @@ Public Class FormEdit
         isCrop = ConvertTask.EditConfig.Crop.IsCrop
         If ConvertTask.EditConfig.Crop IsNot Nothing Then
             ConvertTask.EditConfig.Crop = ConvertTask.EditConfig.Crop.CloneSelf()
+        End If
+        ' The designer's check of chkCrop started a crop of the whole frame; a crop the task had stays.
+        If originEditConfig.Crop.IsCrop Then
+            udCropX.Value = originEditConfig.Crop.X
+            udCropY.Value = originEditConfig.Crop.Y
+            udCropW.Value = originEditConfig.Crop.Width
+            udCropH.Value = originEditConfig.Crop.Height
         End If
 
         'watermark example
@@ -91,12 +104,23 @@ Public Class FormEdit
 
         formEditorWatermarkBindingSource = New SyncBindingSource
 
+        ' The preview player, then the watermark and subtitle tabs as the task has them.
+        PlayerService.Register(New PlayerComponents(picPlayer) With {.ChkStart = btnPlay, .BtnPrev = btnPre, .BtnNext = btnNext, .TrackProgress = tbProgressBar, .lblTotalTime = lblTotalTime})
+        LoadWatermark()
+        LoadSubtitle()
+
         ' These reset handlers have no Handles clause, so this is their only wiring; adding
         ' Handles as well would run each twice.
         AddHandler btnRotateReset.Click, AddressOf btnRotateReset_Click
         AddHandler btneffectReset.Click, AddressOf btneffectReset_Click
         AddHandler btnAudioReset.Click, AddressOf btnAudioReset_Click
         AddHandler btnSubtitleReset.Click, AddressOf btnSubtitleReset_Click
+        ' The sliders are wired only now, so the designer's initial values do not overwrite the task's.
+        AddHandler tbSpeed.ValueChanged, AddressOf tbEffect_ValueChanged
+        AddHandler tbBrightness.ValueChanged, AddressOf tbEffect_ValueChanged
+        AddHandler tbContrast.ValueChanged, AddressOf tbEffect_ValueChanged
+        AddHandler tbSaturation.ValueChanged, AddressOf tbEffect_ValueChanged
+        AddHandler tbVolume.ValueChanged, AddressOf tbVolume_ValueChanged
 
     End Sub
 
@@ -112,7 +136,8 @@ Public Class FormEdit
             Case EnumVideoFilter.RotateMode1
                 btnRotateV180.Checked = True
             Case EnumVideoFilter.RotateMode2
-
+                btnRotateH180.Checked = True
+                btnRotateV180.Checked = True
             Case EnumVideoFilter.RotateMode3
                 btnR90.Checked = True
             Case EnumVideoFilter.RotateMode4
@@ -122,6 +147,8 @@ Public Class FormEdit
                 btnRotateH180.Checked = False
                 btnRotateV180.Checked = False
         End Select
+        LoadEffect()
+        LoadAudio()
     End Sub
 
 #End Region
@@ -306,7 +333,11 @@ Public Class FormEdit
 
 #Region "Player"
 
+    ''' <summary>
+    ''' The player shows and places the watermarks, as they are now, only on the watermark tab.
+    ''' </summary>
     Private Sub RefreshPlayer()
+        PlayerService.EditWatermarks(New PlayerComponents(picPlayer), TabControl.SelectedTab Is tbWaterMark)
     End Sub
 
     ''' <summary>
@@ -334,8 +365,10 @@ Public Class FormEdit
     End Sub
 
     Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
-        ' The preview stops before closing; OnFormClosed then clears it.
+        ' The preview stops before closing; OnFormClosed then clears it. Closing other than by OK
+        ' puts back the edits made since the form opened.
         participant_Operate(Me, New EventPlayerOperateTask(PlayerCmd.StopPreview))
+        If DialogResult <> DialogResult.OK Then ConvertTask.EditConfig = originEditConfig
     End Sub
 
     Protected Overrides Sub OnFormClosed(e As FormClosedEventArgs)
@@ -373,7 +406,7 @@ Public Class FormEdit
         LoadCrop()
     End Sub
 
-    Private Sub chkCrop_CheckedChanged(sender As Object, e As EventArgs) Handles chkCrop.CheckedChanged
+    Private Sub chkCrop_CheckedChanged(sender As Object, e As EventArgs) Handles chkCrop.CheckedChanged, chkCrop.Click
         ' LoadCrop may then replace the Crop object with a new one through SetUpDownAdjustTargets.
         ConvertTask.EditConfig.Crop.IsCrop = chkCrop.Checked
 
@@ -384,17 +417,24 @@ Public Class FormEdit
         End If
     End Sub
 
+    ''' <summary>
+    ''' targetRectangle is a CropArea, in fractions of the frame, so it is scaled to originalSize.
+    ''' </summary>
     Private Sub SetUpDownAdjustTargets(targetRectangle As RectangleF, originalSize As Size)
         isCrop = True
 
         ' Crop takes width and height before x and y.
-        ConvertTask.EditConfig.Crop = New Crop(targetRectangle.Width, targetRectangle.Height, targetRectangle.X, targetRectangle.Y)
+        ConvertTask.EditConfig.Crop = New Crop(targetRectangle.Width * originalSize.Width, targetRectangle.Height * originalSize.Height, targetRectangle.X * originalSize.Width, targetRectangle.Y * originalSize.Height)
 
         udCropX.SetValueNoChanged(ConvertTask.EditConfig.Crop.X)
         udCropY.SetValueNoChanged(ConvertTask.EditConfig.Crop.Y)
         udCropH.SetValueNoChanged(ConvertTask.EditConfig.Crop.Height)
         udCropW.SetValueNoChanged(ConvertTask.EditConfig.Crop.Width)
 
+    End Sub
+
+    Private Sub udCrop_ValueChanged(sender As Object, e As DataEventArgs(Of Long)) Handles udCropX.ValueChanged, udCropY.ValueChanged, udCropW.ValueChanged, udCropH.ValueChanged
+        ConvertTask.EditConfig.Crop = New Crop(udCropW.Value, udCropH.Value, udCropX.Value, udCropY.Value) With {.IsCrop = chkCrop.Checked}
     End Sub
 
     Private Sub btnCropOK_Click(sender As Object, e As EventArgs) Handles btnCropOK.Click
@@ -429,18 +469,18 @@ Public Class FormEdit
 #Region " Rotate"
 
     Private Sub btnL90_Click(sender As Object, e As EventArgs) Handles btnL90.Click
-        ' Left 90 with flips checked: both flips give RotateMode2, vertical gives RotateMode3,
-        ' horizontal gives RotateMode1. In these branches btnR90 is not changed.
+        ' Left 90 with flips checked keeps the flips: both flips give RotateMode2, vertical gives
+        ' RotateMode1, horizontal gives Rotate180. In these branches btnR90 is not changed.
         If btnRotateV180.Checked And btnRotateH180.Checked Then
             ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode2
         ElseIf btnRotateV180.Checked Then
-            ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode3
-        ElseIf btnRotateH180.Checked Then
             ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode1
+        ElseIf btnRotateH180.Checked Then
+            ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.Rotate180
         Else
             If btnR90.Checked Then
-                ' Turning R90 off here leaves RotateStyle as it was.
                 btnR90.Checked = False
+                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.None
             Else
                 btnR90.Checked = True
 
@@ -453,41 +493,42 @@ Public Class FormEdit
     End Sub
 
     Private Sub btnR90_Click(sender As Object, e As EventArgs) Handles btnR90.Click
-        ' Right 90 with flips checked: both flips give RotateMode1, vertical gives RotateMode4,
-        ' horizontal gives Rotate180.
+        ' Right 90 with flips checked keeps the flips, as Left 90 does.
         If btnRotateV180.Checked And btnRotateH180.Checked Then
-            ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode1
+            ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode2
         ElseIf btnRotateV180.Checked Then
-            ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode4
+            ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode1
         ElseIf btnRotateH180.Checked Then
             ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.Rotate180
         Else
             If btnR90.Checked Then
                 btnR90.Checked = False
+                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.None
             Else
                 btnR90.Checked = True
 
                 btnRotateV180.Checked = False
                 btnRotateH180.Checked = False
 
-                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.None
+                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode3
             End If
         End If
     End Sub
 
     Private Sub btnLR180_Click(sender As Object, e As EventArgs) Handles btnRotateH180.Click
         If btnRotateH180.Checked Then
-            ' Unchecking the horizontal flip leaves RotateStyle unchanged.
+            ' Unchecking the horizontal flip leaves the vertical one, if checked.
             btnRotateH180.Checked = False
+            ConvertTask.EditConfig.Rotation.RotateStyle = If(btnRotateV180.Checked, EnumVideoOption.RotateMode1, EnumVideoOption.None)
         Else
             btnRotateH180.Checked = True
 
-            ' With the vertical flip also checked this gives RotateMode3; alone it gives
-            ' RotateMode1.
+            ' With the vertical flip also checked this gives RotateMode2; alone it gives
+            ' Rotate180.
             If btnRotateV180.Checked Then
-                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode3
+                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode2
             Else
-                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode1
+                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.Rotate180
             End If
 
             btnR90.Checked = False
@@ -497,15 +538,16 @@ Public Class FormEdit
     Private Sub btnUD180_Click(sender As Object, e As EventArgs) Handles btnRotateV180.Click
         If btnRotateV180.Checked Then
             btnRotateV180.Checked = False
+            ConvertTask.EditConfig.Rotation.RotateStyle = If(btnRotateH180.Checked, EnumVideoOption.Rotate180, EnumVideoOption.None)
         Else
             btnRotateV180.Checked = True
 
             ' With the horizontal flip also checked this gives RotateMode2; alone it gives
-            ' RotateMode3.
+            ' RotateMode1.
             If btnRotateH180.Checked Then
                 ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode2
             Else
-                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode3
+                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode1
             End If
 
             btnR90.Checked = False
@@ -530,6 +572,13 @@ Public Class FormEdit
         tbSaturation.SettingValue(ConvertTask.EditConfig.Eq.SaturationValue)
     End Sub
 
+    Private Sub tbEffect_ValueChanged(sender As Object, e As DataEventArgs(Of Long))
+        ConvertTask.EditConfig.Tempo.PerCent = tbSpeed.Value
+        ConvertTask.EditConfig.Eq.BrightValue = tbBrightness.Value
+        ConvertTask.EditConfig.Eq.ContrastValue = tbContrast.Value
+        ConvertTask.EditConfig.Eq.SaturationValue = tbSaturation.Value
+    End Sub
+
     Private Sub btneffectReset_Click(sender As Object, e As EventArgs)
         ' 50 is the midpoint of the sliders' 0 to 100 range set in the designer.
         tbSpeed.Value = 50
@@ -548,6 +597,10 @@ Public Class FormEdit
 
     Private Sub LoadAudio()
         tbVolume.SettingValue(ConvertTask.EditConfig.Volume.PerCent)
+    End Sub
+
+    Private Sub tbVolume_ValueChanged(sender As Object, e As DataEventArgs(Of Long))
+        ConvertTask.EditConfig.Volume.PerCent = e.Data
     End Sub
 
     Private Sub btnAudioReset_Click(sender As Object, e As EventArgs)
@@ -571,7 +624,7 @@ Public Class FormEdit
             Return
         End If
 
-        ConvertTask.CustomWatermarks.Add(New Watermark(Watermark.WatermarkType.Image, imageFile))
+        formEditorWatermarkBindingSource.Add(New Watermark(Watermark.WatermarkType.Image, imageFile))
 
     End Sub
 
@@ -588,7 +641,7 @@ Public Class FormEdit
             Return
         End If
 
-        ConvertTask.CustomWatermarks.Add(New Watermark(name, ConvertTask))
+        formEditorWatermarkBindingSource.Add(New Watermark(name, ConvertTask))
 
     End Sub
 
@@ -604,6 +657,7 @@ Public Class FormEdit
             End If
         End If
         participant_Operate(Me, New EventPlayerOperateTask(PlayerCmd.StopPreview))
+        formEditorWatermarkBindingSource.RemoveCurrent()
 
         Return
 
@@ -615,29 +669,76 @@ Public Class FormEdit
 
     End Sub
 
+    ''' <summary>
+    ''' The slider shows the transparency of the chosen watermark.
+    ''' </summary>
     Private Sub formEditorWatermarkBindingSource_CurrentChanged(sender As Object, e As EventArgs)
-
+        Dim mark = TryCast(formEditorWatermarkBindingSource.Current, Watermark)
+        tbWaterMarkT.SettingValue(If(mark?.Transparency, 50))
+        btnWatermarkRemove.Enabled = mark IsNot Nothing
     End Sub
 
 
     Private Sub formEditorWatermarkBindingSource_CurrentItemChanged(sender As Object, e As EventArgs)
-
+        RefreshPlayer()
     End Sub
 
+    ''' <summary>
+    ''' A new watermark starts at the top left of the frame, at its own size, and is chosen; the list
+    ''' shows one picture per watermark.
+    ''' </summary>
     Private Sub formEditorWatermarkBindingSource_ListChanged(sender As Object, e As ListChangedEventArgs)
-
+        If e.ListChangedType = ListChangedType.ItemAdded Then
+            Dim mark = DirectCast(formEditorWatermarkBindingSource(e.NewIndex), Watermark)
+            mark.ReferenceSize = ConvertTask.Chapter.VideoInfo.VideoSize()
+            If Not mark.IsSetRectangle Then mark.Rectangle = New RectangleF(PointF.Empty, mark.Image.Size)
+            mark.AddToList()
+            formEditorWatermarkBindingSource.Position = e.NewIndex
+        End If
+        panelListWatermark.Controls.Clear()
+        panelListWatermark.AddRangeControl(ConvertTask.CustomWatermarks.Select(Function(mark, index) CreateWatermarkItem(mark, index)).ToArray())
+        formEditorWatermarkBindingSource_PositionChanged(sender, e)
+        RefreshPlayer()
     End Sub
+
+    Private Function CreateWatermarkItem(mark As Watermark, index As Integer) As Control
+        Dim item As New PictureBox With {.Size = New Size(48, 48), .BackgroundImage = mark.Image, .BackgroundImageLayout = ImageLayout.Zoom, .Tag = mark}
+        AddHandler item.Click, Sub() formEditorWatermarkBindingSource.Position = index
+        Return item
+    End Function
 
     Private Sub formEditorWatermarkBindingSource_PositionChanged(sender As Object, e As EventArgs)
-
+        For Each item As PictureBox In panelListWatermark.Controls
+            item.BorderStyle = If(item.Tag Is formEditorWatermarkBindingSource.Current, BorderStyle.FixedSingle, BorderStyle.None)
+        Next
     End Sub
 
+    ''' <summary>
+    ''' The binding source lists the task's watermarks and is the task's WatermarksSource, so the
+    ''' preview follows the chosen one.
+    ''' </summary>
     Private Sub LoadWatermark()
-
+        panelListWatermark = New ListWatermarkStyle.ImageFlowLayoutPanelStartPage With {.Dock = DockStyle.Fill}
+        pnlWaterMark.Controls.Add(panelListWatermark)
+        AddHandler formEditorWatermarkBindingSource.CurrentChanged, AddressOf formEditorWatermarkBindingSource_CurrentChanged
+        AddHandler formEditorWatermarkBindingSource.CurrentItemChanged, AddressOf formEditorWatermarkBindingSource_CurrentItemChanged
+        AddHandler formEditorWatermarkBindingSource.ListChanged, AddressOf formEditorWatermarkBindingSource_ListChanged
+        AddHandler formEditorWatermarkBindingSource.PositionChanged, AddressOf formEditorWatermarkBindingSource_PositionChanged
+        formEditorWatermarkBindingSource.DataSource = ConvertTask.CustomWatermarks
+        ConvertTask.WatermarksSource = formEditorWatermarkBindingSource
+        AddHandler tbWaterMarkT.ValueChanged, AddressOf tbWaterMarkT_ValueChanged
+        AddHandler btnWaterMarkReset.Click, AddressOf btnWatermarkReset_Click
+        formEditorWatermarkBindingSource_CurrentChanged(Me, EventArgs.Empty)
     End Sub
 
     Private Sub tbWaterMarkT_ValueChanged(sender As Object, e As EventArgs)
+        Dim mark = TryCast(formEditorWatermarkBindingSource.Current, Watermark)
+        If mark IsNot Nothing Then mark.Transparency = CInt(tbWaterMarkT.Value)
+        RefreshPlayer()
+    End Sub
 
+    Private Sub TabControl_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl.SelectedIndexChanged
+        RefreshPlayer()
     End Sub
 
     Private Sub WatermarksSourceOnPositionChanged(sender As Object, e As EventArgs)
@@ -648,56 +749,147 @@ Public Class FormEdit
 
 #Region " Subtitle"
 
-    Private Sub LoadSubtitle()
+    ''' <summary>
+    ''' The font, colour and code page chosen for the subtitle.
+    ''' </summary>
+    Private subtitleFont As Font
 
+    Private subtitleColor As Color
+
+    Private subtitleCodePage As Integer
+
+    ''' <summary>
+    ''' Shows the task's subtitle, or the defaults without one; the path comes last, because its
+    ''' change writes the subtitle back from all the controls.
+    ''' </summary>
+    Private Sub LoadSubtitle()
+        Dim font = If(ConvertTask.Subtitle?.SubtitleParams, New FontParam)
+        subtitleFont = New Font(font.font_name, font.font_size)
+        subtitleColor = Color.FromArgb(font.font_color)
+        subtitleCodePage = If(ConvertTask.Subtitle?.CodePage, 0)
+        tbSubtitleT.SettingValue(font.transparency)
+        tbSubtitleP.SettingValue(font.margin_v)
+        SubtitleBtnsChecked(If(font.alignment = 6, "Top", If(font.alignment = 10, "Middle", "Bottom")))
+        cmbSubtitleStyle.SelectedStyle = If(cmbSubtitleStyle.Items.FirstOrDefault(Function(style) StyleParams(style) = font.style), SubtitleStyleColors.Empty)
+        txtSubtitle.Text = ConvertTask.Subtitle?.SubtitlesPath
+        SubtitleBtnsEnabled(ConvertTask.Subtitle IsNot Nothing)
+        If subtitleLoaded Then Return
+        subtitleLoaded = True
+        AddHandler tbSubtitleT.ValueChanged, AddressOf tbSubtitleT_ValueChanged
+        AddHandler tbSubtitleP.ValueChanged, AddressOf tbSubtitleP_ValueChanged
+        AddHandler cmbSubtitleStyle.SelectedItemChanged, AddressOf txtSubtitle_TextChanged
     End Sub
 
-    Private Sub btnSubtitleReset_Click(sender As Object, e As EventArgs)
+    Private subtitleLoaded As Boolean
 
+    Private Sub btnSubtitleReset_Click(sender As Object, e As EventArgs)
+        ConvertTask.Subtitle = Nothing
+        LoadSubtitle()
     End Sub
 
     Private Sub btnSelectPath_Click(sender As Object, e As EventArgs) Handles btnSubtitlePath.Click
-
+        Dim subtitleFile = Filter.SubtitleFiles.BrowseMediaFile()
+        If Not subtitleFile.IsNothing Then txtSubtitle.Text = subtitleFile
     End Sub
 
     Private Sub btnSubtitleFont_Click(sender As Object, e As EventArgs) Handles btnSubtitleFont.Click
-
+        Using dialog As New FontDialog With {.Font = subtitleFont, .Color = subtitleColor, .ShowColor = True}
+            If dialog.ShowDialog(Me) <> DialogResult.OK Then Return
+            subtitleFont = dialog.Font
+            subtitleColor = dialog.Color
+        End Using
+        txtSubtitle_TextChanged(sender, e)
     End Sub
 
+    ''' <summary>
+    ''' Offers the character sets by group; the chosen one is checked.
+    ''' </summary>
     Private Sub btnSubtitleCharset_Click(sender As Object, e As EventArgs) Handles btnSubtitleCharset.Click
-
+        Dim menu As New ContextMenuStrip()
+        For Each charSet In ProfileManager.SubtitleCharSet.CharSets
+            Dim group As New ToolStripMenuItem(charSet.Name)
+            For Each encoding In charSet.Encodings
+                Dim page = CInt(encoding.CodecPage)
+                Dim item As New ToolStripMenuItem(encoding.Name) With {.Checked = page = subtitleCodePage}
+                AddHandler item.Click, Sub()
+                                           subtitleCodePage = page
+                                           txtSubtitle_TextChanged(item, EventArgs.Empty)
+                                       End Sub
+                group.DropDownItems.Add(item)
+            Next
+            menu.Items.Add(group)
+        Next
+        menu.Show(btnSubtitleCharset, 0, btnSubtitleCharset.Height)
     End Sub
 
+    ''' <summary>
+    ''' Looks beside the source for a subtitle file of the same name.
+    ''' </summary>
     Private Sub btnSubtitleSearch_Click(sender As Object, e As EventArgs) Handles btnSubtitleSearch.Click
-
+        Dim found = ConvertTask.FileInfo.Directory.GetFiles(IO.Path.GetFileNameWithoutExtension(ConvertTask.FileInfo.Name) & ".*").
+            FirstOrDefault(Function(file) {".srt", ".ass", ".ssa"}.Contains(file.Extension.ToLowerInvariant()))
+        If found IsNot Nothing Then txtSubtitle.Text = found.FullName
     End Sub
 
-    Private Sub btnSubtitleTop_Click(sender As Object, e As EventArgs) Handles btnSubtitleTop.Click
-
+    Private Sub btnSubtitleTop_Click(sender As Object, e As EventArgs) Handles btnSubtitleTop.Click, btnSubtitleMiddle.Click, btnSubtitleBottom.Click
+        SubtitleBtnsChecked(If(sender Is btnSubtitleMiddle, "Middle", If(sender Is btnSubtitleBottom, "Bottom", "Top")))
+        txtSubtitle_TextChanged(sender, e)
     End Sub
 
     Private Sub tbSubtitleT_ValueChanged(sender As Object, e As EventArgs)
-
+        txtSubtitle_TextChanged(sender, e)
     End Sub
 
     Private Sub tbSubtitleP_ValueChanged(sender As Object, e As EventArgs)
-
+        txtSubtitle_TextChanged(sender, e)
     End Sub
 
+    ''' <summary>
+    ''' Writes the subtitle, as the controls show it, into the task.
+    ''' </summary>
     Private Sub txtSubtitle_TextChanged(sender As Object, e As EventArgs) Handles txtSubtitle.TextChanged
-
+        If subtitleFont Is Nothing Then Return
+        ConvertTask.Subtitle = GetTaskSubtitleInfo(txtSubtitle.Text)
+        SubtitleBtnsEnabled(ConvertTask.Subtitle IsNot Nothing)
     End Sub
 
+    ''' <summary>
+    ''' The subtitle file at path with the chosen code page, font, colour, transparency, place and
+    ''' style; Nothing when there is no such file.
+    ''' </summary>
     Private Function GetTaskSubtitleInfo(path As String) As SubtitleInfo
-        Return Nothing
+        If String.IsNullOrEmpty(path) OrElse Not IO.File.Exists(path) Then Return Nothing
+        Dim style = If(cmbSubtitleStyle.SelectedStyle, SubtitleStyleColors.Empty)
+        Return New SubtitleInfo With {
+            .subtitles_path = path,
+            .subtitles_type = IO.Path.GetExtension(path).TrimStart("."c).ToLowerInvariant(),
+            .codec_page = subtitleCodePage,
+            .subtitle_params = New FontParam With {
+                .font_name = subtitleFont.Name, .font_size = subtitleFont.SizeInPoints, .font_color = subtitleColor.ToArgb(),
+                .transparency = CInt(tbSubtitleT.Value), .margin_v = CInt(tbSubtitleP.Value),
+                .alignment = If(SubtitleBtnTopChecked, 6, If(SubtitleBtnMiddleChecked, 10, 2)), .style = StyleParams(style)}}
+    End Function
+
+    Private Shared Function StyleParams(style As SubtitleStyleColors) As String
+        Return String.Join(",", style.ParamsBorderStyle, style.ParamsOutLine, style.ParamsShadow)
     End Function
 
     Private Sub SubtitleBtnsChecked(ck As String)
-
+        SubtitleBtnTopChecked = ck = "Top"
+        SubtitleBtnMiddleChecked = ck = "Middle"
+        SubtitleBtnBottomChecked = ck = "Bottom"
+        btnSubtitleTop.Checked = SubtitleBtnTopChecked
+        btnSubtitleMiddle.Checked = SubtitleBtnMiddleChecked
+        btnSubtitleBottom.Checked = SubtitleBtnBottomChecked
     End Sub
 
+    ''' <summary>
+    ''' The style controls work only once a subtitle file is chosen.
+    ''' </summary>
     Private Sub SubtitleBtnsEnabled(val As Boolean)
-
+        For Each control As Control In {btnSubtitleFont, btnSubtitleCharset, btnSubtitleTop, btnSubtitleMiddle, btnSubtitleBottom, tbSubtitleT, tbSubtitleP, cmbSubtitleStyle}
+            control.Enabled = val
+        Next
     End Sub
 
 #End Region

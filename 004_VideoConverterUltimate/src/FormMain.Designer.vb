@@ -87,6 +87,12 @@ Partial Class FormMain
         Me.tab_download.Text = "Download"
         Me.tab_download.Visible = False
         '
+        'notifyIcon
+        '
+        Me.notifyIcon.Icon = My.Resources.ProductIcon.Icon
+        Me.notifyIcon.Text = AppInfo.ProductName
+        Me.notifyIcon.Visible = True
+        '
         'MenuMain
         '
         Me.MenuMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.miSettings, Me.miLang, Me.miSep1, Me.miFAQ, Me.miHelp, Me.miSupport, Me.miFeedback, Me.miSep2, Me.miRegister, Me.miUpdate, Me.miSep3, Me.miAbout})

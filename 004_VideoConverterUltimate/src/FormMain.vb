@@ -49,6 +49,12 @@ Public Class FormMain
 
         Me.SetText(str9.Att_Main_Window_Title)
 
+        ' The convert page reports to this window's status bar and is the page shown first.
+        ctp = New ConvertTabPage With {.ConvertStatusBar = Me.ConvertStatusBar}
+        Me.pnlContent.Controls.Add(ctp)
+        LoadTabPages()
+        ShowTabPage(MainPageIndex.Convert)
+
 
     End Sub
 
@@ -159,6 +165,7 @@ Public Class FormMain
             pc.Statusbar.Visible = False
 
             pc.Ni.NTabControl.SelectedTab = Nothing
+            pc.Ni.IsSelected = False
         Next
 
 
@@ -179,6 +186,7 @@ Public Class FormMain
         If Not pc Is Nothing Then
             pc.Page.Visible = True
             pc.Ni.NTabControl.SelectedTab = pc.Page
+            pc.Ni.IsSelected = True
         End If
          
     End Sub
@@ -206,15 +214,17 @@ Public Class FormMain
     End Sub
 
      
-    Private Sub tsmiAbout_Click(sender As Object, e As EventArgs)
+    Private Sub tsmiAbout_Click(sender As Object, e As EventArgs) Handles miAbout.Click
 
 #If BETA = 0 Then
 
         Using af As New FormAbout, af2 As New FormRegister
             ' About is hidden before Register opens so only one dialog is on screen; both are
-            ' disposed when the Using block ends.
+            ' disposed when the Using block ends. Its result ends its modal loop, which Mono keeps
+            ' for a dialog that is only hidden.
             AddHandler af.RegisterClick, Sub()
                                              af.Hide()
+                                             af.DialogResult = DialogResult.Cancel
                                              af2.ShowDialog()
                                          End Sub
             af.ShowDialog()
@@ -232,7 +242,7 @@ Public Class FormMain
 
     End Sub
 
-    Private Sub tsmiSettings_Click(sender As Object, e As EventArgs)
+    Private Sub tsmiSettings_Click(sender As Object, e As EventArgs) Handles miSettings.Click
         Using fs As New FormSetting
             fs.ShowDialog()
         End Using
@@ -240,7 +250,7 @@ Public Class FormMain
 
     End Sub
 
-    Private Sub tsmiRegister_Click(sender As Object, e As EventArgs)
+    Private Sub tsmiRegister_Click(sender As Object, e As EventArgs) Handles miRegister.Click
 
         Using fr As New FormRegister
             fr.ShowDialog()
@@ -273,13 +283,20 @@ Public Class FormMain
         FormMain.Instance.ConvertStatusBar.DecTaskCount()
     End Sub
 
-    Private Sub miUpdate_Click(sender As Object, e As EventArgs)
+    Private Sub miUpdate_Click(sender As Object, e As EventArgs) Handles miUpdate.Click
 
         CheckUpdateQuite()
     End Sub
 
     Private Sub miSupport_Click(sender As Object, e As EventArgs) Handles miSupport.Click
         Utility.LaunchWebPage(Config.UrlFeedback)
+    End Sub
+
+    ''' <summary>
+    ''' A click on the tray icon shows the window again.
+    ''' </summary>
+    Private Sub notifyIcon_MouseClick(sender As Object, e As MouseEventArgs) Handles notifyIcon.MouseClick
+        Me.ActivateMe()
     End Sub
      
 End Class

@@ -31,12 +31,16 @@ Partial Class FormMainApp
         '
         Me.lbTitle.AutoSize = True
         Me.lbTitle.BackColor = System.Drawing.Color.Transparent
+        Me.lbTitle.ForeColor = System.Drawing.Color.White
         Me.lbTitle.Location = New System.Drawing.Point(20, 10)
         Me.lbTitle.Name = "lbTitle"
         '
         'usrCtlTopMenu
         '
-        Me.usrCtlTopMenu.Location = New System.Drawing.Point(300, 10)
+        Me.usrCtlTopMenu.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.usrCtlTopMenu.BackColor = System.Drawing.Color.Transparent
+        Me.usrCtlTopMenu.ForeColor = System.Drawing.Color.White
+        Me.usrCtlTopMenu.Location = New System.Drawing.Point(560, 50)
         Me.usrCtlTopMenu.Name = "usrCtlTopMenu"
         Me.usrCtlTopMenu.Size = New System.Drawing.Size(200, 24)
         '

@@ -8,6 +8,7 @@ Partial Public Class FormMainApp
 
     Public Sub New()
         MyBase.New()
+        InitializeComponent()
         Dim tpl = ConvertUtility.DecodeLic
         With Me
             .AllowDrop = True
@@ -30,6 +31,7 @@ Partial Public Class FormMainApp
                 Me.SetRegisteredStatus()
             Case Else
                 Me.SetTrialStatus()
+                If ShowTrialWarn Then FormTrialReminder.TrialWarn(Me)
         End Select
         Me.SetBitVersion()
     End Sub
@@ -68,7 +70,7 @@ Partial Public Class FormMainApp
         Me.BitVersion = If(Environment.Is64BitProcess, 64, 32)
     End Sub
 
-    Protected Sub ActivateMe()
+    Protected Friend Sub ActivateMe()
         Try
             ' The window is shown, maximized and licence-checked only when ActivateOnce.IsActOpen
             ' is false.
@@ -99,8 +101,8 @@ Partial Public Class FormMainApp
         Try
             If Not Me.DirectExiting Then
                 ' Only OK exits; Cancel keeps the app running.
-                Dim btn0 = MsgBox(Xdoc.Lang.Msg_sureexit, MsgBoxStyle.OkCancel, Xdoc.Lang.AppName)
-                If btn0 = MsgBoxResult.Ok Then
+                Dim btn0 = FormMsgBox.Show(Me, Xdoc.Lang.Msg_sureexit, Xdoc.Lang.AppName, MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
+                If btn0 = DialogResult.OK Then
                     Me.DirectExit()
                 End If
             Else
@@ -111,11 +113,22 @@ Partial Public Class FormMainApp
         End Try
     End Sub
     Protected Sub AppHideToTray()
-        ' Hiding to tray happens only in low power mode, and only from the Normal state.
-        If Not Me.usrCtlTopMenu.CheckBoxIsActivated(XMenukey.XCheckboxAct.btnLowPowerMode) Then Exit Sub
-        If Me.WindowState = FormWindowState.Normal Then
-            Me.WindowState = FormWindowState.Minimized
-            Me.Hide()
+        ' Hiding to tray happens only when CloseToTray is set; the tray icon shows the window again.
+        If Not AppSettings.CloseToTray Then Exit Sub
+        Me.WindowState = FormWindowState.Minimized
+        Me.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' The close button hides the window to the tray when CloseToTray is set; otherwise it exits,
+    ''' asking first when ConfirmOnClose is set.
+    ''' </summary>
+    Protected Overrides Sub OnCloseButtonClicked()
+        If AppSettings.CloseToTray Then
+            Me.AppHideToTray()
+        Else
+            Me.DirectExiting = Not AppSettings.ConfirmOnClose
+            Me.AppExit()
         End If
     End Sub
     Protected Sub DirectExit()
@@ -135,6 +148,13 @@ Partial Public Class FormMainApp
         Me.Left = left
         Me.Top = top
     End Sub
+    ''' <summary>
+    ''' WM_HOTKEY goes to the handler of the hotkey that RegisterHotkey registered.
+    ''' </summary>
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        If Not CommonUtility.keyboard.HotkeyHelper.HandleMessages(m) Then MyBase.WndProc(m)
+    End Sub
+
     Protected Overrides Sub OnLoad(e As EventArgs)
         MyBase.OnLoad(e)
         Me.RegisterHotkey(New Boolean, AppSettings.EnableHotkey)

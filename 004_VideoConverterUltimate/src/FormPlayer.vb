@@ -3,11 +3,30 @@ Imports VideoConverterUltimate.upgrade
 Imports System.Reactive.Linq
 Imports cms = VideoConverterUltimate.FileOperationHelperManager.ConflictModeState
 Imports VideoConverterUltimate.GlassInterop
+Imports VideoConverterUltimate.MediaPlayer
 Partial Public Class FormPlayer
+    Private _playTask As TaskItem
+
+    ''' <summary>
+    ''' The task to play: its converted file once that exists, else its source.
+    ''' </summary>
     Public Property PlayTask As TaskItem
+        Get
+            Return _playTask
+        End Get
+        Set(value As TaskItem)
+            _playTask = value
+            Text = value?.Name
+            PlayerService.SetTask(New PlayerComponents(picPlayer), value)
+            If value IsNot Nothing AndAlso File.Exists(value.TargetFile) Then
+                PlayerService.SetParameters(New PlayerComponents(picPlayer), New Apowersoft.Media.FFMpeg.ConvertTask(value.TargetFile))
+            End If
+        End Set
+    End Property
 
     Public Sub New()
         InitializeComponent()
+        PlayerService.Register(New PlayerComponents(picPlayer) With {.ChkStart = btnPlay, .BtnPrev = btnPre, .BtnNext = btnNext, .TrackProgress = tbProgressBar, .lblTotalTime = lblTotalTime})
     End Sub
 
     Private Sub LoadSkins()
@@ -21,7 +40,17 @@ Partial Public Class FormPlayer
 
     End Sub
 
+    ''' <summary>
+    ''' The picture below the caption; the bottom bar: snapshot, folder and time above the position
+    ''' bar and the play buttons.
+    ''' </summary>
     Private Sub UpdateLayout()
+        Padding = New Padding(1, 32, 1, 1)
+        ' In front, the picture fills what the bar leaves.
+        picPlayer.BringToFront()
+        pnlplayControl.Height = 95
+        pnlBottom.Height = pnlplayControl.Height + 50
+        tbProgressBar.Visible = True
     End Sub
 
     Protected Overrides Sub OnLoad(e As EventArgs)
@@ -34,6 +63,14 @@ Partial Public Class FormPlayer
 
     Protected Overrides Sub OnShown(e As EventArgs)
         MyBase.OnShown(e)
+    End Sub
+
+    ''' <summary>
+    ''' The task plays while the window shows.
+    ''' </summary>
+    Protected Overrides Sub OnVisibleChanged(e As EventArgs)
+        MyBase.OnVisibleChanged(e)
+        If PlayTask IsNot Nothing Then PlayerService.SetPlay(New PlayerComponents(picPlayer), Visible)
     End Sub
 
     Protected Overrides Sub OnFormClosed(e As FormClosedEventArgs)
@@ -63,8 +100,13 @@ Partial Public Class FormPlayer
 
     End Sub
 
+    ''' <summary>
+    ''' Saves the frame on show in the snapshot folder, by default a folder in the pictures folder.
+    ''' </summary>
     Private Sub btnScreenshot_Click(sender As Object, e As EventArgs) Handles btnScreenshot.Click
-
+        Dim folder = AppSettings.OutputDirectory_SnapShot
+        If String.IsNullOrEmpty(folder) Then folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyPictures), AppInfo.ProductName)
+        PlayerService.TakeSnapshot(New PlayerComponents(picPlayer), folder)
     End Sub
 
 

@@ -134,7 +134,27 @@ Public Class FormPlayerMask : Inherits ShadowWindow
     End Sub
 
     Protected Overrides Sub PerformPaint(g As Graphics, rcOuter As RectangleF, rcInner As RectangleF, Optional scaleX As Single = 1F, Optional scaleY As Single = 1F)
+        MyBase.PerformPaint(g, rcOuter, rcInner, scaleX, scaleY)
+        ' A dashed line marks the target; the edges around it are the handles.
+        Using pen As New Pen(Color.White) With {.DashStyle = DashStyle.Dash}
+            g.DrawRectangle(pen, rcInner.X, rcInner.Y, rcInner.Width - 1, rcInner.Height - 1)
+        End Using
+    End Sub
 
+    Protected Overrides Sub OnPaint(e As PaintEventArgs)
+        MyBase.OnPaint(e)
+        PerformPaint(e.Graphics, ClientRectangle, TargetRectangle)
+    End Sub
+
+    Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+        MyBase.OnMouseDown(e)
+        _ptMouseDown = e.Location
+    End Sub
+
+    Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
+        MyBase.OnMouseMove(e)
+        ' Dragging inside the frame moves it.
+        If e.Button = MouseButtons.Left Then Location += New Size(e.X - _ptMouseDown.X, e.Y - _ptMouseDown.Y)
     End Sub
 
     ''' <summary>

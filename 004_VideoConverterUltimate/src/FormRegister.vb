@@ -53,6 +53,11 @@ Partial Public Class FormRegister
     End Sub
 
     Private Sub btnRegister_Click(sender As Object, e As EventArgs) Handles btnRegister.Click
+        ' A refused code is reported and the dialog stays open for another try.
+        If Not RegisterMgr.Register(txtEmail.Text, txtCode.Text) Then
+            FormMsgBox.Show(Me, GetSysString("The registration code was not accepted."), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return
+        End If
         ' OK marks the dialog as accepted. Close also ends it when it was not opened with
         ' ShowDialog.
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -66,6 +71,7 @@ Partial Public Class FormRegister
     End Sub
 
     Private Sub btnBuy_Click(sender As Object, e As EventArgs) Handles btnBuy.Click
+        AppCore.BuyInfo.OpenURL(AppCore.BuyInfo.GetBuyNowUrl(), True)
     End Sub
 
 #End Region

@@ -22,11 +22,26 @@ Public Class FormScheduleTaskCountDown
         Me.FinishTask = task
     End Sub
 
+    ''' <summary>
+    ''' Counts down the action chosen for after converting (AppSettings.ConvertFinishTask) and gives
+    ''' it back when the countdown runs out or OK is pressed; Cancel gives None. With no action
+    ''' chosen nothing is shown.
+    ''' </summary>
+    Public Shared Function CountDownFinishTask(ByVal owner As IWin32Window) As AppSettings.FinishTask
+        Dim task As AppSettings.FinishTask = AppSettings.ConvertFinishTask
+        If task = AppSettings.FinishTask.None Then Return task
+        Using countDown As New FormScheduleTaskCountDown(task)
+            Return If(countDown.ShowDialog(owner) = DialogResult.OK, task, AppSettings.FinishTask.None)
+        End Using
+    End Function
+
     Private Sub LoadSkins()
     End Sub
 
     Private Sub UpdateLanguage()
         Me.Text = ResStrings.lbScheduleTaskSetting
+        btnOK.Text = GetSysString("OK")
+        btnCancel.Text = GetSysString("CANCEL")
     End Sub
 
     Protected Overrides Sub OnCloseButtonClicked()
@@ -37,6 +52,7 @@ Public Class FormScheduleTaskCountDown
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         MyBase.OnLoad(e)
 
+        UpdateLanguage()
         UpdateDesc()
 
         Me.Timer1.Interval = 1000

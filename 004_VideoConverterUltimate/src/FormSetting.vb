@@ -30,11 +30,11 @@ Partial Public Class FormSetting
     End Sub
     Private Sub UpdateLanguage()
     End Sub
-    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
 
-    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
         If Not SaveAllConfigs() Then
             ' Clearing DialogResult keeps a modal dialog open after this handler returns, so the
             ' user can correct the settings that failed to save.
@@ -51,9 +51,19 @@ Partial Public Class FormSetting
     End Sub
 
     Private Sub InitializeOptionsPages()
+        optCtrls = New Dictionary(Of PageIndex, TabPageCtrls) From {
+            {PageIndex.Convert, New TabPageCtrls With {.TabPage = New ConvertSettingsTabPage With {.Dock = DockStyle.Fill}, .TileLabel = lbConvert}}}
+        For Each pc In optCtrls.Values
+            pnlPages.Controls.Add(pc.TabPage)
+        Next
+        SelectPage(PageIndex.Convert)
     End Sub
 
     Private Sub SelectPage(ByVal pageIndex As PageIndex)
+        For Each kv In optCtrls
+            kv.Value.TabPage.Visible = kv.Key = pageIndex
+            kv.Value.TileLabel.ForeColor = If(kv.Key = pageIndex, SystemColors.ControlText, SystemColors.GrayText)
+        Next
     End Sub
     Private Sub UpdateLayout()
     End Sub
@@ -61,6 +71,10 @@ Partial Public Class FormSetting
     ''' A False result makes btnOK_Click keep the dialog open instead of closing it.
     ''' </summary>
     Private Function SaveAllConfigs() As Boolean
+        For Each pc In optCtrls.Values
+            If pc.TabPage.NeedSaveConfig AndAlso Not pc.TabPage.SaveConfigs() Then Return False
+        Next
+        AppSettings.Save()
         Return True
     End Function
 End Class

@@ -61,6 +61,14 @@ Partial Class FormSettingPreset
         Me.Panel1.Controls.Add(Me.pnlVideo)
         Me.Panel1.Controls.Add(Me.btnCancel)
         Me.Panel1.Controls.Add(Me.btnOK)
+        Me.Panel1.Controls.Add(Me.lbAudioEnc)
+        Me.Panel1.Controls.Add(Me.cmbAudioEnc)
+        Me.Panel1.Controls.Add(Me.lbChannel)
+        Me.Panel1.Controls.Add(Me.cmbChannel)
+        Me.Panel1.Controls.Add(Me.lbAudioBitRate)
+        Me.Panel1.Controls.Add(Me.cmbAudioBitRate)
+        Me.Panel1.Controls.Add(Me.lbSampleRate)
+        Me.Panel1.Controls.Add(Me.cmbSampleRate)
         Me.Panel1.Location = New System.Drawing.Point(0, 24)
         Me.Panel1.Margin = New System.Windows.Forms.Padding(1, 5, 1, 5)
         Me.Panel1.Name = "Panel1"
@@ -82,6 +90,13 @@ Partial Class FormSettingPreset
         Me.pnlVideo.Controls.Add(Me.pnlQuality)
         Me.pnlVideo.Controls.Add(Me.CustLabel1)
         Me.pnlVideo.Controls.Add(Me.lblVideoCodec)
+        Me.pnlVideo.Controls.Add(Me.cmbVideoEnc)
+        Me.pnlVideo.Controls.Add(Me.lbBitRate)
+        Me.pnlVideo.Controls.Add(Me.cmbBitRate)
+        Me.pnlVideo.Controls.Add(Me.lbResolution)
+        Me.pnlVideo.Controls.Add(Me.cmbResolution)
+        Me.pnlVideo.Controls.Add(Me.lbFrame)
+        Me.pnlVideo.Controls.Add(Me.cmbFrame)
         Me.pnlVideo.Location = New System.Drawing.Point(16, 11)
         Me.pnlVideo.Name = "pnlVideo"
         Me.pnlVideo.Size = New System.Drawing.Size(497, 131)
@@ -155,7 +170,7 @@ Partial Class FormSettingPreset
         '
         'lbResolution
         '
-        Me.lbResolution.Location = New System.Drawing.Point(28, 220)
+        Me.lbResolution.Location = New System.Drawing.Point(12, 74)
         Me.lbResolution.Name = "lbResolution"
         Me.lbResolution.SkinKeyName = "SettingPresetForm.Resolution"
         Me.lbResolution.Size = New System.Drawing.Size(125, 20)
@@ -164,7 +179,7 @@ Partial Class FormSettingPreset
         '
         'lbBitRate
         '
-        Me.lbBitRate.Location = New System.Drawing.Point(28, 199)
+        Me.lbBitRate.Location = New System.Drawing.Point(12, 53)
         Me.lbBitRate.Name = "lbBitRate"
         Me.lbBitRate.SkinKeyName = "SettingPresetForm.BitRate"
         Me.lbBitRate.Size = New System.Drawing.Size(125, 20)
@@ -173,7 +188,7 @@ Partial Class FormSettingPreset
         '
         'lbFrame
         '
-        Me.lbFrame.Location = New System.Drawing.Point(28, 241)
+        Me.lbFrame.Location = New System.Drawing.Point(12, 95)
         Me.lbFrame.Name = "lbFrame"
         Me.lbFrame.SkinKeyName = "SettingPresetForm.FrameRate"
         Me.lbFrame.Size = New System.Drawing.Size(125, 20)
@@ -182,7 +197,7 @@ Partial Class FormSettingPreset
         '
         'lbSampleRate
         '
-        Me.lbSampleRate.Location = New System.Drawing.Point(28, 302)
+        Me.lbSampleRate.Location = New System.Drawing.Point(28, 240)
         Me.lbSampleRate.Name = "lbSampleRate"
         Me.lbSampleRate.SkinKeyName = "SettingPresetForm.SampleRate"
         Me.lbSampleRate.Size = New System.Drawing.Size(125, 20)
@@ -191,7 +206,7 @@ Partial Class FormSettingPreset
         '
         'lbAudioBitRate
         '
-        Me.lbAudioBitRate.Location = New System.Drawing.Point(28, 282)
+        Me.lbAudioBitRate.Location = New System.Drawing.Point(28, 219)
         Me.lbAudioBitRate.Name = "lbAudioBitRate"
         Me.lbAudioBitRate.SkinKeyName = "SettingPresetForm.AudioBitRate"
         Me.lbAudioBitRate.Size = New System.Drawing.Size(125, 20)
@@ -200,7 +215,7 @@ Partial Class FormSettingPreset
         '
         'lbChannel
         '
-        Me.lbChannel.Location = New System.Drawing.Point(28, 261)
+        Me.lbChannel.Location = New System.Drawing.Point(28, 198)
         Me.lbChannel.Name = "lbChannel"
         Me.lbChannel.SkinKeyName = "SettingPresetForm.Channel"
         Me.lbChannel.Size = New System.Drawing.Size(125, 20)
@@ -246,7 +261,7 @@ Partial Class FormSettingPreset
         Me.cmbVideoEnc.DropDownHeight = 200
         Me.cmbVideoEnc.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbVideoEnc.ForeColor = System.Drawing.Color.Black
-        Me.cmbVideoEnc.Location = New System.Drawing.Point(164, 83)
+        Me.cmbVideoEnc.Location = New System.Drawing.Point(148, 32)
         Me.cmbVideoEnc.Name = "cmbVideoEnc"
         Me.cmbVideoEnc.SelectedIndex = -1
         Me.cmbVideoEnc.SelectedItem = Nothing
@@ -260,7 +275,7 @@ Partial Class FormSettingPreset
         Me.cmbBitRate.DropDownHeight = 200
         Me.cmbBitRate.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbBitRate.ForeColor = System.Drawing.Color.Black
-        Me.cmbBitRate.Location = New System.Drawing.Point(164, 199)
+        Me.cmbBitRate.Location = New System.Drawing.Point(148, 53)
         Me.cmbBitRate.Name = "cmbBitRate"
         Me.cmbBitRate.SelectedIndex = -1
         Me.cmbBitRate.SelectedItem = Nothing
@@ -274,7 +289,7 @@ Partial Class FormSettingPreset
         Me.cmbResolution.DropDownHeight = 200
         Me.cmbResolution.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbResolution.ForeColor = System.Drawing.Color.Black
-        Me.cmbResolution.Location = New System.Drawing.Point(164, 220)
+        Me.cmbResolution.Location = New System.Drawing.Point(148, 74)
         Me.cmbResolution.Name = "cmbResolution"
         Me.cmbResolution.SelectedIndex = -1
         Me.cmbResolution.SelectedItem = Nothing
@@ -288,7 +303,7 @@ Partial Class FormSettingPreset
         Me.cmbFrame.DropDownHeight = 200
         Me.cmbFrame.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbFrame.ForeColor = System.Drawing.Color.Black
-        Me.cmbFrame.Location = New System.Drawing.Point(164, 241)
+        Me.cmbFrame.Location = New System.Drawing.Point(148, 95)
         Me.cmbFrame.Name = "cmbFrame"
         Me.cmbFrame.SelectedIndex = -1
         Me.cmbFrame.SelectedItem = Nothing
@@ -302,7 +317,7 @@ Partial Class FormSettingPreset
         Me.cmbAudioBitRate.DropDownHeight = 200
         Me.cmbAudioBitRate.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbAudioBitRate.ForeColor = System.Drawing.Color.Black
-        Me.cmbAudioBitRate.Location = New System.Drawing.Point(164, 282)
+        Me.cmbAudioBitRate.Location = New System.Drawing.Point(164, 219)
         Me.cmbAudioBitRate.Name = "cmbAudioBitRate"
         Me.cmbAudioBitRate.SelectedIndex = -1
         Me.cmbAudioBitRate.SelectedItem = Nothing
@@ -316,7 +331,7 @@ Partial Class FormSettingPreset
         Me.cmbChannel.DropDownHeight = 200
         Me.cmbChannel.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbChannel.ForeColor = System.Drawing.Color.Black
-        Me.cmbChannel.Location = New System.Drawing.Point(164, 261)
+        Me.cmbChannel.Location = New System.Drawing.Point(164, 198)
         Me.cmbChannel.Name = "cmbChannel"
         Me.cmbChannel.SelectedIndex = -1
         Me.cmbChannel.SelectedItem = Nothing
@@ -330,7 +345,7 @@ Partial Class FormSettingPreset
         Me.cmbSampleRate.DropDownHeight = 200
         Me.cmbSampleRate.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbSampleRate.ForeColor = System.Drawing.Color.Black
-        Me.cmbSampleRate.Location = New System.Drawing.Point(164, 302)
+        Me.cmbSampleRate.Location = New System.Drawing.Point(164, 240)
         Me.cmbSampleRate.Name = "cmbSampleRate"
         Me.cmbSampleRate.SelectedIndex = -1
         Me.cmbSampleRate.SelectedItem = Nothing

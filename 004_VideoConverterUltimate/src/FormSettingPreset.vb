@@ -62,11 +62,18 @@ Public Class FormSettingPreset
     End Sub
 
     Private Sub LoadSkins()
-
+        For Each btn In {btnOK, btnCancel}
+            btn.DrawText = True
+            btn.NormalBackColor = Color.White
+            btn.NormalBorderColor = Color.Gray
+        Next
     End Sub
 
     Private Sub ChangLang()
-
+        btnOK.NormalText = GetSysString("OK")
+        btnCancel.NormalText = GetSysString("CANCEL")
+        btnOK.Invalidate()
+        btnCancel.Invalidate()
     End Sub
 
 
@@ -86,7 +93,39 @@ Public Class FormSettingPreset
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         MyBase.OnLoad(e)
+        LoadSkins()
+        ChangLang()
+        ' The custom preset starts as a copy of the profile's chosen preset.
+        Dim custom As New ProfilePreset(CurProfile.Presets(0)) With {.Name = DefaultProfile.CustomMode.ToString()}
+        Profiles = {New Profile(CurProfile) With {.Presets = {custom}}}
+        Fill(cmbVideoEnc, If(CurProfile.Videos, {}).Select(Function(v) v.Codec), custom.Video.Codec)
+        Fill(cmbBitRate, DefaultVideoBitRate, custom.Video.BitRate)
+        Fill(cmbResolution, DefaultVideoResolution, custom.Video.Width & "x" & custom.Video.Height)
+        Fill(cmbFrame, DefaultVideoFrameRate, custom.Video.FrameRate)
+        Fill(cmbAudioEnc, If(CurProfile.Audios, {}).Select(Function(a) a.Codec), custom.Audio.Codec)
+        Fill(cmbChannel, DefaultAudioChannel, custom.Audio.Channels)
+        Fill(cmbSampleRate, DefaultAudioSampleRate, custom.Audio.SampleRate)
+        Fill(cmbAudioBitRate, DefaultAudioBitRate, custom.Audio.BitRate)
     End Sub
+
+    ''' <summary>
+    ''' Lists items in box and selects the one whose text (up to a space) is value, e.g. "2 (Stereo)"
+    ''' for "2"; a value not listed selects nothing.
+    ''' </summary>
+    Private Shared Sub Fill(ByVal box As GImageComboBox, ByVal items As IEnumerable, ByVal value As String)
+        box.Items.Clear()
+        For Each item In items
+            box.Items.Add(item)
+        Next
+        box.SelectedItem = box.Items.FirstOrDefault(Function(i) String.Equals(i.ToString().Split(" "c)(0), value, StringComparison.OrdinalIgnoreCase))
+    End Sub
+
+    ''' <summary>
+    ''' The text of the box's choice, or current when nothing is chosen.
+    ''' </summary>
+    Private Shared Function Picked(ByVal box As GImageComboBox, ByVal current As String) As String
+        Return If(box.SelectedItem Is Nothing, current, box.SelectedItem.ToString())
+    End Function
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles btnCancel.Click
@@ -99,9 +138,22 @@ Public Class FormSettingPreset
         ' First throws if no profile holds a preset whose Name equals the custom-mode value, or if
         ' Profiles is Nothing.
         Dim preset = Profiles.First(
-                Function(profile) profile.Presets.Any(Function(p) Equals(p.Name, CInt(DefaultProfile.CustomMode)))
-            ).Presets.First(Function(p) Equals(p.Name, CInt(DefaultProfile.CustomMode)))
+                Function(profile) profile.Presets.Any(Function(p) Equals(p.Name, DefaultProfile.CustomMode.ToString()))
+            ).Presets.First(Function(p) Equals(p.Name, DefaultProfile.CustomMode.ToString()))
 
+        preset.Video.Codec = Picked(cmbVideoEnc, preset.Video.Codec)
+        preset.Video.BitRate = Picked(cmbBitRate, preset.Video.BitRate)
+        Dim size = Picked(cmbResolution, preset.Video.Width & "x" & preset.Video.Height).Split("x"c, "X"c)
+        preset.Video.Width = size(0)
+        preset.Video.Height = size(1)
+        preset.Video.FrameRate = Picked(cmbFrame, preset.Video.FrameRate)
+        preset.Audio.Codec = Picked(cmbAudioEnc, preset.Audio.Codec)
+        ' Channel layouts count their subwoofer: "5.1" is 6 channels.
+        If cmbChannel.SelectedItem IsNot Nothing Then preset.Audio.Channels = CStr(Math.Ceiling(Val(cmbChannel.SelectedItem.ToString())))
+        preset.Audio.SampleRate = Picked(cmbSampleRate, preset.Audio.SampleRate)
+        preset.Audio.BitRate = Picked(cmbAudioBitRate, preset.Audio.BitRate)
+        CurProfile = Profiles.First(Function(profile) profile.Presets.Contains(preset))
+        Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 

@@ -199,9 +199,21 @@ Public Class FormSkinFrameMain
 })
     End Sub
 
+    ''' <summary>
+    ''' The frame's buttons, then the menu button (three bars) and the store button (a bag).
+    ''' </summary>
     Protected Overrides Sub DrawButtons(ByVal graphics As Graphics)
         If Not DesignMode Then
             MyBase.DrawButtons(graphics)
+            Using pen As New Pen(WinTitleBrush, 1.5F)
+                Dim rect As Rectangle = DrawButtonBack(graphics, Me.GetMenuButtonRect, Me.mouseHoverBtnMenu_, Me.mouseDownBtnMenu_)
+                For y As Integer = rect.Top To rect.Bottom Step rect.Height \ 2
+                    graphics.DrawLine(pen, rect.Left, y, rect.Right, y)
+                Next
+                rect = DrawButtonBack(graphics, Me.GetStoreButtonRect, Me.mouseHoverBtnStore_, Me.mouseDownBtnStore_)
+                graphics.DrawRectangle(pen, rect.Left, rect.Top + 4, rect.Width, rect.Height - 4)
+                graphics.DrawArc(pen, rect.Left + 2, rect.Top, rect.Width - 4, 8, 180, 180)
+            End Using
         End If
     End Sub
 
@@ -210,13 +222,13 @@ Public Class FormSkinFrameMain
             ' The measured text includes the extra "test", so centering uses a wider width than
             ' the drawn title. For example, a title rect at left 0 and width 900 with a measured
             ' width of 150 gives x = 450 - 75 - 21 = 354.
-            Dim rectangleF As SizeF = graphics.MeasureString("Html5 Video Converter"+"test", Me.TitleFont)
+            Dim rectangleF As SizeF = graphics.MeasureString(Me.Text+"test", Me.TitleFont)
             Dim rectangle As Rectangle = Me.GetTitleRect
             Dim x As Single = ((rectangle.Left + (rectangle.Width \ 2)) - (rectangleF.Width \ 2))
             x=x - 21
             ' The baseline is placed 10 px above the vertical center of the title rect.
             Dim y As Single = (rectangle.Top + ((rectangle.Height \ 2) - 10))
-            graphics.DrawString("Html5 Video Converter", Me.TitleFont, WinTitleBrush, CSng((x)), CSng((y)))
+            graphics.DrawString(Me.Text, Me.TitleFont, WinTitleBrush, CSng((x)), CSng((y)))
             
         End If
     End Sub
@@ -229,8 +241,10 @@ Public Class FormSkinFrameMain
     End Function
 
     Protected Overrides Function GetMaxButtonRect() As Rectangle
-        ' Nothing yields an empty rectangle at 0,0, so no maximize button area exists.
-        Return Nothing
+        ' The maximize button takes the place the base frame gives the minimize button, which
+        ' GetMinButtonRect moves one place left.
+        Dim rectangle As Rectangle = MyBase.GetMinButtonRect
+        Return New Rectangle(rectangle.Left, Me.buttonTopMargin, (FormSkinFrameMain.buttonSize.Width + Me.buttonInnerSpacing), FormSkinFrameMain.buttonSize.Height)
     End Function
 
     Protected Function GetMenuButtonRect() As Rectangle
@@ -391,7 +405,11 @@ Public Class FormSkinFrameMain
 
     End Sub
 
+    ''' <summary>
+    ''' Opens the store's page for buying the product.
+    ''' </summary>
     Protected Overridable Sub OnStoreButtonClicked()
+        Utility.LaunchWebPage(AppCore.BuyInfo.GetBuyNowUrl())
     End Sub
 
     Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)

@@ -86,6 +86,28 @@ Public Class FormSkinFramePop
         End If
     End Sub
 
+    ''' <summary>
+    ''' The caption: the dialog's title in the header row, and its buttons.
+    ''' </summary>
+    Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+        MyBase.OnPaint(e)
+        e.Graphics.DrawString(Text, TitleFont, WinTitleBrush, GetTitleRect(), TitleTextFormat)
+        DrawButtons(e.Graphics)
+    End Sub
+
+    ''' <summary>
+    ''' A modal dialog opened over the main window puts the main window's disable mask between the
+    ''' two while it is open.
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        MyBase.OnLoad(e)
+        Dim main As FormSkinFrameMain = Application.OpenForms.OfType(Of FormSkinFrameMain)().FirstOrDefault(Function(f) f.Visible)
+        If Modal AndAlso main IsNot Nothing AndAlso main.AutoDisableMask AndAlso Not main.OwnedForms.OfType(Of FormDisableMask)().Any() Then
+            main.ShowDisableMask(True, Me)
+            AddHandler FormClosed, Sub() main.ShowDisableMask(False, Me)
+        End If
+    End Sub
+
     Protected Sub SetFormIcon(ByVal icon As Icon)
         Me.Icon = icon
     End Sub

@@ -8,19 +8,25 @@ Public Class FormTrialReminder
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call.
+        UpdateLanguage()
     End Sub
 
     Private Sub LoadSkins()
     End Sub
 
     Private Sub UpdateLanguage()
+        SetLimit1Text()
+        SetLimit2Text()
     End Sub
 
+    ''' <summary>
+    ''' The first limit matches the Evaluate button: a trial converts 3 minutes, shown highlighted.
+    ''' </summary>
     Private Sub SetLimit1Text()
-        
+        lbLimit1.SetTexts({GetSysString("Convert")}, {GetSysString("3 minutes")})
     End Sub
     Private Sub SetLimit2Text()
-        
+        lbLimit2.Text = GetSysString(lbLimit2.Text)
     End Sub
 
     Protected Overrides Sub OnShown(ByVal e As EventArgs)
@@ -31,6 +37,7 @@ Public Class FormTrialReminder
  
     Private Sub btnPurchase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPurchase.Click
         VersionRes.PurchaseNow(VersionRes.GetProductName(), "VCU-Old-Purchase")
+        AppCore.BuyInfo.OpenURL(AppCore.BuyInfo.GetBuyNowUrl(), True)
     End Sub
 
     Private Sub btnEvaluate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEvaluate.Click
@@ -40,6 +47,9 @@ Public Class FormTrialReminder
 
     Private Sub btnRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRegister.Click
         VersionRes.OpenAuthorizeForm()
+        Using fr As New FormRegister
+            fr.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub pnlContent_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
@@ -48,6 +58,12 @@ Public Class FormTrialReminder
     Private Sub UpdateLayout()
     End Sub
 
+    ''' <summary>
+    ''' Shows the reminder over caller until Evaluate closes it.
+    ''' </summary>
     Public Shared Sub TrialWarn(ByVal caller As System.Windows.Forms.Form)
+        Using reminder As New FormTrialReminder
+            reminder.ShowDialog(caller)
+        End Using
     End Sub
 End Class

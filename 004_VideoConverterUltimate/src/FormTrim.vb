@@ -40,6 +40,8 @@ Public Class FormTrim
     Private Sub BindingControlData()
         AddHandler tbProgressBar.ValueChanged, AddressOf Me.tbProgressBar_ValueChanged
         AddHandler tbProgressBar.ValueChangeEnded, AddressOf Me.tbProgressBar_ValueChangeEnded
+        ' The form opens on the whole source with no segments, as Reset leaves it.
+        btnTrimReset_Click(Me, EventArgs.Empty)
     End Sub
 
     Private Sub tbProgressBar_ValueChanged(ByVal sender As Object, ByVal args As DataEventArgs(Of Long))
@@ -107,6 +109,7 @@ Public Class FormTrim
 
     Private Sub btnTrimReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReset.Click
         cmbTrimPreferences.Items.Clear()
+        cmbTrimPreferences.Items.AddRange([Enum].GetNames(GetType(CutClipsStyle)))
         clips.Clear()
         EditTask.Reset()
         EditTask.CutClips = clips.Clips.ToArray
@@ -130,10 +133,22 @@ Public Class FormTrim
 
     Private Sub LoadTrim()
         ' This converts the first clip's times to milliseconds, e.g. 1:02:03.004 gives 3723004.
-        ' CutClips must hold at least one clip here.
-        UpDownTrimStart.Value = EditTask.CutClips(0).Start.Hours * 3600000 + EditTask.CutClips(0).Start.Minutes * 60000 + EditTask.CutClips(0).Start.Seconds * 1000 + EditTask.CutClips(0).Start.Milliseconds
-        UpDownTrimStop.Value = EditTask.CutClips(0).[Stop].Hours * 3600000 + EditTask.CutClips(0).[Stop].Minutes * 60000 + EditTask.CutClips(0).[Stop].Seconds * 1000 + EditTask.CutClips(0).[Stop].Milliseconds
+        ' With no clip it shows the task's start and stop, the whole source after a reset.
+        Dim clip As CutClip = If(EditTask.CutClips.FirstOrDefault(), New CutClip(ConvertTask.StartTime, ConvertTask.StopTime))
+        UpDownTrimStart.Value = clip.Start.Hours * 3600000 + clip.Start.Minutes * 60000 + clip.Start.Seconds * 1000 + clip.Start.Milliseconds
+        UpDownTrimStop.Value = clip.[Stop].Hours * 3600000 + clip.[Stop].Minutes * 60000 + clip.[Stop].Seconds * 1000 + clip.[Stop].Milliseconds
     End Sub 'LoadTrim
+
+    ''' <summary>
+    ''' The boxes hold milliseconds; Add reads them from the task's StartTime and StopTime.
+    ''' </summary>
+    Private Sub UpDownTrimStart_ValueChanged(ByVal sender As Object, ByVal e As DataEventArgs(Of Long)) Handles UpDownTrimStart.ValueChanged
+        ConvertTask.StartTime = TimeSpan.FromMilliseconds(e.Data)
+    End Sub
+
+    Private Sub UpDownTrimStop_ValueChanged(ByVal sender As Object, ByVal e As DataEventArgs(Of Long)) Handles UpDownTrimStop.ValueChanged
+        ConvertTask.StopTime = TimeSpan.FromMilliseconds(e.Data)
+    End Sub
 
     Private suppressTrimUpDownValueChanged As Boolean = False
     ''' <summary>

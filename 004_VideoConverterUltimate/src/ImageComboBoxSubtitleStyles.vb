@@ -22,6 +22,8 @@ Public Class ImageComboBoxSubtitleStyles
         ' Far/Far puts sample text at the bottom-right; NoFontFallback leaves glyphs the font
         ' lacks unsubstituted.
         _stringFormat = New StringFormat() With {.Alignment = StringAlignment.Far, .LineAlignment = StringAlignment.Far, .Trimming = StringTrimming.Character, .FormatFlags = StringFormatFlags.NoFontFallback}
+        ' The plain style first, then one style for each colour.
+        Items = New ReadOnlyCollection(Of SubtitleStyleColors)({SubtitleStyleColors.Empty}.Concat(_styles(0)).ToList())
     End Sub
 
 #End Region

@@ -43,10 +43,11 @@ Public Module Initialization
     End Sub
 
     ''' <summary>
-    ''' Gets log4net logger.
+    ''' Configures log4net (messages go to the console) and gets the logger.
     ''' </summary>
     <MethodImpl(MethodImplOptions.NoInlining)> _
     Private Sub InitializeLog4Net()
+        log4net.Config.BasicConfigurator.Configure()
         ' log4net hands back the logger cached under this name, so refetching it here gives
         ' the same logger as the field initializer.
         AnotarLogger = LogManager.GetLogger(NameOf(AnotarLogger))

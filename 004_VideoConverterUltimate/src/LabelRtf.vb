@@ -6,6 +6,13 @@ Public Class LabelRtf
 
     Private components As System.ComponentModel.IContainer
 
+    ''' <summary>
+    ''' The label takes its parent's background, so it accepts a transparent BackColor.
+    ''' </summary>
+    Public Sub New()
+        SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+    End Sub
+
     Protected Overrides Sub Dispose(disposing As Boolean)
         If disposing AndAlso (Not components Is Nothing) Then
             components.Dispose()
@@ -137,11 +144,18 @@ Public Class LabelRtf
 
     Protected Overrides ReadOnly Property CreateParams As CreateParams
         Get
-            'if we remember correctly something about dll loading order was the reason for LoadLibrary()
-            LoadLibrary("msftedit.dll")
-
             'piece of the rich text box wrapper
             Dim cp As CreateParams = MyBase.CreateParams
+
+            'if we remember correctly something about dll loading order was the reason for LoadLibrary()
+            ' Where the library cannot be loaded (Mono has no kernel32 LoadLibrary), the base
+            ' rich text box class stays.
+            Try
+                If LoadLibrary("msftedit.dll") = IntPtr.Zero Then Return cp
+            Catch ex As Exception When TypeOf ex Is EntryPointNotFoundException OrElse TypeOf ex Is DllNotFoundException
+                Return cp
+            End Try
+            nativeRichEdit = True
             ' The RICHEDIT50W window class is registered by msftedit.dll, so the library must be
             ' loaded before the handle is created.
             cp.ClassName = "RICHEDIT50W"
@@ -151,7 +165,16 @@ Public Class LabelRtf
 
 #Region "message handling"
 
+    ''' <summary>
+    ''' True once msftedit.dll is loaded; only that native window gets the message handling below.
+    ''' </summary>
+    Private nativeRichEdit As Boolean
+
     Protected Overrides Sub WndProc(ByRef m As Message)
+        If Not nativeRichEdit Then
+            MyBase.WndProc(m)
+            Return
+        End If
         Select Case m.Msg
 
             ' The message never reaches the base class, so the default focus handling is skipped.

@@ -23,33 +23,51 @@ Partial Public Class NavigationItem
 		InitializeComponent()
 
 		' 在 InitializeComponent() 调用之后添加任何初始化。
+		UpdateBackColor()
 
 	End Sub
 
 	Private Sub DrawImage(ByVal graphics As System.Drawing.Graphics)
+		Dim img As Image = If(MouseIsOn OrElse IsSelected, If(HoverImage, NormalImage), NormalImage)
+		If img IsNot Nothing Then graphics.DrawImage(img, GetImageRect())
 	End Sub
 
 	Private Sub DrawText(ByVal graphics As System.Drawing.Graphics)
+		graphics.DrawString(Text, Font, If(MouseIsOn OrElse IsSelected, hoverTextBrush, normalTextBrush), GetTextRect(), textStrFormat)
 	End Sub
 
+	''' <summary>
+	''' The image sits at the left, centred vertically; an item without one has an empty rectangle.
+	''' </summary>
 	Private Function GetImageRect() As Rectangle
-		Return Nothing
+		If NormalImage Is Nothing Then Return Rectangle.Empty
+		Return New Rectangle(8, (Height - ImageSize.Height) \ 2, ImageSize.Width, ImageSize.Height)
 	End Function
 
 	Private Function GetTextRect() As Rectangle
-		Return Nothing
+		Dim imageRect As Rectangle = GetImageRect()
+		Return New Rectangle(imageRect.Right, 0, Width - imageRect.Right, Height)
 	End Function
 
 	Private Sub OnIsCheckedChanged()
+		UpdateBackColor()
+		RaiseEvent IsSelectedChanged(Me, EventArgs.Empty)
 	End Sub
 
 	Protected Overrides Sub OnMouseEnter(ByVal e As System.EventArgs)
+		MyBase.OnMouseEnter(e)
+		MouseIsOn = True
 	End Sub
 
 	Protected Overrides Sub OnMouseLeave(ByVal e As System.EventArgs)
+		MyBase.OnMouseLeave(e)
+		MouseIsOn = False
 	End Sub
 
 	Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
+		MyBase.OnPaint(e)
+		DrawImage(e.Graphics)
+		DrawText(e.Graphics)
 	End Sub
 
 	Private Sub StartAnimating()
@@ -104,37 +122,48 @@ Partial Public Class NavigationItem
 #Region "Properties"
 	Public Property HoverImage() As System.Drawing.Image
 		 Get
-			 Return Nothing
+			 Return hoverImage_
 		 End Get
 		 Set(ByVal Value As System.Drawing.Image)
+			 hoverImage_ = Value
+			 Invalidate()
 		 End Set
 	End Property
 
 	Public Property IsSelected() As Boolean
 		 Get
-			 Return True
+			 Return IsSelected_
 		 End Get
 		 Set(ByVal Value As Boolean)
+			 If IsSelected_ = Value Then Return
+			 IsSelected_ = Value
+			 OnIsCheckedChanged()
 		 End Set
 	End Property
 
 	Private Property MouseIsOn() As Boolean
 		 Get
-			 Return True
+			 Return mouseIsOn_
 		 End Get
 		 Set(ByVal Value As Boolean)
+			 mouseIsOn_ = Value
+			 UpdateBackColor()
 		 End Set
 	End Property
 
 	Public Property NormalImage() As System.Drawing.Image
 		 Get
-			 Return Nothing
+			 Return normalImage_
 		 End Get
 		 Set(ByVal Value As System.Drawing.Image)
+			 normalImage_ = Value
+			 Invalidate()
 		 End Set
 	End Property
 #End Region
 
 	Private Sub UpdateBackColor()
+		BackColor = If(MouseIsOn OrElse IsSelected, Images.NavigationItemHoverBackColor, Images.NavigationItemNormalBackColor)
+		Invalidate()
 	End Sub
 End Class

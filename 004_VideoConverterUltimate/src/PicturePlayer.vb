@@ -1,10 +1,28 @@
+Imports VideoConverterUltimate.MediaPlayer
+
 Public Class PicturePlayer
     Inherits PictureBox
 
+    Private _fileName As String
+
+    Public Sub New()
+        SizeMode = PictureBoxSizeMode.Zoom
+    End Sub
+
     ''' <summary>
-    ''' The file shown by the player.
+    ''' The file shown by the player; setting it loads the file into this picture box's player.
     ''' </summary>
     Public Property FileName As String
+        Get
+            Return _fileName
+        End Get
+        Set(value As String)
+            _fileName = value
+            Dim components As New PlayerComponents(Me)
+            If Not Zenvitor.Components.GlobalPlayerComponents.ComponentsCache.ContainsKey(Me) Then PlayerService.Register(components)
+            PlayerService.SetParameters(components, If(String.IsNullOrEmpty(value), Nothing, New Apowersoft.Media.FFMpeg.ConvertTask(value)))
+        End Set
+    End Property
 
     ''' <summary>
     ''' Length of the file in 100 ns ticks.
@@ -34,9 +52,4 @@ Public Class PicturePlayer
 
     Public Property FitToScreenWindow As Boolean
 
-    Protected Overrides Sub SetBoundsCore(ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal specified As BoundsSpecified)
-        ' Width always wins, so a request of 200 by 150 becomes 200 by 200.
-        If width <> height Then height = width
-        MyBase.SetBoundsCore(x, y, width, height, specified)
-    End Sub
 End Class

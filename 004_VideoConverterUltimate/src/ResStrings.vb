@@ -17,7 +17,7 @@ Public NotInheritable Class ResStrings
     ''' </summary>
     Public Shared ReadOnly Property lbScheduleTaskMessage As String
         Get
-            Return AppLang.GetLang(NameOf(lbScheduleTaskMessage))
+            Return AppLang.GetLang(NameOf(lbScheduleTaskMessage), "<time> in <countdown> seconds.")
         End Get
     End Property
 

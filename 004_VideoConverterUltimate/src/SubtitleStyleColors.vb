@@ -32,9 +32,8 @@ Public Class SubtitleStyleColors
     ''' </summary>
     Public ReadOnly Property ParamsBorderStyle() As String
         Get
-            ' This returns Nothing, as do the outline and shadow params below. Code that builds
-            ' the ffmpeg argument line from them must accept a null string.
-            Return Nothing
+            ' A visible back colour puts the text in a box, which takes the outline colour.
+            Return If(TextBackColor.A = 0, "BorderStyle=1", "BorderStyle=3,OutlineColour=" & Apowersoft.Media.FFMpeg.FontParam.AssColor(TextBackColor))
         End Get
     End Property
 
@@ -43,7 +42,9 @@ Public Class SubtitleStyleColors
     ''' </summary>
     Public ReadOnly Property ParamsOutLine() As String
         Get
-            Return Nothing
+            ' Within a box the outline is the box's margin, so its colour stays the box's.
+            If TextBackColor.A <> 0 Then Return "Outline=1"
+            Return If(TextBorderColor.A = 0, "Outline=0", "Outline=1,OutlineColour=" & Apowersoft.Media.FFMpeg.FontParam.AssColor(TextBorderColor))
         End Get
     End Property
 
@@ -52,7 +53,7 @@ Public Class SubtitleStyleColors
     ''' </summary>
     Public ReadOnly Property ParamsShadow() As String
         Get
-            Return Nothing
+            Return If(TextShadowColor.A = 0, "Shadow=0", "Shadow=1,BackColour=" & Apowersoft.Media.FFMpeg.FontParam.AssColor(TextShadowColor))
         End Get
     End Property
 
@@ -73,22 +74,26 @@ Public Class SubtitleStyleColors
 
 #Region "Implement IEquatable"
 
+    ''' <summary>
+    ''' Styles are equal when their three colours have the same ARGB values.
+    ''' </summary>
     Public Overloads Function Equals(ByVal other As SubtitleStyleColors) As Boolean Implements System.IEquatable(Of SubtitleStyleColors).Equals
-        Return True
+        Return other IsNot Nothing AndAlso TextBackColor.ToArgb() = other.TextBackColor.ToArgb() AndAlso
+            TextBorderColor.ToArgb() = other.TextBorderColor.ToArgb() AndAlso TextShadowColor.ToArgb() = other.TextShadowColor.ToArgb()
     End Function
 
     Public Overrides Function Equals(ByVal obj As Object) As Boolean
-        Return True
+        Return Equals(TryCast(obj, SubtitleStyleColors))
     End Function
 
     Public Overrides Function GetHashCode() As Integer
-        Return 0
+        Return TextBackColor.ToArgb() Xor (TextBorderColor.ToArgb() << 1) Xor (TextShadowColor.ToArgb() << 2)
     End Function
     Public Shared Operator =(ByVal left As SubtitleStyleColors, ByVal right As SubtitleStyleColors) As Boolean
-        Return True
+        Return Object.Equals(left, right)
     End Operator
     Public Shared Operator <>(ByVal left As SubtitleStyleColors, ByVal right As SubtitleStyleColors) As Boolean
-        Return True
+        Return Not Object.Equals(left, right)
     End Operator
 
 #End Region
@@ -97,7 +102,7 @@ Public Class SubtitleStyleColors
     ''' For convenient logging.
     ''' </summary>
     Public Overrides Function ToString() As String
-        Return Nothing
+        Return If(IsEmpty, "None", String.Join(" / ", {TextBackColor, TextBorderColor, TextShadowColor}.Select(Function(c) c.Name).Distinct()))
     End Function
 
 End Class

@@ -32,6 +32,17 @@ Partial Class TaskControl
         Me.miSleep.Tag = VideoConverterUltimate.AppSettings.FinishTask.Sleep
         Me.miQuit.Name = "miQuit"
         Me.miQuit.Tag = VideoConverterUltimate.AppSettings.FinishTask.Quit
+        ' Docked to the top in reverse, so Do nothing comes first.
+        For Each item In {Me.miQuit, Me.miSleep, Me.miLock, Me.miShutdown, Me.miDoNothing}
+            item.BackColor = System.Drawing.Color.FromArgb(43, 50, 69)
+            item.Cursor = System.Windows.Forms.Cursors.Hand
+            item.Dock = System.Windows.Forms.DockStyle.Top
+            item.SetImages(Global.VideoConverterUltimate.My.Resources.Resources.unchecked, Global.VideoConverterUltimate.My.Resources.Resources.checked)
+            Me.Controls.Add(item)
+        Next
+        Me.BackColor = System.Drawing.Color.FromArgb(43, 50, 69)
+        Me.Name = "TaskControl"
+        Me.Size = New System.Drawing.Size(220, 120)
     End Sub
     Friend WithEvents miDoNothing As VideoConverterUltimate.MainMenuItem
     Friend WithEvents miShutdown As VideoConverterUltimate.MainMenuItem

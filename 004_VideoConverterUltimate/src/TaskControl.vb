@@ -81,6 +81,15 @@ Partial Public Class TaskControl
 
     End Sub
 
+    ''' <summary>
+    ''' A click checks the item alone and makes its action the one after converting.
+    ''' </summary>
+    Private Sub OnMenuItemClick(sender As Object, e As System.EventArgs) Handles miDoNothing.Click, miShutdown.Click, miLock.Click, miSleep.Click, miQuit.Click
+        selectedTask = CInt(DirectCast(sender, MainMenuItem).Tag) + 1
+        UpdateSelectItem()
+        SaveSelectedItem()
+    End Sub
+
     Private Sub OnMenuItemIsCheckedChanged(sender As Object, e As System.EventArgs)
         ' Fires for each item whose check changes, unchecking included, with that item as sender
         ' rather than this control.
@@ -145,6 +154,25 @@ Partial Public Class TaskControl
             Me.miQuit.Checked = True
         End If
     End Sub
+
+    ''' <summary>
+    ''' A link named after the chosen action that drops the menu down above itself, so that a bar
+    ''' offers the choice; picking an action renames the link and closes the menu.
+    ''' </summary>
+    Public Shared Function CreateDropDownLink() As LinkLabel
+        Dim menu As New TaskControl
+        Dim link As New LinkLabel With {.AutoSize = True, .Dock = DockStyle.Right, .TextAlign = ContentAlignment.MiddleRight,
+                                        .Text = CType(AppSettings.ConvertFinishTask, AppSettings.FinishTask).ToText()}
+        Dim dropDown As New ToolStripDropDown With {.Padding = Padding.Empty}
+        dropDown.Items.Add(New ToolStripControlHost(menu) With {.AutoSize = False, .Size = menu.Size, .Margin = Padding.Empty, .Padding = Padding.Empty})
+        AddHandler link.Click, Sub() dropDown.Show(link, Point.Empty, ToolStripDropDownDirection.AboveRight)
+        AddHandler menu.MenuItemClick, Sub(sender As Object, e As EventArgs)
+                                           If Not DirectCast(sender, MainMenuItem).Checked Then Return
+                                           link.Text = DirectCast(sender, MainMenuItem).TextStr
+                                           dropDown.Close()
+                                       End Sub
+        Return link
+    End Function
 
     ''' <summary>
     ''' Sets every item to this control's width; call it again after the width changes.

@@ -83,6 +83,7 @@ Public Class TaskItem
     Private _task As ConvertTask
     Private _thumb As Image
     Private _stopped As Boolean
+    Private _convertStartTime As DateTimeOffset
     Shared Sub New()
         AnotarLogger = LogManager.GetLogger("VideoConverterUltimate.TaskItem")
     End Sub
@@ -98,10 +99,11 @@ Public Class TaskItem
 
 
     ''' <summary>
-    ''' This does not set Stopped. A DoConvert call still waiting for the slot will run unless
-    ''' Stopped is also set.
+    ''' Sets Stopped, so a DoConvert call still waiting for the slot is skipped, and aborts a running
+    ''' conversion.
     ''' </summary>
     Public Sub StopConvert()
+        Stopped = True
         If Task IsNot Nothing Then Task.Abort()
         Progress = 0
     End Sub
@@ -138,7 +140,7 @@ Public Class TaskItem
         Try
             ' Stopped is checked only after the slot is acquired, so an item stopped while queued
             ' is skipped without converting.
-            If Stopped Then Exit Try
+            If Stopped Then ConvertState = TaskState.ConvertFailed : Exit Try
             StartConvert()
         Finally
             SemaphoreConvert.Release()
@@ -146,11 +148,13 @@ Public Class TaskItem
     End Sub
 
     Private Sub OnProgressChanged()
+        RaiseEvent ProgressChanged(Me, EventArgs.Empty)
     End Sub
 
     ''' <summary>
-    ''' This returns the value of OriginalConvertTask.Convert(). It does not take SemaphoreConvert,
-    ''' so a direct call is not queued behind other items.
+    ''' This returns the value of OriginalConvertTask.Convert() and leaves ConvertState at
+    ''' ConvertSuccessful when it is 0 and the item was not stopped, else at ConvertFailed. It does
+    ''' not take SemaphoreConvert, so a direct call is not queued behind other items.
     ''' </summary>
     Public Function StartConvert(Optional tempDir As String = Nothing, Optional handler As VideoProgressEventHandler = Nothing) As Integer
         SemaphoreInitialize.Wait()
@@ -167,16 +171,29 @@ Public Class TaskItem
             SemaphoreInitialize.Release()
         End Try
 
-        Return OriginalConvertTask.Convert()
+        ConvertState = TaskState.Converting
+        _convertStartTime = DateTimeOffset.Now
+        Dim result = OriginalConvertTask.Convert()
+        If File.Exists(TargetFile) Then OutFileSize = New FileInfo(TargetFile).Length
+        ConvertState = If(result = 0 AndAlso Not Stopped, TaskState.ConvertSuccessful, TaskState.ConvertFailed)
+        Return result
     End Function
 
+    ''' <summary>
+    ''' A task whose probe found the source to be media; the probe of any other file throws.
+    ''' </summary>
     <MethodImpl(MethodImplOptions.Synchronized)>
     Private Shared Function IsValidMedia(convertTask As Object) As Boolean
-        Return True
+        Return TypeOf convertTask Is ConvertTask
     End Function
 
     Public Shared Function CheckMediaInfo(filePath As String) As Boolean
-        Dim converTask = New ConvertTask(filePath)
+        Dim converTask As ConvertTask = Nothing
+        Try
+            converTask = New ConvertTask(filePath)
+        Catch ex As InvalidDataException
+            AnotarLogger.Info("Not media: " & filePath, ex)
+        End Try
         Return IsValidMedia(converTask)
     End Function
 
@@ -185,12 +202,29 @@ Public Class TaskItem
     End Function
 
 
+    ''' <summary>
+    ''' The source as the probe of Task found it.
+    ''' </summary>
     Private Sub SetInParams(Optional showingOnly As Boolean = False)
         _forConverter = True
+        Dim info = Task.SourceInfo
+        InDuration = TimeSpan.FromSeconds(info.Duration)
+        InFileSize = FileInfo.Length
+        InFormat = FileInfo.Extension.TrimStart("."c).ToUpperInvariant()
+        IsAudio = info.VideoWidth = 0
+        InResolution = If(IsAudio, String.Empty, info.VideoWidth & "x" & info.VideoHeight)
     End Sub
 
+    ''' <summary>
+    ''' The output as OutProfile's preset gives it; a preset without a frame size keeps the source's.
+    ''' </summary>
     Private Sub SetOutParams(Optional showingOnly As Boolean = False)
         _forConverter = False
+        Dim video = OutProfile?.Presets?.FirstOrDefault()?.Video
+        IsToAudio = OutProfile IsNot Nothing AndAlso OutProfile.Type = Profile.FormatType.Audio
+        OutFormat = OutProfile?.Name
+        OutResolution = If(IsToAudio, String.Empty, If(String.IsNullOrEmpty(video?.Width), InResolution, video.Width & "x" & video.Height))
+        OutDuration = InDuration
     End Sub
 
     Public Property OutputMediaFileSize As Long
@@ -200,11 +234,15 @@ Public Class TaskItem
     End Sub
 
     ''' <summary>
-    ''' The folder is prepared only when output does not go beside the source file.
+    ''' The folder is prepared only when output does not go beside the source file. The output is
+    ''' the source's name with the profile's extension, encoded with the profile's options.
     ''' </summary>
     Private Sub SetConvertOutParams(convertTask As ConvertTask)
         Dim savePath As String = Settings.SaveToFolderPath
         Dim profile = OutProfile
+        convertTask.EditConfig = EditConfig
+        convertTask.Watermarks = CustomWatermarks.Where(Function(w) w.Enabled AndAlso w.IsAvailable).Select(Function(w) w.ToWatermarkParam()).ToArray()
+        convertTask.Subtitle = Subtitle
 
         If Not Settings.IsSaveToOriginalFolder AndAlso Not Directory.Exists(savePath) Then
             Try
@@ -218,6 +256,12 @@ Public Class TaskItem
                 If Not Directory.Exists(savePath) Then Directory.CreateDirectory(savePath)
             End Try
         End If
+        If Settings.IsSaveToOriginalFolder Then savePath = FileInfo.DirectoryName
+        TargetFile = Path.Combine(savePath, Path.GetFileNameWithoutExtension(FileInfo.Name) & "." & profile.Extension)
+        convertTask.OutputPath = TargetFile
+        convertTask.OutputOptions = String.Join(" ", profile.Vf, profile.Af)
+        ' A size chosen in FormConvertSizeLimit overrides the preset's video bit rate (ffmpeg keeps the last -b:v).
+        If CustomVideoBitRate.HasValue Then convertTask.OutputOptions &= " -b:v " & CustomVideoBitRate.Value & "k"
     End Sub
 
     ''' <summary>
@@ -243,11 +287,24 @@ Public Class TaskItem
     ''' </summary>
     Private Sub ConvertOnProgressChanged(data As Progress_EventData, eventArgs As EventArgs)
         If Stopped Then Task.Abort()
+        ElapsedTime = DateTimeOffset.Now - _convertStartTime
+        ' Progress is in percent of the source's duration.
+        Progress = Math.Min(100, data.p_length * 100 / InDuration.TotalSeconds)
+        If Progress > 0 Then RemainingTime = TimeSpan.FromTicks(CLng(ElapsedTime.Ticks * (100 - Progress) / Progress))
     End Sub
 
+    ''' <summary>
+    ''' The task is both the one that converts (OriginalConvertTask) and the one that trim and edit
+    ''' change (Task), so their edits reach the conversion.
+    ''' </summary>
     <CLSCompliant(False)>
     Protected Friend Sub SetTask(task As ConvertTask)
-        If Not Equals(task, Nothing) Then OriginalConvertTask = task
+        If Equals(task, Nothing) Then Return
+        OriginalConvertTask = task
+        Me.Task = task
+        SetInParams()
+        SetOutParams()
+        ConvertState = TaskState.Valid
     End Sub
 
 
@@ -407,7 +464,17 @@ Public Class TaskItem
         End Set
     End Property
 
+    Private _outProfile As Profile
+
     Public Property OutProfile As Profile
+        Get
+            Return _outProfile
+        End Get
+        Set
+            _outProfile = value
+            SetOutParams()
+        End Set
+    End Property
 
     Private _taskState As TaskState
 
@@ -446,6 +513,10 @@ Public Class TaskItem
 
     Public Property EditConfig As New EditConfig
     Public Property CustomWatermarks As New List(Of Watermark)
+    ''' <summary>
+    ''' The subtitle file burned into the output (FormEdit's subtitle tab), or Nothing.
+    ''' </summary>
+    Public Property Subtitle As ProfileManager.SubtitleInfo
     Public Property Override_Profile As Boolean
     ''' <summary>
     ''' Tag of the FormEdit tab that opens first.
@@ -539,12 +610,12 @@ Public Class TaskItem
     End Property
 
     ''' <summary>
-    ''' Drops the trim choice: the whole source, with no segments.
+    ''' Puts the trim start and stop back on the whole source; the saved segments and ClipText stay
+    ''' until FormTrim saves new ones.
     ''' </summary>
     Public Sub Reset()
         StartTime = TimeSpan.Zero
         StopTime = TotalDuration
-        ClipText = String.Empty
     End Sub
 
     ''' <summary>
@@ -557,6 +628,7 @@ Public Class TaskItem
 #End Region
 
     Private Sub OnConvertTaskChanged()
+        RaiseEvent ConvertTaskChanged(Me, EventArgs.Empty)
         If Task Is Nothing Then Return
         ' Removing the handler before adding it keeps at most one subscription per task, so
         ' progress is never handled twice.

@@ -13,4 +13,18 @@ Public Module UtilTool
         Return megabytes * BytesPerMB
     End Function
 
+    ''' <summary>
+    ''' Megabytes that seconds of media take at kbps kilobits per second.
+    ''' </summary>
+    Public Function ConvertToMBFromBitRate(ByVal kbps As Double, ByVal seconds As Double) As Double
+        Return ConvertToMBFromBytes(kbps * 1000 / 8 * seconds)
+    End Function
+
+    ''' <summary>
+    ''' The bit rate in kilobits per second that fills megabytes in seconds.
+    ''' </summary>
+    Public Function ConvertToBitRateFromMB(ByVal megabytes As Double, ByVal seconds As Double) As Double
+        Return ConvertToBytesFromMB(megabytes) * 8 / 1000 / seconds
+    End Function
+
 End Module

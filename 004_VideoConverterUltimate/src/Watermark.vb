@@ -36,10 +36,16 @@ Public Class Watermark
 
     Private _transparency As Integer
     Private _type As WatermarkType
+    ''' <summary>
+    ''' The picture file written for a conversion; RemoveTempFiles deletes it.
+    ''' </summary>
+    <NonSerialized()> Private _tempFile As String
 
 #End Region
 
     Sub New()
+        _guid = Guid.NewGuid()
+        _enabled = True
         Me.TextColor = Color.Red
         Me.Transparency = 50
     End Sub
@@ -63,6 +69,8 @@ Public Class Watermark
         _type = WatermarkType.Text
         _text = name
         _referenceSize = task.Chapter.VideoInfo.VideoSize()
+        ' The text is a tenth of the frame high until a font is chosen.
+        TextFont = New Font(FontFamily.GenericSansSerif, Math.Max(8, _referenceSize.Height \ 10), FontStyle.Bold, GraphicsUnit.Pixel)
     End Sub
 
 #Region "Watermark list"
@@ -105,34 +113,53 @@ Public Class Watermark
     ''' Deletes the files written for this watermark during a conversion.
     ''' </summary>
     Public Sub RemoveTempFiles()
+        If _tempFile IsNot Nothing AndAlso IO.File.Exists(_tempFile) Then IO.File.Delete(_tempFile)
     End Sub
+
+    ''' <summary>
+    ''' The watermark as the media task draws it, from a picture file written for it.
+    ''' </summary>
+    Friend Function ToWatermarkParam() As Zenvitor.Media.FFMpeg.WatermarkParam
+        If _tempFile Is Nothing Then _tempFile = IO.Path.Combine(IO.Path.GetTempPath(), _guid.ToString("N") & ".png")
+        Image.Save(_tempFile, ImageFormat.Png)
+        Return New Zenvitor.Media.FFMpeg.WatermarkParam With {.image_path = _tempFile, .rectangle = Rectangle, .reference_size = ReferenceSize, .transparency = Transparency}
+    End Function
 
 #End Region
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Dispose(True)
     End Sub
     Protected Overridable Sub Dispose(ByVal disposing As Boolean)
+        If Not disposing Then Return
+        RemoveTempFiles()
+        _image?.Dispose()
+        _imageAttributes?.Dispose()
     End Sub
 
 #Region "Implement IEquatable"
 
+    ''' <summary>
+    ''' A watermark is the same one as its copies (CloneSelf, deserialization), whatever their
+    ''' settings.
+    ''' </summary>
     Public Overloads Function Equals(ByVal other As Watermark) As Boolean Implements System.IEquatable(Of Watermark).Equals
-        Return True
+        Return other IsNot Nothing AndAlso _guid = other._guid
     End Function
 
     Public Overrides Function Equals(ByVal obj As Object) As Boolean
-        Return True
+        Return Equals(TryCast(obj, Watermark))
     End Function
 
     Public Overrides Function GetHashCode() As Integer
-        Return 0
+        Return _guid.GetHashCode()
     End Function
     Public Shared Operator =(ByVal left As Watermark, ByVal right As Watermark) As Boolean
-        Return True
+        Return Object.Equals(left, right)
     End Operator
 
     Public Shared Operator <>(ByVal left As Watermark, ByVal right As Watermark) As Boolean
-        Return True
+        Return Not Object.Equals(left, right)
     End Operator
 
 #End Region
@@ -141,25 +168,29 @@ Public Class Watermark
 
     Public Property Enabled() As Boolean
         Get
-            Return True
+            Return _enabled
         End Get
         Set(ByVal value As Boolean)
+            SetProperty(_enabled, value)
         End Set
     End Property
 
     Public Property Image() As Image
         Get
-            Return Nothing
+            Return _image
         End Get
         Set(ByVal value As Image)
+            SetProperty(_image, value)
         End Set
     End Property
 
     Public Property ImageAttributes() As ImageAttributes
         Get
-            Return Nothing
+            If _imageAttributes Is Nothing Then SetImageAttributes()
+            Return _imageAttributes
         End Get
         Set(ByVal value As ImageAttributes)
+            SetProperty(_imageAttributes, value)
         End Set
     End Property
 
@@ -169,7 +200,7 @@ Public Class Watermark
     ''' <value> true if set; false otherwise</value>
     Public ReadOnly Property IsAvailable() As Boolean
         Get
-            Return True
+            Return _isSetRectangle AndAlso _image IsNot Nothing
         End Get
     End Property
 
@@ -180,9 +211,10 @@ Public Class Watermark
     ''' </summary>
     Public Property IsSetRectangle() As Boolean
         Get
-            Return True
+            Return _isSetRectangle
         End Get
         Set(ByVal value As Boolean)
+            _isSetRectangle = value
         End Set
     End Property
 
@@ -191,9 +223,11 @@ Public Class Watermark
     ''' </summary>
     Public Property Rectangle() As RectangleF
         Get
-            Return Nothing
+            Return _rectangle
         End Get
         Set(ByVal value As RectangleF)
+            SetProperty(_rectangle, value)
+            IsSetRectangle = value.Width <> 0 AndAlso value.Height <> 0
         End Set
     End Property
 
@@ -202,9 +236,10 @@ Public Class Watermark
     ''' </summary>
     Public Property ReferenceSize() As Size
         Get
-            Return Nothing
+            Return _referenceSize
         End Get
         Set(ByVal value As Size)
+            SetProperty(_referenceSize, value)
         End Set
     End Property
 
@@ -213,9 +248,10 @@ Public Class Watermark
     ''' </summary>
     Public Property Text() As String
         Get
-            Return Nothing
+            Return _text
         End Get
         Set(ByVal value As String)
+            If SetProperty(_text, value) Then SetTextRect()
         End Set
     End Property
 
@@ -224,17 +260,19 @@ Public Class Watermark
     ''' </summary>
     Public Property TextColor() As Color
         Get
-            Return Nothing
+            Return _textColor
         End Get
         Set(ByVal value As Color)
+            If SetProperty(_textColor, value) Then SetImage()
         End Set
     End Property
 
     Public Property TextFont() As Font
         Get
-            Return Nothing
+            Return _textFont
         End Get
         Set(ByVal value As Font)
+            If SetProperty(_textFont, value) Then SetTextRect()
         End Set
     End Property
 
@@ -243,9 +281,10 @@ Public Class Watermark
     ''' </summary>
     Public Property Transparency() As Integer
         Get
-            Return 0
+            Return _transparency
         End Get
         Set(ByVal value As Integer)
+            If SetProperty(_transparency, value) Then SetImageAttributes()
         End Set
     End Property
 
@@ -254,9 +293,10 @@ Public Class Watermark
     ''' </summary>
     Public Property Type() As WatermarkType
         Get
-            Return Nothing
+            Return _type
         End Get
         Set(ByVal value As WatermarkType)
+            SetProperty(_type, value)
         End Set
     End Property
 
@@ -269,18 +309,35 @@ Public Class Watermark
     ''' </summary>
     <MethodImpl(MethodImplOptions.Synchronized)> _
     Friend Sub SetImage()
+        ' An image watermark shows its own picture; a text watermark draws its text.
+        If _type <> WatermarkType.Text OrElse _textFont Is Nothing OrElse String.IsNullOrEmpty(_text) OrElse Not _isSetRectangle Then Return
+        Dim picture As New Bitmap(CInt(Math.Ceiling(_rectangle.Width)), CInt(Math.Ceiling(_rectangle.Height)))
+        Using g = Graphics.FromImage(picture), brush As New SolidBrush(_textColor)
+            g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
+            g.DrawString(_text, _textFont, brush, 0, 0)
+        End Using
+        Image = picture
     End Sub
     ''' <summary>
     ''' Sets the image attributes to designate background to be transparent.
     ''' </summary>
     <MethodImpl(MethodImplOptions.Synchronized)> _
     Friend Sub SetImageAttributes()
+        ' Transparency 0 draws the picture as it is, 100 not at all.
+        Dim attributes As New ImageAttributes()
+        attributes.SetColorMatrix(New ColorMatrix() With {.Matrix33 = (100 - _transparency) / 100.0F})
+        ImageAttributes = attributes
     End Sub
     ''' <summary>
     ''' Sets the rectangle of the watermark text in the original image.
     ''' </summary>
     <MethodImpl(MethodImplOptions.Synchronized)> _
     Friend Sub SetTextRect()
+        If _textFont Is Nothing OrElse String.IsNullOrEmpty(_text) Then Return
+        Using picture As New Bitmap(1, 1), g = Graphics.FromImage(picture)
+            Rectangle = New RectangleF(_rectangle.Location, g.MeasureString(_text, _textFont))
+        End Using
+        SetImage()
     End Sub
 
 #End Region

@@ -1,6 +1,7 @@
 // A stand-in for the outside licence framework that the program calls (004 FormMainApp.New and
 // CheckLicense: ConvertUtility.DecodeLic, LicenseManager.GetInstance().CheckStatus,
-// TrialReg.Enumerations.EnumRegStatus, ActivateOnce.IsActOpen; 004 FormTrialReminder: VersionRes).
+// TrialReg.Enumerations.EnumRegStatus, ActivateOnce.IsActOpen; 004 FormTrialReminder: VersionRes;
+// 004 RegisterMgr.Register: LicenseManager.Activate).
 // The framework, its licence files, its activation server and its store are not part of this
 // project. This stand-in holds no licence and makes none: every check answers unregistered, so the
 // program stays in its trial; registering and buying are refused.
@@ -46,6 +47,15 @@ public sealed class LicenseManager
     public TrialReg.Enumerations.EnumRegStatus CheckStatus(bool showTrialWarn)
     {
         return TrialReg.Enumerations.EnumRegStatus.Unregistered;
+    }
+
+    /// <summary>
+    /// Activates the licence of email with code. The activation server is not part of this project,
+    /// so no code is accepted: always false.
+    /// </summary>
+    public bool Activate(string email, string code)
+    {
+        return false;
     }
 }
 

@@ -55,9 +55,9 @@ Namespace MediaPlayer
             Servers(DirectCast(picPlayer, PlayerComponents)).Playing = play
         End Sub
 
-        Public Sub TakeSnapshot(picPlayer As Object, targetDir As Object)
-            Servers(DirectCast(picPlayer, PlayerComponents)).TakeSnapshot(DirectCast(targetDir, String))
-        End Sub
+        Public Function TakeSnapshot(picPlayer As Object, targetDir As Object) As String
+            Return Servers(DirectCast(picPlayer, PlayerComponents)).TakeSnapshot(DirectCast(targetDir, String))
+        End Function
 
         Public Sub EditWatermarks(picPlayer As Object, edit As Boolean)
             Servers(DirectCast(picPlayer, PlayerComponents)).EditWatermarks = edit
@@ -111,6 +111,21 @@ Namespace MediaPlayer
             Next
         End Sub
 
+        ''' <summary>
+        ''' Registers the player controls of a window and starts their server; the server goes when
+        ''' the picture box is disposed.
+        ''' </summary>
+        Public Sub Register(components As PlayerComponents)
+            Dim picture = DirectCast(components.PicPlayer, PictureBox)
+            GlobalPlayerComponents.ComponentsCache(picture) = components
+            Initialize(components)
+            AddHandler picture.Disposed, Sub()
+                                             Dim server As PlayerServer = Nothing
+                                             If Servers.TryRemove(components, server) Then server.Dispose()
+                                             GlobalPlayerComponents.ComponentsCache.TryRemove(picture, Nothing)
+                                         End Sub
+        End Sub
+
         Public Sub CloseAll()
             ' Servers are disposed but stay in the dictionary.
             For Each server In Servers
@@ -141,7 +156,7 @@ Namespace MediaPlayer
 
                 ' Only this subject is synchronized, so it alone may receive OnNext from several
                 ' threads at once; the others need one caller at a time.
-                _playerShowMessageSubject = New Subject(Of Tuple(Of String, System.Drawing.Color))().Synchronize()
+                _playerShowMessageSubject = Subject.Synchronize(New Subject(Of Tuple(Of String, System.Drawing.Color))())
                 _messageSubject = New Subject(Of String)()
                 _messageAutoHideSubject = New Subject(Of String)()
                 _messageCachingSubject = New Subject(Of String)()
@@ -158,7 +173,46 @@ Namespace MediaPlayer
                 InitObservers()
             End Sub
 
+            Private ReadOnly Property Components As PlayerComponents
+                Get
+                    Return DirectCast(_components, PlayerComponents)
+                End Get
+            End Property
+
+            Private ReadOnly Property Picture As PictureBox
+                Get
+                    Return DirectCast(_picPlayer, PictureBox)
+                End Get
+            End Property
+
+            ''' <summary>
+            ''' Wires the window's player controls: play button, previous and next (5 seconds back or
+            ''' on), stop, loop and the position bar (in milliseconds).
+            ''' </summary>
             Private Sub InitObservers()
+                Dim start = TryCast(Components.ChkStart, Controls.ImageCheckBox)
+                ' A click flips Checked without raising CheckedChanged, so both are followed.
+                If start IsNot Nothing Then AddHandler start.CheckedChanged, Sub() Playing = start.Checked
+                If start IsNot Nothing Then AddHandler start.Click, Sub() Playing = start.Checked
+                Dim [loop] = TryCast(Components.ChkLoop, Controls.ImageCheckBox)
+                If [loop] IsNot Nothing Then AddHandler [loop].CheckedChanged, Sub() IsLoop = [loop].Checked
+                If [loop] IsNot Nothing Then AddHandler [loop].Click, Sub() IsLoop = [loop].Checked
+                If TypeOf Components.BtnPrev Is Control Then AddHandler DirectCast(Components.BtnPrev, Control).Click, Sub() SetPositionForward(-5)
+                If TypeOf Components.BtnNext Is Control Then AddHandler DirectCast(Components.BtnNext, Control).Click, Sub() SetPositionForward(5)
+                If TypeOf Components.BtnStop Is Control Then AddHandler DirectCast(Components.BtnStop, Control).Click, Sub() [Stop]()
+                Dim track = TryCast(Components.TrackProgress, Controls.Custom.CustTrackBar)
+                If track IsNot Nothing Then AddHandler track.ValueChangeEnded, Sub(sender, e) VideoPlayClass?.Seek(e.Data / 1000)
+                AddHandler Picture.Paint, AddressOf PictureOnPaint
+            End Sub
+
+            ''' <summary>
+            ''' While watermarks are edited, the preview shows the task's watermarks on the frame.
+            ''' </summary>
+            Private Sub PictureOnPaint(sender As Object, e As PaintEventArgs)
+                If Not _editWatermarks OrElse ToPlayTask Is Nothing Then Return
+                For Each mark In ToPlayTask.CustomWatermarks.Where(Function(w) w.Enabled AndAlso w.IsAvailable)
+                    e.Graphics.DrawImage(mark.Image, Rectangle.Round(FormPlayerWatermarkMask.ToPicture(mark, Picture)), 0, 0, mark.Image.Width, mark.Image.Height, GraphicsUnit.Pixel, mark.ImageAttributes)
+                Next
             End Sub
 
 
@@ -180,7 +234,7 @@ Namespace MediaPlayer
             Private _volume As Integer
 
             Private Sub VideoPlayClassOnPlayerCloseEvent(sender As Object, e As EventArgs)
-
+                Playing = False
             End Sub
 
             Private Sub VideoPlayClassOnVideoPlayProgressEvent(data As Progress_EventData, e As EventArgs)
@@ -188,20 +242,43 @@ Namespace MediaPlayer
                 Progress = TimeSpan.FromSeconds(data.p_length)
             End Sub
 
+            ''' <summary>
+            ''' The frame for placing watermarks follows the chosen one.
+            ''' </summary>
             Private Sub WatermarksSourceOnPositionChanged(sender As Object, e As EventArgs)
-
+                Dim mark = TryCast(ToPlayTask?.WatermarksSource?.Current, Watermark)
+                If Not _editWatermarks OrElse mark Is Nothing OrElse Not mark.IsAvailable Then
+                    PlayerWatermarkMask?.Hide()
+                Else
+                    If PlayerWatermarkMask Is Nothing Then PlayerWatermarkMask = New FormPlayerWatermarkMask(Picture)
+                    PlayerWatermarkMask.Place(mark)
+                End If
+                Picture.Invalidate()
             End Sub
 
 #End Region
 
 
-            Public Sub SetPositionForward(offset As Integer)
-
+            ''' <summary>
+            ''' Moves the play position by offset seconds, within the input.
+            ''' </summary>
+            Public Sub SetPositionForward(offset As Double)
+                If VideoPlayClass Is Nothing Then Return
+                VideoPlayClass.Seek(VideoPlayClass.Position + offset)
             End Sub
 
-            Public Sub TakeSnapshot(targetDir As String)
-
-            End Sub
+            ''' <summary>
+            ''' Saves the frame at the play position as a PNG file in targetDir and returns its path.
+            ''' At the very end, where ffmpeg finds no frame, the last frame is taken.
+            ''' </summary>
+            Public Function TakeSnapshot(targetDir As String) As String
+                Dim task = TryCast(PlayingTask, Apowersoft.Media.FFMpeg.ConvertTask)
+                If task Is Nothing Then Return Nothing
+                IO.Directory.CreateDirectory(targetDir)
+                Dim file = IO.Path.Combine(targetDir, IO.Path.GetFileNameWithoutExtension(task.SourcePath) & Date.Now.ToString("_yyyyMMdd_HHmmss_fff") & ".png")
+                TaskItem.CapturePicture(task, file, CLng(Math.Max(0, Math.Min(VideoPlayClass.Position, VideoPlayClass.Duration - 0.1)) * 1000), False)?.Dispose()
+                Return file
+            End Function
 
             ''' <summary>
             ''' Instance Synchronized methods lock on this PlayerServer, so they and the
@@ -212,27 +289,56 @@ Namespace MediaPlayer
 
             End Sub
 
+            ''' <summary>
+            ''' Stops playing and goes back to the start; force also closes the player.
+            ''' </summary>
             Public Sub [Stop](Optional force As Boolean = False)
-
+                Playing = False
+                If VideoPlayClass Is Nothing Then Return
+                If Not force Then
+                    VideoPlayClass.Seek(0)
+                    Return
+                End If
+                VideoPlayClass.Dispose()
+                VideoPlayClass = Nothing
+                PlayingTask = Nothing
+                PlayerWatermarkMask?.Hide()
             End Sub
 
 
             <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)>
             Private Sub SetNewPlay(toPlayTask As TaskItem, initialPlay As Boolean)
-
+                [Stop](True)
+                If toPlayTask Is Nothing Then Return
+                SetParameters(toPlayTask.Task)
+                If initialPlay Then Playing = True
             End Sub
 
 
             <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)>
             Public Sub SetParameters(task As ConvertTask)
-
+                [Stop](True)
+                PlayingTask = task
+                If task Is Nothing Then Return
+                VideoPlayClass = New VideoPlayClass(task, Picture) With {.IsLoop = _isLoop}
+                AddHandler VideoPlayClass.PlayerCloseEvent, AddressOf VideoPlayClassOnPlayerCloseEvent
+                AddHandler VideoPlayClass.VideoPlayProgressEvent, AddressOf VideoPlayClassOnVideoPlayProgressEvent
+                Duration = TimeSpan.FromSeconds(task.SourceInfo.Duration)
+                ' Unlike any position, so the first one is shown.
+                _progress = TimeSpan.MinValue
+                Dim track = TryCast(Components.TrackProgress, Controls.Custom.CustTrackBar)
+                If track IsNot Nothing Then track.Maximum = CLng(Duration.TotalMilliseconds)
+                VideoPlayClass.Seek(0)
             End Sub
 
             Protected Overridable Sub Dispose(disposing As Boolean)
-
+                If Not disposing Then Return
+                [Stop](True)
+                PlayerWatermarkMask?.Close()
             End Sub
 
             Public Sub Dispose() Implements IDisposable.Dispose
+                Dispose(True)
             End Sub
 
 #Region "INotifyPropertyChanged related"
@@ -272,8 +378,8 @@ Namespace MediaPlayer
                 End Get
                 <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)>
                 Set(value As Boolean)
-
-
+                    _editWatermarks = value
+                    WatermarksSourceOnPositionChanged(Me, EventArgs.Empty)
                 End Set
             End Property
 
@@ -299,7 +405,11 @@ Namespace MediaPlayer
                     Return _playing
                 End Get
                 Set(value As Boolean?)
-
+                    _playing = value
+                    If VideoPlayClass IsNot Nothing Then
+                        If value.GetValueOrDefault() Then VideoPlayClass.Play() Else VideoPlayClass.Pause()
+                    End If
+                    TryCast(Components.ChkStart, Controls.ImageCheckBox)?.SetChecked(value.GetValueOrDefault(), False)
                 End Set
             End Property
 
@@ -311,12 +421,20 @@ Namespace MediaPlayer
                     Return _progress
                 End Get
                 Set(value As TimeSpan)
-
+                    InterSetProgress(value)
                 End Set
             End Property
 
+            ''' <summary>
+            ''' Shows a new position on the position bar and the time label; False if it is the same.
+            ''' </summary>
             Private Function InterSetProgress(value As TimeSpan) As Boolean
-
+                If _progress = value Then Return False
+                _progress = value
+                ProgressString = String.Format("{0:hh\:mm\:ss}/{1:hh\:mm\:ss}", value, Duration)
+                TryCast(Components.TrackProgress, Controls.Custom.CustTrackBar)?.SettingValue(CLng(value.TotalMilliseconds))
+                If TypeOf Components.lblTotalTime Is Control Then DirectCast(Components.lblTotalTime, Control).Text = ProgressString
+                Return True
             End Function
 
             <Bindable(True, System.ComponentModel.BindingDirection.TwoWay)>
@@ -334,7 +452,11 @@ Namespace MediaPlayer
                     Return _toPlayTask
                 End Get
                 Set(value As TaskItem)
+                    Dim old = TryCast(_toPlayTask, TaskItem)
+                    If old?.WatermarksSource IsNot Nothing Then RemoveHandler old.WatermarksSource.PositionChanged, AddressOf WatermarksSourceOnPositionChanged
                     _toPlayTask = value
+                    If value?.WatermarksSource IsNot Nothing Then AddHandler value.WatermarksSource.PositionChanged, AddressOf WatermarksSourceOnPositionChanged
+                    SetNewPlay(value, False)
                 End Set
             End Property
 

@@ -1,6 +1,6 @@
 // A stand-in for the outside media library's type Apowersoft.Media.FFMpeg.CropArea, written from its
-// callers (004 FormEdit, which starts a crop from one of these rectangles): the crop areas of the
-// frame being edited, in source pixels, as the code that knows the frame sets them.
+// callers (004 FormEdit, which starts a crop from one of these rectangles and scales it to the frame
+// size): the crop areas of the frame being edited, as fractions of the frame's width and height.
 using System.Drawing;
 
 namespace Apowersoft.Media.FFMpeg
@@ -8,9 +8,10 @@ namespace Apowersoft.Media.FFMpeg
     public static class CropArea
     {
         /// <summary>The whole frame.</summary>
-        public static RectangleF OriginRectangle { get; set; }
+        public static RectangleF OriginRectangle { get; } = new RectangleF(0, 0, 1, 1);
 
-        /// <summary>The largest rectangle of the chosen aspect ratio centred in the frame.</summary>
-        public static RectangleF KeepAspectRatioLetterbox { get; set; }
+        /// <summary>The largest rectangle of the chosen aspect ratio centred in the frame; the whole
+        /// frame until the code that knows the ratio sets it.</summary>
+        public static RectangleF KeepAspectRatioLetterbox { get; set; } = new RectangleF(0, 0, 1, 1);
     }
 }

@@ -15,5 +15,18 @@ namespace Apowersoft.Media.FFMpeg
         public Eq Eq { get; set; } = new Eq();
 
         public AudioVolume Volume { get; set; } = new AudioVolume();
+
+        /// <summary>A copy that later edits of this config leave unchanged.</summary>
+        public EditConfig CloneSelf()
+        {
+            return new EditConfig
+            {
+                Crop = Crop.CloneSelf(),
+                Rotation = new Rotate { RotateStyle = Rotation.RotateStyle },
+                Tempo = new Tempo { PerCent = Tempo.PerCent },
+                Eq = new Eq { BrightValue = Eq.BrightValue, ContrastValue = Eq.ContrastValue, SaturationValue = Eq.SaturationValue },
+                Volume = new AudioVolume { PerCent = Volume.PerCent }
+            };
+        }
     }
 }

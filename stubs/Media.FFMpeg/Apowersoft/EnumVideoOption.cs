@@ -5,9 +5,13 @@ namespace Apowersoft.Media.FFMpeg
     public enum EnumVideoOption
     {
         None,
+        /// <summary>Mirrored left to right (ffmpeg hflip).</summary>
         Rotate180,
+        /// <summary>Upside down (vflip).</summary>
         RotateMode1,
+        /// <summary>Both flips, that is turned by 180 degrees (hflip,vflip).</summary>
         RotateMode2,
+        /// <summary>Turned by 90 degrees clockwise (transpose=1).</summary>
         RotateMode3,
         RotateMode4
     }

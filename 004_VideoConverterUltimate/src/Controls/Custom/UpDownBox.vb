@@ -62,6 +62,7 @@ Namespace Controls.Custom
 			AddHandler TextBoxContent.MouseLeave, AddressOf TextBoxContent_MouseLeave
 			AddHandler GotFocus, AddressOf UpDownBox_GotFocus
 
+			TextBoxContent.Dock = DockStyle.Fill
 			Controls.Add(TextBoxContent)
 		End Sub
 
@@ -351,10 +352,23 @@ Namespace Controls.Custom
 		Private Sub TextBoxContent_GotFocus(sender As Object, args As EventArgs)
 		End Sub
 
+		''' <summary>
+		''' Enter takes the typed text as the value; keys that KeyPressCanUse refuses are dropped.
+		''' </summary>
 		Private Sub TextBoxContent_KeyPress(sender As Object, args As KeyPressEventArgs)
+			args.Handled = Not KeyPressCanUse(args.KeyChar)
+			If args.KeyChar = ControlChars.Cr Then TextBoxContent_LostFocus(sender, args)
 		End Sub
 
+		''' <summary>
+		''' Takes the typed text as the value; text that Parse cannot read shows the value again.
+		''' </summary>
 		Private Sub TextBoxContent_LostFocus(sender As Object, args As EventArgs)
+			Try
+				Value = Parse(TextBoxContent.Text)
+			Catch ex As SystemException
+				TextBoxContent.Text = Format(_value)
+			End Try
 		End Sub
 
 		Private Sub TextBoxContent_MouseEnter(sender As Object, args As EventArgs)
@@ -455,9 +469,9 @@ Namespace Controls.Custom
 		''' </summary>
 		''' <param name="value"></param>
 		Public Sub SetValueNoChanged(value As TValue)
-			' Only the field is written. Truncate is skipped, the text box is not updated and
-			' neither event is raised.
+			' Truncate is skipped and neither event is raised; the text box shows the value.
 			_value = value
+			TextBoxContent.Text = Format(value)
 		End Sub
 
 		''' <summary>
@@ -533,11 +547,12 @@ Namespace Controls.Custom
         Inherits UpDownBox(Of Long)
 
         ''' <summary>
-        ''' Whole seconds shown as hh:mm:ss. The colons are escaped because TimeSpan custom formats
-        ''' throw FormatException on unescaped literal characters.
+        ''' Milliseconds, as FormTrim sets them, shown as whole seconds hh:mm:ss. The colons are
+        ''' escaped because TimeSpan custom formats throw FormatException on unescaped literal
+        ''' characters.
         ''' </summary>
         Protected Overrides Function Format(value As Long) As String
-            Dim span = TimeSpan.FromSeconds(value)
+            Dim span = TimeSpan.FromMilliseconds(value)
             Return span.ToString("hh\:mm\:ss")
         End Function
 
@@ -550,14 +565,14 @@ Namespace Controls.Custom
 
         ''' <summary>
         ''' Expects exactly three colon-separated integer fields and throws otherwise. Example:
-        ''' "01:02:03" gives 3600 + 120 + 3 = 3723 seconds.
+        ''' "01:02:03" gives (3600 + 120 + 3) * 1000 = 3723000 milliseconds.
         ''' </summary>
         Protected Overrides Function Parse(text As String) As Long
             Dim arrs = text.Split(":")
             Dim hour As Int32 = Integer.Parse(arrs(0))
             Dim minute As Int32 = Integer.Parse(arrs(1))
             Dim second As Int32 = Integer.Parse(arrs(2))
-            Return hour * 3600 + minute * 60 + second
+            Return (hour * 3600 + minute * 60 + second) * 1000L
         End Function
 
     End Class

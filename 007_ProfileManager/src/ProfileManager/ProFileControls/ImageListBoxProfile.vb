@@ -145,6 +145,8 @@ Public Class ImageListBoxPreset
 		Dim rect As Rectangle = args.Bounds
 		Using bufferedGraphics = BufferedGraphicsManager.Current.Allocate(args.Graphics, rect)
 			Dim g As Graphics = bufferedGraphics.Graphics
+			' Under Mono the row's buffer starts at (0, 0) rather than at the row; this moves it there.
+			If g.Transform.IsIdentity Then g.TranslateTransform(-rect.X, -rect.Y)
 			g.SmoothingMode = SmoothingMode.AntiAlias
 			g.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
 			g.PixelOffsetMode = PixelOffsetMode.Half
@@ -226,6 +228,7 @@ Public Class ImageListBoxPreset
 		' the end. Anything drawn after Render would not appear.
 		Using bufferedGraphics = BufferedGraphicsManager.Current.Allocate(args.Graphics, rect)
 			Dim g As Graphics = bufferedGraphics.Graphics
+			If g.Transform.IsIdentity Then g.TranslateTransform(-rect.X, -rect.Y)
 			g.SmoothingMode = SmoothingMode.AntiAlias
 			g.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
 			g.PixelOffsetMode = PixelOffsetMode.Half
@@ -419,6 +422,7 @@ Public Class ImageListBoxProfile
 		Dim rect As Rectangle = args.Bounds
 		Using bufferedGraphics = BufferedGraphicsManager.Current.Allocate(args.Graphics, rect)
 			Dim g As Graphics = bufferedGraphics.Graphics
+			If g.Transform.IsIdentity Then g.TranslateTransform(-rect.X, -rect.Y)
 			g.SmoothingMode = SmoothingMode.AntiAlias
 			g.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
 			g.PixelOffsetMode = PixelOffsetMode.Half

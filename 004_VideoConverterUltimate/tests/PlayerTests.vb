@@ -1,0 +1,100 @@
+Imports System.Reflection
+Imports VideoConverterUltimate.MediaPlayer
+
+''' <summary>
+''' The preview and snapshot job: FormPlayer shows a task's frames through PlayerService and a
+''' snapshot lands in the snapshot folder; then the rules of seeking, looping and stopping.
+''' </summary>
+Public Class PlayerTests
+    Implements IDisposable
+
+    Private ReadOnly _media As New OverlayMedia()
+    Private ReadOnly _form As New FormPlayer()
+
+    Public Sub New()
+        _form.PlayTask = OverlayMedia.Task(_media.Video("clip.avi", 2))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _form.Dispose()
+        _media.Dispose()
+    End Sub
+
+    Private ReadOnly Property Player As Zenvitor.Media.FFMpeg.VideoPlayClass
+        Get
+            Return PlayerService.GetVideoPlayClass(New PlayerComponents(_form.picPlayer))
+        End Get
+    End Property
+
+    Private Shared Sub Click(control As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Runs the window's messages until condition holds, for at most five seconds.</summary>
+    Private Shared Function WaitFor(condition As Func(Of Boolean)) As Boolean
+        Dim clock = Diagnostics.Stopwatch.StartNew()
+        While Not condition() AndAlso clock.ElapsedMilliseconds < 5000
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Return condition()
+    End Function
+
+    <Fact>
+    Public Sub PlayerShowsFramesAndTakesASnapshot()
+        Dim folder = Path.Combine(_media.Folder, "snapshots")
+        Dim saved = AppSettings.OutputDirectory_SnapShot
+        AppSettings.OutputDirectory_SnapShot = folder
+        Try
+            Assert.NotNull(_form.picPlayer.Image)
+            _form.Show()
+            Assert.True(WaitFor(Function() Player.IsPlaying AndAlso Player.Position > 0.3))
+            Assert.True(_form.btnPlay.Checked)
+            Click(_form.btnScreenshot)
+            Dim snapshot = Directory.GetFiles(folder, "*.png").Single()
+            Using image = Drawing.Image.FromFile(snapshot)
+                Assert.Equal(New Size(320, 240), image.Size)
+            End Using
+        Finally
+            AppSettings.OutputDirectory_SnapShot = saved
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SeekingStaysWithinTheInput()
+        ' Next and previous move by five seconds, more than the two the clip lasts.
+        Click(_form.btnNext)
+        Assert.Equal(Player.Duration, Player.Position)
+        Click(_form.btnPre)
+        Assert.Equal(0, Player.Position)
+    End Sub
+
+    <Fact>
+    Public Sub PlayingStopsAtTheEndUnlessItLoops()
+        _form.Show()
+        Player.Seek(1.6)
+        Assert.True(WaitFor(Function() Not Player.IsPlaying))
+        Assert.True(WaitFor(Function() Not _form.btnPlay.Checked))
+        ' At the very end a snapshot still gets the last frame.
+        Assert.True(File.Exists(PlayerService.TakeSnapshot(New PlayerComponents(_form.picPlayer), _media.Folder)))
+
+        Player.IsLoop = True
+        Player.Seek(1.6)
+        _form.btnPlay.Checked = True
+        Assert.True(WaitFor(Function() Player.Position < 1))
+        Assert.True(Player.IsPlaying)
+    End Sub
+
+    <Fact>
+    Public Sub StopGoesBackToTheStartAndClearingTakesTheFrameAway()
+        _form.Show()
+        Assert.True(WaitFor(Function() Player.Position > 0.3))
+        PlayerService.participant_Operate(_form, New EventPlayerOperateTask(PlayerCmd.StopPreview))
+        Assert.False(Player.IsPlaying)
+        Assert.False(_form.btnPlay.Checked)
+        Assert.Equal(0, Player.Position)
+        PlayerService.participant_clearPreview()
+        Assert.Null(_form.picPlayer.Image)
+    End Sub
+
+End Class
