@@ -29,6 +29,7 @@ Public Class ConvertTabPage
         lbTargetPath.Text = targetPath
         ' ConverterManager.Instance converts the page that the last New stored.
         Dim manager As New ConverterManager(Me)
+        ConverterManager.Instance.CurProfile = profileBox.CurProfile
     End Sub
 
     Public ReadOnly Property lv_source As ConvertPage

@@ -176,6 +176,8 @@ Public Class TaskItem
         Dim result = OriginalConvertTask.Convert()
         If File.Exists(TargetFile) Then OutFileSize = New FileInfo(TargetFile).Length
         ConvertState = If(result = 0 AndAlso Not Stopped, TaskState.ConvertSuccessful, TaskState.ConvertFailed)
+        ' Progress counts the source's seconds, which a trim or a speed change shortens.
+        If ConvertState = TaskState.ConvertSuccessful Then Progress = 100
         Return result
     End Function
 

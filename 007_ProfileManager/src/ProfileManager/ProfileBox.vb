@@ -70,8 +70,13 @@ Public Class ProfileBox
     End Sub
 
     Private Sub InitEven()
-        ' Opens on the video filter, so the box shows profiles and the first one's presets.
+        ' Opens on the video filter, so the box shows profiles and the first one's presets; the
+        ' first preset is the choice until another is clicked.
         btnVideo_Click(btnVideo, EventArgs.Empty)
+        If listPreset.Items.Length > 0 Then
+            listPreset.SelectedIndex = 0
+            Presets_Click(listPreset, EventArgs.Empty)
+        End If
     End Sub
 
 #End Region
