@@ -1,3 +1,4 @@
+Imports PublicUntility.Extension
 ''' <summary>
 ''' A Panel whose designer part only creates an empty components container. A LineColor other than
 ''' Color.Empty draws a frame, rounded by CornerRadius.
@@ -20,18 +21,8 @@ Public Class CustPanel
     MyBase.OnPaint(e)
     If LineColor.IsEmpty OrElse Width < 2 OrElse Height < 2 Then Return
     Dim rect As New Rectangle(0, 0, Width - 1, Height - 1)
-    Dim d As Integer = Math.Min(CornerRadius * 2, Math.Min(rect.Width, rect.Height))
     e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
-    Using pen As New Pen(LineColor), path As New Drawing2D.GraphicsPath()
-      If d <= 0 Then
-        path.AddRectangle(rect)
-      Else
-        path.AddArc(rect.X, rect.Y, d, d, 180, 90)
-        path.AddArc(rect.Right - d, rect.Y, d, d, 270, 90)
-        path.AddArc(rect.Right - d, rect.Bottom - d, d, d, 0, 90)
-        path.AddArc(rect.X, rect.Bottom - d, d, d, 90, 90)
-        path.CloseFigure()
-      End If
+    Using pen As New Pen(LineColor), path As Drawing2D.GraphicsPath = rect.CreateRoundPath(CornerRadius)
       e.Graphics.DrawPath(pen, path)
     End Using
   End Sub

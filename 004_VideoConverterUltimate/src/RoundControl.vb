@@ -1,4 +1,5 @@
 Imports System.ComponentModel
+Imports PublicUntility.Extension
 
 ''' <summary>
 ''' Base for rounded controls: tracks hover and press against the rounded outline rather than the
@@ -102,18 +103,7 @@ Public Class RoundControl
     ''' Rounded outline of rect; a radius of 0 or less gives the plain rectangle.
     ''' </summary>
     Protected Shared Function GetRoundRectangle(rect As Rectangle, radius As Single) As Drawing2D.GraphicsPath
-        Dim path As New Drawing2D.GraphicsPath()
-        Dim d As Single = Math.Min(radius * 2, Math.Min(rect.Width, rect.Height))
-        If d <= 0 Then
-            path.AddRectangle(rect)
-        Else
-            path.AddArc(rect.X, rect.Y, d, d, 180, 90)
-            path.AddArc(rect.Right - d, rect.Y, d, d, 270, 90)
-            path.AddArc(rect.Right - d, rect.Bottom - d, d, d, 0, 90)
-            path.AddArc(rect.X, rect.Bottom - d, d, d, 90, 90)
-            path.CloseFigure()
-        End If
-        Return path
+        Return CType(rect, RectangleF).CreateRoundPath(radius)
     End Function
     Protected Function RoundBG(rect As Rectangle, radius As Single) As Drawing2D.GraphicsPath
         Return GetRoundRectangle(rect, radius)

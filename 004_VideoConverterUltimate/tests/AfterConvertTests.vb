@@ -20,7 +20,7 @@ Public Class AfterConvertTests
     <Fact>
     Public Sub ChosenActionRunsOutOfTheCountdown()
         Using menu As New TaskControl
-            Dialogs.Click(menu.miShutdown)
+            TestMedia.Click(menu.miShutdown)
             Assert.True(menu.miShutdown.Checked)
             Assert.False(menu.miDoNothing.Checked)
         End Using

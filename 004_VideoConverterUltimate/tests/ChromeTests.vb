@@ -35,7 +35,7 @@ Public Class ChromeTests
     ''' </summary>
     Private Sub Mouse(ByVal name As String, ByVal rect As Rectangle)
         Dim args As New MouseEventArgs(MouseButtons.Left, 1, rect.Left + rect.Width \ 2, rect.Top + rect.Height \ 2, 0)
-        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {args})
+        TestMedia.Raise(form, name, args)
     End Sub
 
     Private Sub ClickClose()

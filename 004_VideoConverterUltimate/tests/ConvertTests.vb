@@ -1,89 +1,35 @@
-Imports System.Diagnostics
 Imports System.Threading
-Imports ProfileManager
 
 ''' <summary>
 ''' The convert job: a TaskItem with a real ConvertTask converts through ffmpeg, and the rules of
 ''' the convert page, its list and ConverterManager.
 ''' </summary>
 Public Class ConvertTests
-    Implements IDisposable
-
-    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "ConvertTests" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly _savedOutput As String = AppSettings.OutputDirectory_Convert
-
-    Public Sub New()
-        Directory.CreateDirectory(Path.Combine(_dir, "out"))
-        AppSettings.OutputDirectory_Convert = Path.Combine(_dir, "out")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        AppSettings.OutputDirectory_Convert = _savedOutput
-        Directory.Delete(_dir, True)
-    End Sub
-
-    Private Shared Function Run(program As String, args As String) As String
-        Dim psi As New ProcessStartInfo(program, args) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Using p = Process.Start(psi)
-            Dim output = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return output
-        End Using
-    End Function
-
-    ''' <summary>A test source with picture and sound.</summary>
-    Private Function MakeMedia(name As String, seconds As Integer, size As String) As String
-        Dim file = Path.Combine(_dir, name)
-        Run("ffmpeg", String.Format("-v error -y -f lavfi -i testsrc=size={0}:rate=25:duration={1} -f lavfi -i sine=duration={1} -c:v mpeg4 -c:a aac ""{2}""", size, seconds, file))
-        Return file
-    End Function
-
-    Private Shared Function LoadProfile(name As String) As Profile
-        Using reader As New StringReader(Documents.profile)
-            Dim profiles = CType(New Xml.Serialization.XmlSerializer(GetType(XmlProfiles)).Deserialize(reader), XmlProfiles)
-            Return profiles.Profiles.First(Function(p) p.Name = name)
-        End Using
-    End Function
-
-    ''' <summary>A convert page whose list has been loaded, as showing it does.</summary>
-    Private Shared Function NewPage() As ConvertTabPage
-        Dim page As New ConvertTabPage With {.ConvertStatusBar = New ConvertStatusBar, .Size = New Size(1200, 600)}
-        page.CreateControl()
-        Return page
-    End Function
-
-    ''' <summary>The task of file as the convert page lists it, with the profile of that name.</summary>
-    Private Shared Function NewTask(file As String, profileName As String) As TaskItem
-        Dim page = NewPage()
-        page.AddFiles({file})
-        Dim task = page.lv_source.ItemsList.Single().TaskItem
-        task.OutProfile = LoadProfile(profileName)
-        Return task
-    End Function
+    Inherits TestMedia
 
     <Fact>
     Public Sub ConvertsToMp4AndMp3()
-        Dim source = MakeMedia("clip.avi", 2, "320x240")
+        Dim source = Clip("clip.avi", 2)
         For Each profileAndFormat In {({"MP4", "mp4"}), ({"MP3", "mp3"})}
-            Dim task = NewTask(source, profileAndFormat(0))
+            Dim task = ListedTask(source, profileAndFormat(0))
             Dim progress As New List(Of Double)
             AddHandler task.ProgressChanged, Sub() progress.Add(task.Progress)
             task.DoConvert()
 
             Assert.Equal(TaskItem.TaskState.ConvertSuccessful, task.ConvertState)
             Assert.True(progress.Any(Function(p) p > 0))
-            Assert.Equal(Path.Combine(_dir, "out", "clip." & profileAndFormat(1)), task.TargetFile)
-            Dim probe = Run("ffprobe", "-v error -show_entries format=format_name,duration -of default=nw=1:nk=1 """ & task.TargetFile & """").Split(ChrW(10))
-            Assert.Contains(profileAndFormat(1), probe(0).Split(","c))
-            Assert.InRange(Double.Parse(probe(1), Globalization.CultureInfo.InvariantCulture), 1.8, 2.2)
+            Assert.Equal(Path.Combine(Folder, "out", "clip." & profileAndFormat(1)), task.TargetFile)
+            Dim formatAndDuration = Probe(task.TargetFile, "format=format_name,duration")
+            Assert.Contains(profileAndFormat(1), formatAndDuration(0).Split(","c))
+            Assert.InRange(Double.Parse(formatAndDuration(1), Globalization.CultureInfo.InvariantCulture), 1.8, 2.2)
         Next
     End Sub
 
     <Fact>
     Public Sub NonMediaIsRefused()
-        Dim text = Path.Combine(_dir, "notes.txt")
+        Dim text = Path.Combine(Folder, "notes.txt")
         File.WriteAllText(text, "not a video")
-        Dim media = MakeMedia("clip.avi", 1, "160x120")
+        Dim media = Clip("clip.avi", 1, "160x120")
         Assert.False(TaskItem.CheckMediaInfo(text))
 
         Using page = NewPage()
@@ -100,8 +46,8 @@ Public Class ConvertTests
             ConverterManager.Instance.StartConvert()
             Assert.False(ConverterManager.IsConverting)
 
-            page.AddFiles({MakeMedia("clip.avi", 1, "160x120")})
-            AppSettings.OutputDirectory_Convert = Path.Combine(_dir, "missing")
+            page.AddFiles({Clip("clip.avi", 1, "160x120")})
+            AppSettings.OutputDirectory_Convert = Path.Combine(Folder, "missing")
             Dim shown = False
             Using closer As New Windows.Forms.Timer With {.Interval = 200}
                 AddHandler closer.Tick, Sub()
@@ -125,9 +71,9 @@ Public Class ConvertTests
     ''' </summary>
     <Fact>
     Public Sub StopEndsWithoutFinishedOutput()
-        Dim running = NewTask(MakeMedia("long.avi", 20, "640x480"), "MP4")
+        Dim running = ListedTask(Clip("long.avi", 20, "640x480"), "MP4")
         running.OutProfile.Presets = {running.OutProfile.Presets.Last()}
-        Dim queued = NewTask(MakeMedia("short.avi", 1, "160x120"), "MP4")
+        Dim queued = ListedTask(Clip("short.avi", 1, "160x120"), "MP4")
         Dim workers = {running, queued}.Select(Function(t) New Thread(Sub() t.DoConvert())).ToList()
         workers(0).Start()
         Assert.True(SpinWait.SpinUntil(Function() running.Progress > 0, 30000))
@@ -147,7 +93,7 @@ Public Class ConvertTests
     Public Sub SetItemNameNumbersDuplicates()
         Using page = NewPage()
             For i = 1 To 3
-                page.lv_source.AddItem(Path.Combine(_dir, "a", "x.mp4"))
+                page.lv_source.AddItem(Path.Combine(Folder, "a", "x.mp4"))
             Next
             Dim items = page.lv_source.ItemsList
             Assert.Equal({"x.mp4", "x.mp4(2)", "x.mp4(2)(2)"}, items.Select(Function(i) i.Text))
@@ -160,7 +106,7 @@ Public Class ConvertTests
     Public Sub MoveUpAndDownStopAtTheEnds()
         Using page = NewPage()
             For Each name In {"a.mp4", "b.mp4", "c.mp4"}
-                page.lv_source.AddItem(Path.Combine(_dir, name))
+                page.lv_source.AddItem(Path.Combine(Folder, name))
             Next
             Dim items = page.lv_source.ItemsList
             Dim first = items(0), last = items(2)

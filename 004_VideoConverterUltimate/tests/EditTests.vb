@@ -6,31 +6,14 @@ Imports Apowersoft.Media.FFMpeg
 ''' the rules of the crop, rotate, reset and cancel buttons.
 ''' </summary>
 Public Class EditTests
-    Implements IDisposable
-
-    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "EditTests" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly _savedOutput As String = AppSettings.OutputDirectory_Convert
-
-    Public Sub New()
-        Directory.CreateDirectory(_dir)
-        AppSettings.OutputDirectory_Convert = _dir
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        AppSettings.OutputDirectory_Convert = _savedOutput
-        Directory.Delete(_dir, True)
-    End Sub
-
-    Private Shared Sub Click(control As Control)
-        TrimTests.Raise(control, "OnClick", EventArgs.Empty)
-    End Sub
+    Inherits TestMedia
 
     ''' <summary>
     ''' The crop and rotation of one visit stay when the form opens again for the speed.
     ''' </summary>
     <Fact>
     Public Sub CroppedRotatedFasterOutput()
-        Dim task = TrimTests.NewTask(_dir)
+        Dim task = ListedTask(Clip("clip.avi", 10), "MP4")
         Using form As New FormEdit(task)
             form.udCropW.Value = 160
             form.udCropH.Value = 120
@@ -45,14 +28,14 @@ Public Class EditTests
 
 
         Assert.Equal(TaskItem.TaskState.ConvertSuccessful, task.ConvertState)
-        Dim probe = TrimTests.Probe(task.TargetFile, "stream=width,height:format=duration").Split(ChrW(10))
-        Assert.Equal({"120", "160"}, probe.Take(2))
-        Assert.InRange(Double.Parse(probe.Last(), CultureInfo.InvariantCulture), 4.8, 5.2)
+        Dim sizeAndDuration = Probe(task.TargetFile, "stream=width,height:format=duration")
+        Assert.Equal({"120", "160"}, sizeAndDuration.Take(2))
+        Assert.InRange(Double.Parse(sizeAndDuration.Last(), CultureInfo.InvariantCulture), 4.8, 5.2)
     End Sub
 
     <Fact>
     Public Sub FullFrameCropIsDropped()
-        Dim task = TrimTests.NewTask(_dir)
+        Dim task = ListedTask(Clip("clip.avi", 10), "MP4")
         Using form As New FormEdit(task)
             Assert.True(task.EditConfig.Crop.IsCrop)
             Assert.Equal({320, 240}, {form.udCropW.Value, form.udCropH.Value})
@@ -67,7 +50,7 @@ Public Class EditTests
     ''' </summary>
     <Fact>
     Public Sub EachRotateButtonGivesOneRotation()
-        Dim task = TrimTests.NewTask(_dir)
+        Dim task = ListedTask(Clip("clip.avi", 10), "MP4")
         Using form As New FormEdit(task)
             Dim steps = {
                 (form.btnL90, EnumVideoOption.RotateMode3), (form.btnL90, EnumVideoOption.None),
@@ -86,7 +69,7 @@ Public Class EditTests
 
     <Fact>
     Public Sub ResetButtonsGiveTheDefaults()
-        Dim task = TrimTests.NewTask(_dir)
+        Dim task = ListedTask(Clip("clip.avi", 10), "MP4")
         Using form As New FormEdit(task)
             form.udCropX.Value = 10
             form.tbBrightness.Value = 80
@@ -106,7 +89,7 @@ Public Class EditTests
 
     <Fact>
     Public Sub CancelLeavesTheEditsAsTheyWere()
-        Dim task = TrimTests.NewTask(_dir)
+        Dim task = ListedTask(Clip("clip.avi", 10), "MP4")
         task.EditConfig.Tempo.PerCent = 80
         Using form As New FormEdit(task)
             form.Show()

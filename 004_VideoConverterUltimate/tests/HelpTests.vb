@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The help menu's links and the program's message box.
 ''' </summary>
@@ -37,7 +35,7 @@ Public Class HelpTests
                 For Each answer In {DialogResult.Cancel, DialogResult.OK}
                     Dim pressed = answer
                     Dialogs.WhenShown(Of FormMsgBox)(Sub(box) CType(If(pressed = DialogResult.OK, box.btnOK, box.btnCancel), RoundButton).PerformClick())
-                    Dialogs.Click(row.btnRemove)
+                    TestMedia.Click(row.btnRemove)
                 Next
                 Assert.Equal(1, deleted)
             End Using
@@ -47,32 +45,3 @@ Public Class HelpTests
     End Sub
 
 End Class
-
-''' <summary>
-''' Answers modal dialogs for the tests.
-''' </summary>
-Friend Module Dialogs
-
-    ''' <summary>
-    ''' Runs answer on the first visible dialog of type T once one shows, inside the modal loop of
-    ''' the call that opens it.
-    ''' </summary>
-    Friend Sub WhenShown(Of T As Form)(ByVal answer As Action(Of T))
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
-                                   If dialog Is Nothing Then Return
-                                   timer.Dispose()
-                                   answer(dialog)
-                               End Sub
-        timer.Start()
-    End Sub
-
-    ''' <summary>
-    ''' Clicks control the way a mouse click does, for controls without PerformClick.
-    ''' </summary>
-    Friend Sub Click(ByVal control As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
-    End Sub
-
-End Module

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports VideoConverterUltimate.MediaPlayer
 
 ''' <summary>
@@ -6,18 +5,17 @@ Imports VideoConverterUltimate.MediaPlayer
 ''' snapshot lands in the snapshot folder; then the rules of seeking, looping and stopping.
 ''' </summary>
 Public Class PlayerTests
-    Implements IDisposable
+    Inherits TestMedia
 
-    Private ReadOnly _media As New OverlayMedia()
     Private ReadOnly _form As New FormPlayer()
 
     Public Sub New()
-        _form.PlayTask = OverlayMedia.Task(_media.Video("clip.avi", 2))
+        _form.PlayTask = NewTask(Clip("clip.avi", 2, sound:=False, options:="-q:v 2"), LoadProfile("MP4"))
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         _form.Dispose()
-        _media.Dispose()
+        MyBase.Dispose()
     End Sub
 
     Private ReadOnly Property Player As Zenvitor.Media.FFMpeg.VideoPlayClass
@@ -25,10 +23,6 @@ Public Class PlayerTests
             Return PlayerService.GetVideoPlayClass(New PlayerComponents(_form.picPlayer))
         End Get
     End Property
-
-    Private Shared Sub Click(control As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
-    End Sub
 
     ''' <summary>Runs the window's messages until condition holds, for at most five seconds.</summary>
     Private Shared Function WaitFor(condition As Func(Of Boolean)) As Boolean
@@ -42,16 +36,16 @@ Public Class PlayerTests
 
     <Fact>
     Public Sub PlayerShowsFramesAndTakesASnapshot()
-        Dim folder = Path.Combine(_media.Folder, "snapshots")
+        Dim snapshots = Path.Combine(Folder, "snapshots")
         Dim saved = AppSettings.OutputDirectory_SnapShot
-        AppSettings.OutputDirectory_SnapShot = folder
+        AppSettings.OutputDirectory_SnapShot = snapshots
         Try
             Assert.NotNull(_form.picPlayer.Image)
             _form.Show()
             Assert.True(WaitFor(Function() Player.IsPlaying AndAlso Player.Position > 0.3))
             Assert.True(_form.btnPlay.Checked)
             Click(_form.btnScreenshot)
-            Dim snapshot = Directory.GetFiles(folder, "*.png").Single()
+            Dim snapshot = Directory.GetFiles(snapshots, "*.png").Single()
             Using image = Drawing.Image.FromFile(snapshot)
                 Assert.Equal(New Size(320, 240), image.Size)
             End Using
@@ -76,7 +70,7 @@ Public Class PlayerTests
         Assert.True(WaitFor(Function() Not Player.IsPlaying))
         Assert.True(WaitFor(Function() Not _form.btnPlay.Checked))
         ' At the very end a snapshot still gets the last frame.
-        Assert.True(File.Exists(PlayerService.TakeSnapshot(New PlayerComponents(_form.picPlayer), _media.Folder)))
+        Assert.True(File.Exists(PlayerService.TakeSnapshot(New PlayerComponents(_form.picPlayer), Folder)))
 
         Player.IsLoop = True
         Player.Seek(1.6)

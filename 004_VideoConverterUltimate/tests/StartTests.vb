@@ -24,7 +24,7 @@ Public Class StartTests
             Dim menuRect As Rectangle = CType(GetType(FormSkinFrameMain).GetMethod("GetMenuButtonRect", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, Nothing), Rectangle)
             Dim center As New Point(menuRect.Left + menuRect.Width \ 2, menuRect.Top + menuRect.Height \ 2)
             Cursor.Position = main.PointToScreen(center)
-            GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {New MouseEventArgs(MouseButtons.Left, 1, center.X, center.Y, 0)})
+            TestMedia.Raise(main, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, center.X, center.Y, 0))
             Dim menu As ContextMenuStrip = CType(GetType(FormMain).GetProperty("MenuMain", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main), ContextMenuStrip)
             Assert.True(menu.Visible)
             menu.Close()

@@ -3,13 +3,7 @@
 ''' at its times, and the rules of its style and character set.
 ''' </summary>
 Public Class SubtitleTests
-    Implements IDisposable
-
-    Private ReadOnly _media As New OverlayMedia()
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        _media.Dispose()
-    End Sub
+    Inherits TestMedia
 
     ''' <summary>Pixels of the lower third that differ clearly between two frames.</summary>
     Private Shared Function Changed(a As Bitmap, b As Bitmap) As Integer
@@ -27,9 +21,9 @@ Public Class SubtitleTests
     ''' The task of source with the subtitle text, written in the encoding, chosen in FormEdit.
     ''' </summary>
     Private Function Subtitled(source As String, text As String, encoding As Text.Encoding, codePage As Integer) As TaskItem
-        Dim srt = Path.Combine(_media.Folder, Guid.NewGuid().ToString("N") & ".srt")
+        Dim srt = Path.Combine(Folder, Guid.NewGuid().ToString("N") & ".srt")
         File.WriteAllText(srt, "1" & vbLf & "00:00:00,500 --> 00:00:01,500" & vbLf & text & vbLf, encoding)
-        Dim task = OverlayMedia.Task(source)
+        Dim task = NewTask(source, LoadProfile("MP4"))
         Using form As New FormEdit(task)
             form.txtSubtitle.Text = srt
             task.Subtitle.CodePage = codePage
@@ -40,11 +34,11 @@ Public Class SubtitleTests
 
     <Fact>
     Public Sub SubtitleShowsAtItsTimesOnly()
-        Dim source = _media.Video("clip.avi", 3)
+        Dim source = Clip("clip.avi", 3, sound:=False, options:="-q:v 2")
         Dim task = Subtitled(source, "HELLO WORLD", Text.Encoding.UTF8, 0)
         Assert.Equal(0, task.StartConvert())
         Dim output = task.TargetFile
-        Using inside = _media.Frame(output, 1), insideSource = _media.Frame(source, 1), outside = _media.Frame(output, 2.2), outsideSource = _media.Frame(source, 2.2)
+        Using inside = Frame(output, 1), insideSource = Frame(source, 1), outside = Frame(output, 2.2), outsideSource = Frame(source, 2.2)
             Assert.InRange(Changed(inside, insideSource), 30, Integer.MaxValue)
             Assert.InRange(Changed(outside, outsideSource), 0, 5)
         End Using
@@ -52,13 +46,13 @@ Public Class SubtitleTests
 
     <Fact>
     Public Sub TextInAnotherCharsetNeedsItsCodePage()
-        Dim source = _media.Video("clip.avi", 2)
+        Dim source = Clip("clip.avi", 2, sound:=False, options:="-q:v 2")
         Dim cyrillic = Text.Encoding.GetEncoding(1251)
         ' Read as UTF-8 the text is invalid and the conversion fails; with code page 1251 it is drawn.
         Assert.NotEqual(0, Subtitled(source, "ПРИВЕТ МИР", cyrillic, 0).StartConvert())
         Dim task = Subtitled(source, "ПРИВЕТ МИР", cyrillic, 1251)
         Assert.Equal(0, task.StartConvert())
-        Using right = _media.Frame(task.TargetFile, 1), original = _media.Frame(source, 1)
+        Using right = Frame(task.TargetFile, 1), original = Frame(source, 1)
             Assert.InRange(Changed(right, original), 30, Integer.MaxValue)
         End Using
     End Sub

@@ -1,6 +1,7 @@
 Imports System.ComponentModel
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
+Imports PublicUntility.Extension
 
 Namespace Controls
     ''' <summary>
@@ -292,7 +293,7 @@ Namespace Controls
             Dim back As Color = GetBackColor()
             If back.IsEmpty Then back = NormalBackColor
             If Not back.IsEmpty AndAlso back.A > 0 Then
-                Using brush As New SolidBrush(back), path As GraphicsPath = RoundPath(outline)
+                Using brush As New SolidBrush(back), path As GraphicsPath = outline.CreateRoundPath(BorderRadius)
                     g.FillPath(brush, path)
                 End Using
             End If
@@ -321,28 +322,13 @@ Namespace Controls
             Dim border As Color = GetBorderColor()
             If border.IsEmpty Then border = NormalBorderColor
             If Not border.IsEmpty Then
-                Using pen As New Pen(border), path As GraphicsPath = RoundPath(outline)
+                Using pen As New Pen(border), path As GraphicsPath = outline.CreateRoundPath(BorderRadius)
                     g.DrawPath(pen, path)
                 End Using
             End If
 
             MyBase.OnPaint(e)
         End Sub
-
-        Private Function RoundPath(rect As RectangleF) As GraphicsPath
-            Dim path As New GraphicsPath()
-            Dim d As Single = Math.Min(BorderRadius * 2, Math.Min(rect.Width, rect.Height))
-            If d <= 0 Then
-                path.AddRectangle(rect)
-            Else
-                path.AddArc(rect.X, rect.Y, d, d, 180, 90)
-                path.AddArc(rect.Right - d, rect.Y, d, d, 270, 90)
-                path.AddArc(rect.Right - d, rect.Bottom - d, d, d, 0, 90)
-                path.AddArc(rect.X, rect.Bottom - d, d, d, 90, 90)
-                path.CloseFigure()
-            End If
-            Return path
-        End Function
 
         Protected Overrides Sub OnMouseEnter(e As EventArgs)
             _mouseOn = True
