@@ -88,9 +88,25 @@ Public Class GComboBoxTests
             Assert.Equal("avi", combo.SelectedItem)
             Assert.False(combo.DroppedDown)
             Assert.Null(button.Tag)
-            ' Each opening builds a new list and popup; disposing the list disposes its popup.
-            list.Dispose()
+            ' Each opening builds a new list and popup; a closed one goes at once.
+            Application.DoEvents()
             Assert.True(popup.IsDisposed)
+            Assert.True(list.IsDisposed)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A row of the list paints in its own place, not only the first (Mono's buffered graphics).
+    ''' </summary>
+    <Fact>
+    Public Sub ListRowsPaintInTheirOwnPlace()
+        Using list As New GImageListBox With {.Size = New Size(80, 60), .DrawMode = DrawMode.OwnerDrawFixed, .ItemHeight = 20, .NormalBackColor = Color.Red},
+              bmp As New Bitmap(80, 60), g = Graphics.FromImage(bmp)
+            list.Items.AddRange({"mp4", "avi", "mkv"})
+            Dim args As New DrawItemEventArgs(g, list.Font, New Rectangle(0, 40, 80, 20), 2, DrawItemState.None)
+            GetType(ListBox).GetMethod("OnDrawItem", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(list, {args})
+            Assert.Equal(Color.Red.ToArgb(), bmp.GetPixel(2, 45).ToArgb())
+            Assert.Equal(0, bmp.GetPixel(2, 5).A)
         End Using
     End Sub
 

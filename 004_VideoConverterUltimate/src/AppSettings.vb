@@ -175,13 +175,17 @@ Public Module AppSettings
         Console.WriteLine("loading settings config")
 #End If
         file = If(file, ConfigFile)
-        If Not IO.File.Exists(file) Then Return
-        Dim root As XElement = XElement.Load(file)
-        For Each e As XElement In root.Elements()
-            Dim p = GetType(AppSettings).GetProperty(e.Name.LocalName)
-            If p IsNot Nothing AndAlso p.CanWrite Then p.SetValue(Nothing, Convert.ChangeType(e.Value, p.PropertyType))
-        Next
-        ConvertFinishTask = CInt(Val(root.Element(NameOf(ConvertFinishTask))?.Value))
+        If IO.File.Exists(file) Then
+            Dim root As XElement = XElement.Load(file)
+            For Each e As XElement In root.Elements()
+                Dim p = GetType(AppSettings).GetProperty(e.Name.LocalName)
+                If p IsNot Nothing AndAlso p.CanWrite Then p.SetValue(Nothing, Convert.ChangeType(e.Value, p.PropertyType))
+            Next
+            ConvertFinishTask = CInt(Val(root.Element(NameOf(ConvertFinishTask))?.Value))
+        End If
+        ' The output folder is created when missing, the way AppConfig's folders are: a folder that
+        ' can't be created stays missing.
+        Try : Directory.CreateDirectory(OutputDirectory_Convert) : Catch e As UnauthorizedAccessException : Catch c As SystemException : End Try
     End Sub
 
     ''' <summary>

@@ -50,7 +50,10 @@ Public Class ConvertItem
         Set(value As TaskItem)
             _taskItem = value
             AddHandler value.PropertyChanged, AddressOf TaskItem_Changed
+            AddHandler value.ThumbChanged, AddressOf TaskItem_ThumbChanged
             ShowInfo()
+            ' The thumbnail may be captured before the row listens.
+            TaskItem_ThumbChanged(value, EventArgs.Empty)
         End Set
     End Property
 
@@ -91,6 +94,11 @@ Public Class ConvertItem
         ShowInfo()
     End Sub
 
+    Private Sub TaskItem_ThumbChanged(sender As Object, e As EventArgs)
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf TaskItem_ThumbChanged), sender, e) : Return
+        imgThumb.Image = TaskItem.Thumb
+    End Sub
+
 
     Protected Overrides Sub OnEnter(e As EventArgs)
         MyBase.OnEnter(e)
@@ -99,6 +107,8 @@ Public Class ConvertItem
 
     Private Sub btnRemove_Click(sender As Object, e As EventArgs) Handles btnRemove.Click
         If AppSettings.ConfirmOnDelete AndAlso FormMsgBox.Show(FindForm(), GetSysString("Remove this file from the list?"), AppInfo.ProductName, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) <> DialogResult.OK Then Return
+        ' A row's conversion, running or waiting, stops before the row goes.
+        If TaskItem IsNot Nothing Then ConverterManager.StopConverterOne(Me)
         RaiseEvent DeleteItem(Me, EventArgs.Empty)
     End Sub
 
@@ -110,6 +120,7 @@ Public Class ConvertItem
         Using f As New FormTrim(TaskItem)
             f.ShowDialog()
         End Using
+        TaskItem.SetOutParams()
     End Sub
 
     ''' <summary>
@@ -120,6 +131,7 @@ Public Class ConvertItem
         Using f As New FormEdit(TaskItem)
             f.ShowDialog()
         End Using
+        TaskItem.SetOutParams()
     End Sub
 
     Private Sub btnPlay_Click(sender As Object, e As EventArgs) Handles btnPlay.Click

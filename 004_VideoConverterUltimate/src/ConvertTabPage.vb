@@ -26,7 +26,7 @@ Public Class ConvertTabPage
         Controls.Add(lv_source)
         Controls.Add(profileBox)
         Controls.Add(pnlTop)
-        lbTargetPath.Text = targetPath
+        ShowTargetPath()
         ' ConverterManager.Instance converts the page that the last New stored.
         Dim manager As New ConverterManager(Me)
         ConverterManager.Instance.CurProfile = profileBox.CurProfile
@@ -112,12 +112,28 @@ Public Class ConvertTabPage
     End Sub
 
     Private Sub btnConvert_Click(sender As Object, e As EventArgs) Handles btnConvert.Click
-        lbTargetPath.Text = targetPath
+        ShowTargetPath()
         ConverterManager.Instance.StartConvert()
     End Sub
 
     Private Sub btnStop_Click(sender As Object, e As EventArgs) Handles btnStop.Click
+        If AppSettings.ConfirmOnStop AndAlso FormMsgBox.Show(FindForm(), GetSysString("Stop converting?"), AppInfo.ProductName, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) <> DialogResult.OK Then Return
         ConverterManager.Instance.StopConvertAll()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the output folder as the settings now hold it.
+    ''' </summary>
+    Friend Sub ShowTargetPath()
+        lbTargetPath.Text = targetPath
+    End Sub
+
+    ''' <summary>
+    ''' Closing the program stops every conversion, so no ffmpeg outlives it.
+    ''' </summary>
+    Public Overrides Sub OnFormClosing()
+        ConverterManager.Instance.StopConvertAll()
+        ConverterManager.WaitConvertEnd()
     End Sub
 
 End Class

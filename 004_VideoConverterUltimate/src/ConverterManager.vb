@@ -67,7 +67,30 @@ Public Class ConverterManager
         item.TaskItem.Stopped = False
         item.TaskItem.ConvertState = TaskItem.TaskState.Waiting
         Dim worker As New Threading.Thread(Sub() item.TaskItem.DoConvert()) With {.IsBackground = True}
+        SyncLock workers
+            workers.RemoveAll(Function(w) Not w.IsAlive)
+            workers.Add(worker)
+        End SyncLock
         worker.Start()
+    End Sub
+
+    ''' <summary>
+    ''' The threads of the items' conversions, so that closing can wait for them to end.
+    ''' </summary>
+    Private Shared ReadOnly workers As New List(Of Threading.Thread)
+
+    ''' <summary>
+    ''' Waits for the conversion threads to end, as they do soon after StopConvertAll, so that none
+    ''' reports to a window that is gone.
+    ''' </summary>
+    Public Shared Sub WaitConvertEnd()
+        Dim running As List(Of Threading.Thread)
+        SyncLock workers
+            running = workers.ToList()
+        End SyncLock
+        For Each worker In running
+            worker.Join(5000)
+        Next
     End Sub
 #End Region
 
@@ -86,6 +109,7 @@ Public Class ConverterManager
         End If
         IsConverting = True
         IsSuccess = False
+        convertcancel = False
         Converttp.InitConvertStatusbar()
         RaiseEvent ConvertStateChanged(Nothing, EventArgs.Empty)
         ' Each item converts on its own thread; TaskItem's semaphores run them one at a time.
@@ -110,8 +134,27 @@ Public Class ConverterManager
             IsSuccess = states.All(Function(s) s = TaskItem.TaskState.ConvertSuccessful)
         End SyncLock
         RaiseEvent ConvertStateChanged(Nothing, EventArgs.Empty)
-        ' The run is over: the action chosen for after converting follows its countdown.
-        Converttp.BeginInvoke(New Action(Sub() FormScheduleTaskCountDown.CountDownFinishTask(Converttp.FindForm()).ExecuteTask()))
+        ' A run that the user stopped ends here.
+        If convertcancel Then Return
+        Dim folder = Path.GetDirectoryName(DirectCast(sender, TaskItem).TargetFile)
+        Converttp.BeginInvoke(New Action(Sub() ConvertCompleted(folder)))
+    End Sub
+
+    ''' <summary>
+    ''' The run is over: it is told and its output folder opened as the settings ask, then the action
+    ''' chosen for after converting follows its countdown.
+    ''' </summary>
+    Private Shared Sub ConvertCompleted(folder As String)
+        If AppSettings.PromptOnComplete Then FormMsgBox.Show(Converttp.FindForm(), GetSysString("Converting completed."), AppInfo.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        If AppSettings.OpenOnComplete Then
+            ' As the player's open-folder: a folder that does not open (under Mono) is left alone.
+            Try
+                Using pro = Process.Start(folder)
+                End Using
+            Catch
+            End Try
+        End If
+        FormScheduleTaskCountDown.CountDownFinishTask(Converttp.FindForm()).ExecuteTask()
     End Sub
 
     Private Function GetNameFilefirst() As String
@@ -125,6 +168,7 @@ Public Class ConverterManager
 
 #Region "停止处理文件"
     Public Sub StopConvertAll()
+        convertcancel = True
         For Each item In Converttp.lv_source.ItemsList
             StopConverterOne(item)
         Next

@@ -38,6 +38,13 @@ Public Class FormEdit
     ''' </summary>
     Private ReadOnly originEditConfig As EditConfig
 
+    ''' <summary>
+    ''' Copies of the task's watermarks, and its subtitle, as they were when the form opened.
+    ''' </summary>
+    Private ReadOnly originCustomWatermarks As List(Of Watermark)
+
+    Private ReadOnly originSubtitle As SubtitleInfo
+
 #End Region
 
 #Region " Property"
@@ -67,6 +74,8 @@ Public Class FormEdit
 
         ConvertTask = editTask_
         originEditConfig = ConvertTask.EditConfig.CloneSelf()
+        originCustomWatermarks = ConvertTask.CustomWatermarks.Select(Function(mark) mark.CloneSelf()).ToList()
+        originSubtitle = ConvertTask.Subtitle
 
         InitializeComponent()
 
@@ -368,7 +377,11 @@ Public Class FormEdit
         ' The preview stops before closing; OnFormClosed then clears it. Closing other than by OK
         ' puts back the edits made since the form opened.
         participant_Operate(Me, New EventPlayerOperateTask(PlayerCmd.StopPreview))
-        If DialogResult <> DialogResult.OK Then ConvertTask.EditConfig = originEditConfig
+        If DialogResult <> DialogResult.OK Then
+            ConvertTask.EditConfig = originEditConfig
+            ConvertTask.CustomWatermarks = originCustomWatermarks
+            ConvertTask.Subtitle = originSubtitle
+        End If
     End Sub
 
     Protected Overrides Sub OnFormClosed(e As FormClosedEventArgs)
@@ -487,7 +500,7 @@ Public Class FormEdit
                 btnRotateV180.Checked = False
                 btnRotateH180.Checked = False
 
-                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode3
+                ConvertTask.EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode4
             End If
         End If
     End Sub
@@ -673,7 +686,7 @@ Public Class FormEdit
     ''' The slider shows the transparency of the chosen watermark.
     ''' </summary>
     Private Sub formEditorWatermarkBindingSource_CurrentChanged(sender As Object, e As EventArgs)
-        Dim mark = TryCast(formEditorWatermarkBindingSource.Current, Watermark)
+        Dim mark = Watermark.CurrentOf(formEditorWatermarkBindingSource)
         tbWaterMarkT.SettingValue(If(mark?.Transparency, 50))
         btnWatermarkRemove.Enabled = mark IsNot Nothing
     End Sub
@@ -694,6 +707,8 @@ Public Class FormEdit
             If Not mark.IsSetRectangle Then mark.Rectangle = New RectangleF(PointF.Empty, mark.Image.Size)
             mark.AddToList()
             formEditorWatermarkBindingSource.Position = e.NewIndex
+            ' Mono raises no CurrentChanged for the first item.
+            formEditorWatermarkBindingSource_CurrentChanged(sender, e)
         End If
         panelListWatermark.Controls.Clear()
         panelListWatermark.AddRangeControl(ConvertTask.CustomWatermarks.Select(Function(mark, index) CreateWatermarkItem(mark, index)).ToArray())
@@ -709,7 +724,7 @@ Public Class FormEdit
 
     Private Sub formEditorWatermarkBindingSource_PositionChanged(sender As Object, e As EventArgs)
         For Each item As PictureBox In panelListWatermark.Controls
-            item.BorderStyle = If(item.Tag Is formEditorWatermarkBindingSource.Current, BorderStyle.FixedSingle, BorderStyle.None)
+            item.BorderStyle = If(item.Tag Is Watermark.CurrentOf(formEditorWatermarkBindingSource), BorderStyle.FixedSingle, BorderStyle.None)
         Next
     End Sub
 
@@ -732,7 +747,7 @@ Public Class FormEdit
     End Sub
 
     Private Sub tbWaterMarkT_ValueChanged(sender As Object, e As EventArgs)
-        Dim mark = TryCast(formEditorWatermarkBindingSource.Current, Watermark)
+        Dim mark = Watermark.CurrentOf(formEditorWatermarkBindingSource)
         If mark IsNot Nothing Then mark.Transparency = CInt(tbWaterMarkT.Value)
         RefreshPlayer()
     End Sub
@@ -783,6 +798,8 @@ Public Class FormEdit
     Private subtitleLoaded As Boolean
 
     Private Sub btnSubtitleReset_Click(sender As Object, e As EventArgs)
+        ' The path goes first, as the style's change writes the subtitle back from it.
+        txtSubtitle.Text = Nothing
         ConvertTask.Subtitle = Nothing
         LoadSubtitle()
     End Sub

@@ -79,7 +79,30 @@ Public Class FormMain
          
         UpdateLanguage()
 
-         
+        For Each pc In tabPageCtrls.Values
+            pc.Page.OnFormLoad()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The pages hear of the window's closing, unless it is cancelled, and of its close. The tray
+    ''' icon goes with the window: under Mono one left to the finalizer ends the program with an error.
+    ''' </summary>
+    Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
+        MyBase.OnFormClosing(e)
+        If e.Cancel Then Return
+        For Each pc In tabPageCtrls.Values
+            pc.Page.OnFormClosing()
+        Next
+        notifyIcon.Visible = False
+        notifyIcon.Dispose()
+    End Sub
+
+    Protected Overrides Sub OnFormClosed(e As FormClosedEventArgs)
+        MyBase.OnFormClosed(e)
+        For Each pc In tabPageCtrls.Values
+            pc.Page.OnFormClosed()
+        Next
     End Sub
 
     Private Sub UpdateLanguage()
@@ -110,6 +133,9 @@ Public Class FormMain
         MyBase.OnShown(e)
 
         log.Info("Form Main Window Shown")
+        For Each pc In tabPageCtrls.Values
+            pc.Page.OnFormShown()
+        Next
 
 #If DEBUG Then
         
@@ -246,6 +272,8 @@ Public Class FormMain
         Using fs As New FormSetting
             fs.ShowDialog()
         End Using
+        ' OK may have changed the output folder.
+        ctp.ShowTargetPath()
 
 
     End Sub
@@ -293,10 +321,12 @@ Public Class FormMain
     End Sub
 
     ''' <summary>
-    ''' A click on the tray icon shows the window again.
+    ''' A click on the tray icon shows the window again, also in low power mode.
     ''' </summary>
     Private Sub notifyIcon_MouseClick(sender As Object, e As MouseEventArgs) Handles notifyIcon.MouseClick
-        Me.ActivateMe()
+        Me.Show()
+        Me.WindowState = FormWindowState.Maximized
+        Me.Activate()
     End Sub
      
 End Class

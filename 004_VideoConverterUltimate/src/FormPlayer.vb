@@ -32,6 +32,8 @@ Partial Public Class FormPlayer
     Private Sub LoadSkins()
         Me.picPlayer.BackColor = SkinsManager.BackColor1
         Me.tbProgressBar.BackColor = SkinsManager.BackColor1
+        ' The played part and the thumb in the time's colour, so they show on the dark bar.
+        Me.tbProgressBar.ForeColor = Me.lblTotalTime.ForeColor
 
 
     End Sub
@@ -48,8 +50,13 @@ Partial Public Class FormPlayer
         Padding = New Padding(1, 32, 1, 1)
         ' In front, the picture fills what the bar leaves.
         picPlayer.BringToFront()
+        ' The buttons keep their designer place as the panel grows.
+        btnPlay.Anchor = AnchorStyles.Top Or AnchorStyles.Left
         pnlplayControl.Height = 95
         pnlBottom.Height = pnlplayControl.Height + 50
+        ' The time is as wide as "00:00:00/00:00:00", at the panel's right.
+        lblTotalTime.AutoSize = True
+        lblTotalTime.Left = pnlBottom.Width - lblTotalTime.Width - 12
         tbProgressBar.Visible = True
     End Sub
 
@@ -80,6 +87,9 @@ Partial Public Class FormPlayer
             ' close reason closes and raises them.
             If Not e.CloseReason = CloseReason.UserClosing Then
                 Me.Close()
+                MyBase.OnFormClosed(e)
+            ElseIf Me.Modal Then
+                ' A modal player closes, so that its owner is enabled again.
                 MyBase.OnFormClosed(e)
             Else
                 Me.Hide()

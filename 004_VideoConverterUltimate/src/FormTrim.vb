@@ -4,6 +4,7 @@ Imports System.ComponentModel
 Imports Apowersoft.Media.FFMpeg
 Imports PublicUntility.Helper
 Imports PublicUntility.MoveHit
+Imports VideoConverterUltimate.MediaPlayer
 
 Public Class FormTrim
 
@@ -28,6 +29,7 @@ Public Class FormTrim
         Me.EditTask = ConvertTask.Task
         InitializeComponent()
         LoadSkins()
+        PlayerService.Register(New PlayerComponents(picPlayer) With {.ChkStart = btnPlay, .BtnPrev = btnPre, .BtnNext = btnNext, .TrackProgress = tbProgressBar})
         BindingControlData()
     End Sub
 
@@ -40,8 +42,15 @@ Public Class FormTrim
     Private Sub BindingControlData()
         AddHandler tbProgressBar.ValueChanged, AddressOf Me.tbProgressBar_ValueChanged
         AddHandler tbProgressBar.ValueChangeEnded, AddressOf Me.tbProgressBar_ValueChangeEnded
-        ' The form opens on the whole source with no segments, as Reset leaves it.
+        ' The form opens on the whole source, as Reset leaves it, then shows the task's saved
+        ' segments and its Keep/Remove choice.
+        isTrimKeep = ConvertTask.IsTrimKeep
         btnTrimReset_Click(Me, EventArgs.Empty)
+        For Each clip In EditTask.SavedCutClips
+            clips.AddClip(clip.Start, clip.Stop)
+        Next
+        EditTask.CutClips = clips.Clips.ToArray
+        LoadTrim()
     End Sub
 
     Private Sub tbProgressBar_ValueChanged(ByVal sender As Object, ByVal args As DataEventArgs(Of Long))
@@ -90,6 +99,7 @@ Public Class FormTrim
     Private Sub Save()
         EditTask.Save()
         ConvertTask.ClipText = clips.ClipText
+        ConvertTask.IsTrimKeep = isTrimKeep
     End Sub
 
     Private Sub RefreshPlayer()

@@ -95,6 +95,7 @@ Public Class TaskItem
         _guid = Guid.NewGuid()
         InitTime = DateTimeOffset.Now
         _bwTaskInitialize = New BackgroundWorker()
+        AddHandler _bwTaskInitialize.DoWork, Sub() Thumb = CapturePicture(Task)
     End Sub
 
 
@@ -220,14 +221,36 @@ Public Class TaskItem
     ''' <summary>
     ''' The output as OutProfile's preset gives it; a preset without a frame size keeps the source's.
     ''' </summary>
-    Private Sub SetOutParams(Optional showingOnly As Boolean = False)
+    Friend Sub SetOutParams(Optional showingOnly As Boolean = False)
         _forConverter = False
         Dim video = OutProfile?.Presets?.FirstOrDefault()?.Video
         IsToAudio = OutProfile IsNot Nothing AndAlso OutProfile.Type = Profile.FormatType.Audio
         OutFormat = OutProfile?.Name
-        OutResolution = If(IsToAudio, String.Empty, If(String.IsNullOrEmpty(video?.Width), InResolution, video.Width & "x" & video.Height))
-        OutDuration = InDuration
+        OutResolution = If(IsToAudio, String.Empty, If(String.IsNullOrEmpty(video?.Width), EditedResolution(), video.Width & "x" & video.Height))
+        OutDuration = EditedDuration()
     End Sub
+
+    ''' <summary>
+    ''' The source's frame size after the crop and a quarter turn of EditConfig.
+    ''' </summary>
+    Private Function EditedResolution() As String
+        If Task Is Nothing OrElse IsAudio Then Return InResolution
+        Dim crop = EditConfig.Crop
+        Dim size = If(crop.IsCrop, New Size(crop.Width, crop.Height), New Size(Task.SourceInfo.VideoWidth, Task.SourceInfo.VideoHeight))
+        If EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode3 OrElse EditConfig.Rotation.RotateStyle = EnumVideoOption.RotateMode4 Then size = New Size(size.Height, size.Width)
+        Return size.Width & "x" & size.Height
+    End Function
+
+    ''' <summary>
+    ''' The length that the saved trim keeps of the source (Keep: the clips, Remove: the rest), at
+    ''' the speed of EditConfig (slider 0-100 gives 0.5x-2x).
+    ''' </summary>
+    Private Function EditedDuration() As TimeSpan
+        Dim clips = If(Task?.SavedCutClips, New CutClip() {})
+        Dim inClips = TimeSpan.FromTicks(clips.Sum(Function(c) Math.Min(c.Stop.Ticks, InDuration.Ticks) - Math.Max(c.Start.Ticks, 0)))
+        Dim kept = If(clips.Length = 0, InDuration, If(Task.SavedCutClipsStyle = CutClipsStyle.Remove, InDuration - inClips, inClips))
+        Return TimeSpan.FromSeconds(kept.TotalSeconds / Math.Pow(2, (EditConfig.Tempo.PerCent - 50) / 50.0))
+    End Function
 
     Public Property OutputMediaFileSize As Long
 
@@ -264,6 +287,7 @@ Public Class TaskItem
         convertTask.OutputOptions = String.Join(" ", profile.Vf, profile.Af)
         ' A size chosen in FormConvertSizeLimit overrides the preset's video bit rate (ffmpeg keeps the last -b:v).
         If CustomVideoBitRate.HasValue Then convertTask.OutputOptions &= " -b:v " & CustomVideoBitRate.Value & "k"
+        If AppSettings.UseProcessorsEnabled Then convertTask.OutputOptions &= " -threads " & CInt(Val(AppSettings.UseProcessorsNum))
     End Sub
 
     ''' <summary>
@@ -307,6 +331,8 @@ Public Class TaskItem
         SetInParams()
         SetOutParams()
         ConvertState = TaskState.Valid
+        ' The row's thumbnail is a frame of the source, captured by the idle worker.
+        If NeedThumbnail AndAlso Not IsAudio AndAlso Not _bwTaskInitialize.IsBusy Then _bwTaskInitialize.RunWorkerAsync()
     End Sub
 
 

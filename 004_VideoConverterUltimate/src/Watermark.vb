@@ -87,6 +87,15 @@ Public Class Watermark
 
     Public Property TextWatermarkStyleName As String
 
+    ''' <summary>
+    ''' The watermark chosen in source; Nothing when none is, also where Mono leaves Position at -1
+    ''' with items in the list and Current would throw.
+    ''' </summary>
+    Friend Shared Function CurrentOf(source As BindingSource) As Watermark
+        If source Is Nothing OrElse source.Position < 0 OrElse source.Position >= source.Count Then Return Nothing
+        Return TryCast(source.Current, Watermark)
+    End Function
+
     Public Shared Function GetWatermarks() As Watermark()
         SyncLock AllWatermarks
             Return AllWatermarks.ToArray()

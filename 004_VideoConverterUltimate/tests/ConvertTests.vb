@@ -7,9 +7,21 @@ Imports System.Threading
 Public Class ConvertTests
     Inherits TestMedia
 
+    Private ReadOnly _settings As Object() = {AppSettings.ConfirmOnStop, AppSettings.PromptOnComplete, AppSettings.UseProcessorsEnabled, AppSettings.UseProcessorsNum}
+
+    Public Overrides Sub Dispose()
+        AppSettings.ConfirmOnStop = _settings(0)
+        AppSettings.PromptOnComplete = _settings(1)
+        AppSettings.UseProcessorsEnabled = _settings(2)
+        AppSettings.UseProcessorsNum = _settings(3)
+        MyBase.Dispose()
+    End Sub
+
     <Fact>
     Public Sub ConvertsToMp4AndMp3()
         Dim source = Clip("clip.avi", 2)
+        AppSettings.UseProcessorsEnabled = True
+        AppSettings.UseProcessorsNum = "1"
         For Each profileAndFormat In {({"MP4", "mp4"}), ({"MP3", "mp3"})}
             Dim task = ListedTask(source, profileAndFormat(0))
             Dim progress As New List(Of Double)
@@ -17,6 +29,7 @@ Public Class ConvertTests
             task.DoConvert()
 
             Assert.Equal(TaskItem.TaskState.ConvertSuccessful, task.ConvertState)
+            Assert.EndsWith(" -threads 1", task.Task.OutputOptions)
             Assert.True(progress.Any(Function(p) p > 0))
             Assert.Equal(Path.Combine(Folder, "out", "clip." & profileAndFormat(1)), task.TargetFile)
             Dim formatAndDuration = Probe(task.TargetFile, "format=format_name,duration")
@@ -87,6 +100,75 @@ Public Class ConvertTests
             Assert.Equal(TaskItem.TaskState.ConvertFailed, task.ConvertState)
             Assert.False(File.Exists(task.TargetFile))
         Next
+    End Sub
+
+    <Fact>
+    Public Sub FailedConversionLeavesNoFile()
+        Dim task = ListedTask(Clip("clip.avi", 1, "160x120"), "MP4")
+        ' libx264 refuses an odd frame size once the output file is open.
+        task.OutProfile.Presets(0).Video.Width = "161"
+        task.OutProfile.Presets(0).Video.Height = "121"
+        task.DoConvert()
+        Assert.Equal(TaskItem.TaskState.ConvertFailed, task.ConvertState)
+        Assert.False(File.Exists(task.TargetFile))
+    End Sub
+
+    ''' <summary>
+    ''' A video row shows a frame of its source as its thumbnail; an audio row keeps the blank one.
+    ''' </summary>
+    <Fact>
+    Public Sub VideoRowShowsAFrameOfItsSource()
+        Using page = NewPage()
+            page.AddFiles({Clip("clip.avi", 1, "160x120"), Clip("sound.m4a", 1, options:="-vn")})
+            Dim video = page.lv_source.ItemsList(0), audio = page.lv_source.ItemsList(1)
+            Assert.True(PumpUntil(Function() video.imgThumb.Image IsNot Nothing))
+            Assert.Same(video.TaskItem.Thumb, video.imgThumb.Image)
+            Assert.Equal(New Size(160, 120), video.TaskItem.Thumb.Size)
+            Assert.True(audio.TaskItem.IsAudio)
+            Assert.Null(audio.TaskItem.Thumb)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' With ConfirmOnStop, Stop asks first and Cancel keeps the run; with PromptOnComplete a run that
+    ''' completes is told, one that the user stopped is not.
+    ''' </summary>
+    <Fact>
+    Public Sub StopAsksFirstAndOnlyAnUnstoppedRunIsToldComplete()
+        AppSettings.ConfirmOnStop = True
+        AppSettings.PromptOnComplete = True
+        ' Dialogs mask the main window; made first, its own convert page is not the one converting.
+        Assert.NotNull(FormMain.Instance)
+        Using page = NewPage()
+            page.AddFiles({Clip("clip.avi", 1, "160x120")})
+            Dim task = page.lv_source.ItemsList(0).TaskItem
+            Dim btnStop = page.Controls.OfType(Of FlowLayoutPanel)().Single().Controls.OfType(Of Button)().Single(Function(b) b.Text = AppCore.AppLang.GetLang("btnStop"))
+            Dim told = 0
+            Dialogs.WhenShown(Of FormMsgBox)(Sub(box) box.btnCancel.PerformClick())
+            Click(btnStop)
+            Assert.False(task.Stopped)
+
+            ConverterManager.Instance.StartConvert()
+            Dialogs.WhenShown(Of FormMsgBox)(Sub(box)
+                                                 told += 1
+                                                 box.btnOK.PerformClick()
+                                             End Sub)
+            Assert.True(PumpUntil(Function() told = 1))
+            Assert.Equal(TaskItem.TaskState.ConvertSuccessful, task.ConvertState)
+
+            ConverterManager.Instance.StartConvert()
+            Dialogs.WhenShown(Of FormMsgBox)(Sub(box) box.btnOK.PerformClick())
+            Click(btnStop)
+            Assert.True(task.Stopped)
+            Assert.True(PumpUntil(Function() Not ConverterManager.IsConverting))
+            Using Dialogs.WhenShown(Of FormMsgBox)(Sub(box)
+                                                       told += 1
+                                                       box.btnOK.PerformClick()
+                                                   End Sub)
+                PumpUntil(Function() told = 2, 2000)
+            End Using
+            Assert.Equal(1, told)
+        End Using
     End Sub
 
     <Fact>

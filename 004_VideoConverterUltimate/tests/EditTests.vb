@@ -13,17 +13,22 @@ Public Class EditTests
     ''' </summary>
     <Fact>
     Public Sub CroppedRotatedFasterOutput()
-        Dim task = ListedTask(Clip("clip.avi", 10), "MP4")
-        Using form As New FormEdit(task)
-            form.udCropW.Value = 160
-            form.udCropH.Value = 120
-            Click(form.btnR90)
-            Click(form.btnOK)
-        End Using
-        Using form As New FormEdit(task)
-            form.tbSpeed.Value = 100
-            Click(form.btnOK)
-        End Using
+        Dim row = ListedRow(Clip("clip.avi", 10), "MP4")
+        Dim task = row.TaskItem
+        Dialogs.WhenShown(Of FormEdit)(Sub(form)
+                                           form.udCropW.Value = 160
+                                           form.udCropH.Value = 120
+                                           Click(form.btnR90)
+                                           Click(form.btnOK)
+                                       End Sub)
+        Click(row.btnCrop)
+        Dialogs.WhenShown(Of FormEdit)(Sub(form)
+                                           form.tbSpeed.Value = 100
+                                           Click(form.btnOK)
+                                       End Sub)
+        Click(row.btnEffect)
+        ' The row shows the output as the edits make it.
+        Assert.Equal({"120x160", "00:00:05"}, {row.lbOutResolution.Text, row.lbOutDuration.Text})
         task.DoConvert()
 
 
@@ -45,15 +50,15 @@ Public Class EditTests
     End Sub
 
     ''' <summary>
-    ''' Each button gives one rotation: both 90 degree buttons turn the same rotation on and off, and
-    ''' a flip unchecked leaves the other one.
+    ''' Each button gives one rotation: each 90 degree button turns its own quarter turn on and off,
+    ''' and a flip unchecked leaves the other one.
     ''' </summary>
     <Fact>
     Public Sub EachRotateButtonGivesOneRotation()
         Dim task = ListedTask(Clip("clip.avi", 10), "MP4")
         Using form As New FormEdit(task)
             Dim steps = {
-                (form.btnL90, EnumVideoOption.RotateMode3), (form.btnL90, EnumVideoOption.None),
+                (form.btnL90, EnumVideoOption.RotateMode4), (form.btnL90, EnumVideoOption.None),
                 (form.btnR90, EnumVideoOption.RotateMode3), (form.btnRotateH180, EnumVideoOption.Rotate180),
                 (form.btnRotateV180, EnumVideoOption.RotateMode2), (form.btnR90, EnumVideoOption.RotateMode2),
                 (form.btnRotateH180, EnumVideoOption.RotateMode1), (form.btnRotateV180, EnumVideoOption.None)}
@@ -64,6 +69,25 @@ Public Class EditTests
             Click(form.btnRotateH180)
             Assert.Equal({False, True, False}, {form.btnR90.Checked, form.btnRotateH180.Checked, form.btnRotateV180.Checked})
             Click(form.btnCancel)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LeftTurnIsCounterClockwise()
+        Dim source = Clip("clip.avi", 1, sound:=False, options:="-q:v 2")
+        Dim task = NewTask(source, LoadProfile("MP4"))
+        Using form As New FormEdit(task)
+            Click(form.btnL90)
+            Click(form.btnOK)
+        End Using
+        Assert.Equal(0, task.StartConvert())
+        Using output = Frame(task.TargetFile, 0.5), original = Frame(source, 0.5)
+            Assert.Equal(New Size(240, 320), output.Size)
+            ' The source's right edge becomes the top: output (x, y) is source (319 - y, x).
+            For Each p In {New Point(30, 40), New Point(200, 100), New Point(120, 280), New Point(60, 200)}
+                Dim a = output.GetPixel(p.X, p.Y), b = original.GetPixel(319 - p.Y, p.X)
+                Assert.InRange(Math.Abs(CInt(a.R) - b.R) + Math.Abs(CInt(a.G) - b.G) + Math.Abs(CInt(a.B) - b.B), 0, 60)
+            Next
         End Using
     End Sub
 
@@ -91,14 +115,21 @@ Public Class EditTests
     Public Sub CancelLeavesTheEditsAsTheyWere()
         Dim task = ListedTask(Clip("clip.avi", 10), "MP4")
         task.EditConfig.Tempo.PerCent = 80
+        Dim srt = Path.Combine(Folder, "clip.srt")
+        File.WriteAllText(srt, "1" & vbLf & "00:00:00,500 --> 00:00:01,500" & vbLf & "HELLO" & vbLf)
         Using form As New FormEdit(task)
             form.Show()
             Assert.Equal(80, form.tbSpeed.Value)
             form.udCropW.Value = 100
             form.tbSpeed.Value = 30
             Click(form.btnL90)
+            task.WatermarksSource.Add(New Watermark("W", task))
+            form.txtSubtitle.Text = srt
+            Assert.NotNull(task.Subtitle)
             Click(form.btnCancel)
         End Using
+        Assert.Empty(task.CustomWatermarks)
+        Assert.Null(task.Subtitle)
         Assert.Equal(80, task.EditConfig.Tempo.PerCent)
         Assert.False(task.EditConfig.Crop.IsCrop)
         Assert.Equal(EnumVideoOption.None, task.EditConfig.Rotation.RotateStyle)

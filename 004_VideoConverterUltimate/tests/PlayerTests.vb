@@ -54,6 +54,26 @@ Public Class PlayerTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Closed by the user, a modal player ends its dialog, so its owner works again; its play
+    ''' button and time are whole in the grown bar.
+    ''' </summary>
+    <Fact>
+    Public Sub ModalPlayerClosedByTheUserEndsItsDialog()
+        Dim closed = False
+        AddHandler _form.FormClosed, Sub() closed = True
+        Dim bounds As Rectangle, timeFits As Boolean
+        Dialogs.WhenShown(Of FormPlayer)(Sub(player)
+                                             bounds = player.btnPlay.Bounds
+                                             timeFits = player.lblTotalTime.PreferredWidth <= player.lblTotalTime.Width
+                                             player.Close()
+                                         End Sub)
+        _form.ShowDialog()
+        Assert.True(closed)
+        Assert.Equal(New Rectangle(232, 42, 35, 35), bounds)
+        Assert.True(timeFits)
+    End Sub
+
     <Fact>
     Public Sub SeekingStaysWithinTheInput()
         ' Next and previous move by five seconds, more than the two the clip lasts.

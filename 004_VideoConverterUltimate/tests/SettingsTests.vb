@@ -39,6 +39,16 @@ Public Class SettingsTests
         Assert.Equal(CInt(AppSettings.FinishTask.Lock), AppSettings.ConvertFinishTask)
     End Sub
 
+    ''' <summary>
+    ''' The output folder exists once the settings are loaded, even with no settings file.
+    ''' </summary>
+    <Fact>
+    Public Sub LoadingCreatesTheOutputFolder()
+        AppSettings.OutputDirectory_Convert = Path.Combine(Folder, "new", "videos")
+        AppSettings.Load(Path.Combine(Folder, "none.xml"))
+        Assert.True(Directory.Exists(Path.Combine(Folder, "new", "videos")))
+    End Sub
+
     <Fact>
     Public Sub SettingsPageShowsAndSavesTheSettings()
         AppSettings.OutputDirectory_Convert = Path.Combine(Folder, "before")

@@ -58,6 +58,18 @@ Public Class SubtitleTests
     End Sub
 
     <Fact>
+    Public Sub ResetLeavesNoSubtitle()
+        Dim task = Subtitled(Clip("clip.avi", 1, sound:=False), "HELLO", Text.Encoding.UTF8, 0)
+        Using form As New FormEdit(task)
+            Click(form.btnSubtitleReset)
+            Assert.Null(task.Subtitle)
+            Assert.Empty(form.txtSubtitle.Text)
+            Click(form.btnOK)
+        End Using
+        Assert.Null(task.Subtitle)
+    End Sub
+
+    <Fact>
     Public Sub StyleColorsGiveTheirFFMpegParams()
         Dim yellow As New SubtitleStyleColors(Color.Yellow, Color.Yellow, Color.Yellow)
         Assert.Equal("BorderStyle=3,OutlineColour=&H0000FFFF", yellow.ParamsBorderStyle)

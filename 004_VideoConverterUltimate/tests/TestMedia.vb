@@ -74,16 +74,32 @@ Public MustInherit Class TestMedia
 
     ''' <summary>The task of file as the convert page lists it, with the profile of that name.</summary>
     Public Shared Function ListedTask(file As String, profileName As String) As TaskItem
-        Dim page = NewPage()
-        page.AddFiles({file})
-        Dim task = page.lv_source.ItemsList.Single().TaskItem
-        task.OutProfile = LoadProfile(profileName)
-        Return task
+        Return ListedRow(file, profileName).TaskItem
     End Function
 
-    ''' <summary>The task of file as the convert list has it, converting with profile.</summary>
+    ''' <summary>The row of file on the convert page, its task with the profile of that name.</summary>
+    Public Shared Function ListedRow(file As String, profileName As String) As ConvertItem
+        Dim page = NewPage()
+        page.AddFiles({file})
+        Dim row = page.lv_source.ItemsList.Single()
+        row.TaskItem.OutProfile = LoadProfile(profileName)
+        Return row
+    End Function
+
+    ''' <summary>Handles the program's messages until done gives True or the time (ms) passes.</summary>
+    Public Shared Function PumpUntil(done As Func(Of Boolean), Optional milliseconds As Integer = 10000) As Boolean
+        Return Threading.SpinWait.SpinUntil(Function()
+                                                Application.DoEvents()
+                                                Return done()
+                                            End Function, milliseconds)
+    End Function
+
+    ''' <summary>
+    ''' The task of file as the convert list has it, converting with profile. Without a row it needs
+    ''' no thumbnail, whose worker would report back to a message loop that no test runs.
+    ''' </summary>
     Public Shared Function NewTask(file As String, profile As Profile) As TaskItem
-        Dim item As New TaskItem(file) With {.OutProfile = profile}
+        Dim item As New TaskItem(file) With {.OutProfile = profile, .NeedThumbnail = False}
         item.SetTask(New ConvertTask(file))
         Return item
     End Function
@@ -95,7 +111,7 @@ Public MustInherit Class TestMedia
 
     ''' <summary>Clicks control the way a mouse click does, for controls without PerformClick.</summary>
     Public Shared Sub Click(control As Control)
-        Raise(control, "OnClick", EventArgs.Empty)
+        Raise(control, "OnClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
     End Sub
 
 End Class
@@ -107,9 +123,9 @@ Friend Module Dialogs
 
     ''' <summary>
     ''' Runs answer on the first visible dialog of type T once one shows, inside the modal loop of
-    ''' the call that opens it.
+    ''' the call that opens it. Disposing the returned timer stops the wait.
     ''' </summary>
-    Friend Sub WhenShown(Of T As Form)(ByVal answer As Action(Of T))
+    Friend Function WhenShown(Of T As Form)(ByVal answer As Action(Of T)) As Timer
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
@@ -118,6 +134,7 @@ Friend Module Dialogs
                                    answer(dialog)
                                End Sub
         timer.Start()
-    End Sub
+        Return timer
+    End Function
 
 End Module

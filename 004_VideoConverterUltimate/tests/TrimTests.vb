@@ -36,7 +36,31 @@ Public Class TrimTests
     Public Sub RemovedSegmentIsCutOut()
         Dim task = ListedTask(Clip("clip.avi", 10), "MP4")
         TrimIn(task, 2000, 5000, 1, Function(f) f.btnOK)
+        ' Opened again, the form shows the saved segment and Remove, and OK keeps them.
+        Using form As New FormTrim(task)
+            Assert.Equal({2000L, 5000L}, {form.UpDownTrimStart.Value, form.UpDownTrimStop.Value})
+            Assert.Equal(1, form.cmbTrimPreferences.SelectedIndex)
+            Click(form.btnOK)
+        End Using
         Assert.InRange(ConvertedSeconds(task), 6.9, 7.1)
+    End Sub
+
+    <Fact>
+    Public Sub TrimPlayerPlaysAndSeeks()
+        Dim task = ListedTask(Clip("clip.avi", 10, "160x120"), "MP4")
+        Using form As New FormTrim(task)
+            form.Show()
+            Dim components As New MediaPlayer.PlayerComponents(form.picPlayer)
+            Assert.True(PumpUntil(Function() If(MediaPlayer.PlayerService.GetVideoPlayClass(components)?.Duration, 0) > 0))
+            Dim player = MediaPlayer.PlayerService.GetVideoPlayClass(components)
+            Click(form.btnNext)
+            Assert.Equal(5, player.Position)
+            Click(form.btnPre)
+            Assert.Equal(0, player.Position)
+            form.btnPlay.Checked = True
+            Assert.True(PumpUntil(Function() player.Position > 0.3))
+            form.Close()
+        End Using
     End Sub
 
     <Fact>
@@ -45,6 +69,25 @@ Public Class TrimTests
         TrimIn(task, 2000, 5000, 0, Function(f) f.btnCancel)
         Assert.Null(task.ClipText)
         Assert.InRange(ConvertedSeconds(task), 9.9, 10.1)
+    End Sub
+
+    ''' <summary>
+    ''' The row shows the length that the trim keeps, and a custom size is spread over it.
+    ''' </summary>
+    <Fact>
+    Public Sub RowShowsTheTrimmedLengthThatTheSizeIsSpreadOver()
+        Dim row = ListedRow(Clip("clip.avi", 10), "MP4")
+        Dialogs.WhenShown(Of FormTrim)(Sub(form)
+                                           form.UpDownTrimStart.Value = 2000
+                                           form.UpDownTrimStop.Value = 5000
+                                           Click(form.btnTrimAddTrim)
+                                           Click(form.btnOK)
+                                       End Sub)
+        Click(row.btnTrim)
+        Assert.Equal("00:00:03", row.lbOutDuration.Text)
+        Using size As New FormConvertSizeLimit(row.TaskItem)
+            Assert.Equal(UtilTool.ConvertToMBFromBitRate(102400 + 128, 3), size.CustomSizeMax, 3)
+        End Using
     End Sub
 
     <Fact>

@@ -42,6 +42,28 @@ Public Class WatermarkTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The remove button works for a single watermark, also in an editor opened again on it.
+    ''' </summary>
+    <Fact>
+    Public Sub ASingleWatermarkCanBeChosenAgainInAReopenedEditor()
+        Dim task = NewTask(Clip("clip.avi", 1, sound:=False), LoadProfile("MP4"))
+        Using form As New FormEdit(task)
+            form.Show()
+            task.WatermarksSource.Add(New Watermark("W", task))
+            Assert.True(form.btnWatermarkRemove.Enabled)
+            Click(form.btnOK)
+        End Using
+        Using form As New FormEdit(task)
+            form.Show()
+            form.TabControl.SelectedTab = form.tbWaterMark
+            task.WatermarksSource.Position = 0
+            Assert.True(form.btnWatermarkRemove.Enabled)
+            Click(form.btnCancel)
+        End Using
+        Assert.Single(task.CustomWatermarks)
+    End Sub
+
     <Fact>
     Public Sub CopiesAreTheSameWatermarkAndOthersAreNot()
         Dim mark As New Watermark()

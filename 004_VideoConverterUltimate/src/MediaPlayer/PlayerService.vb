@@ -246,7 +246,7 @@ Namespace MediaPlayer
             ''' The frame for placing watermarks follows the chosen one.
             ''' </summary>
             Private Sub WatermarksSourceOnPositionChanged(sender As Object, e As EventArgs)
-                Dim mark = TryCast(ToPlayTask?.WatermarksSource?.Current, Watermark)
+                Dim mark = Watermark.CurrentOf(ToPlayTask?.WatermarksSource)
                 If Not _editWatermarks OrElse mark Is Nothing OrElse Not mark.IsAvailable Then
                     PlayerWatermarkMask?.Hide()
                 Else

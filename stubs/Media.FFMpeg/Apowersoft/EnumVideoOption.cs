@@ -13,6 +13,7 @@ namespace Apowersoft.Media.FFMpeg
         RotateMode2,
         /// <summary>Turned by 90 degrees clockwise (transpose=1).</summary>
         RotateMode3,
+        /// <summary>Turned by 90 degrees counter-clockwise (transpose=2).</summary>
         RotateMode4
     }
 }

@@ -28,6 +28,7 @@ namespace Zenvitor.Media.FFMpeg
                 case EnumVideoOption.RotateMode1: videoFilters.Add("vflip"); break;
                 case EnumVideoOption.RotateMode2: videoFilters.Add("hflip,vflip"); break;
                 case EnumVideoOption.RotateMode3: videoFilters.Add("transpose=1"); break;
+                case EnumVideoOption.RotateMode4: videoFilters.Add("transpose=2"); break;
             }
             var eq = edit.Eq;
             if (eq.BrightValue != 50 || eq.ContrastValue != 50 || eq.SaturationValue != 50)

@@ -16,9 +16,9 @@ namespace Zenvitor.Media.FFMpeg
         public CutClipsStyle CutClipsStyle { get; set; }
 
         /// <summary>The segments last committed by Save; these are the ones a conversion applies.</summary>
-        internal CutClip[] SavedCutClips { get; private set; } = new CutClip[0];
+        public CutClip[] SavedCutClips { get; private set; } = new CutClip[0];
 
-        internal CutClipsStyle SavedCutClipsStyle { get; private set; }
+        public CutClipsStyle SavedCutClipsStyle { get; private set; }
 
         public void Save()
         {

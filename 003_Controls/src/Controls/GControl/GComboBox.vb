@@ -966,6 +966,9 @@ Public Class GComboBox(Of TItem)
                     ' Clearing Tag and DroppedDown together means the next press opens a new list
                     ' instead of closing one.
                     DirectCast(o, Control).Tag = Nothing
+                    ' A closed list is never shown again, so it goes now: under Mono one left to
+                    ' the finalizer ends the program with an error.
+                    BeginInvoke(New Action(AddressOf popup.Dispose))
                 End Sub
             AddHandler popup.Closing, AddressOf OnPopupClosing
             popup.Show(BtnBackground, 0, BtnBackground.Height)

@@ -235,6 +235,8 @@ Public Class GImageListBox
 			Using bg = BufferedGraphicsManager.Current.Allocate(args.Graphics, itemRect)
 
 				Dim g = bg.Graphics
+				' Under Mono the row's buffer starts at (0, 0) rather than at the row; this moves it there.
+				If g.Transform.IsIdentity Then g.TranslateTransform(-itemRect.X, -itemRect.Y)
 				g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
 				g.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
 				g.PixelOffsetMode = Drawing2D.PixelOffsetMode.Half
