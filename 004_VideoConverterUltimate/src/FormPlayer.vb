@@ -50,7 +50,7 @@ Partial Public Class FormPlayer
         Padding = New Padding(1, 32, 1, 1)
         ' In front, the picture fills what the bar leaves.
         picPlayer.BringToFront()
-        ' The buttons keep their designer place as the panel grows.
+        ' The play button, anchored left only, keeps its designer place as the panel grows.
         btnPlay.Anchor = AnchorStyles.Top Or AnchorStyles.Left
         pnlplayControl.Height = 95
         pnlBottom.Height = pnlplayControl.Height + 50
