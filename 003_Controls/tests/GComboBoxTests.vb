@@ -88,10 +88,39 @@ Public Class GComboBoxTests
             Assert.Equal("avi", combo.SelectedItem)
             Assert.False(combo.DroppedDown)
             Assert.Null(button.Tag)
-            ' Each opening builds a new list and popup; a closed one goes at once.
-            Application.DoEvents()
+            ' Each opening builds a new list and popup; disposing the list disposes its popup.
+            list.Dispose()
             Assert.True(popup.IsDisposed)
-            Assert.True(list.IsDisposed)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A choice made in a dialog's list leaves the dialog's loop able to end (custom preset,
+    ''' settings and the editor's subtitle style are all shown with ShowDialog).
+    ''' </summary>
+    <Fact>
+    Public Sub AChoiceInADialogLeavesTheDialogWorking()
+        Using form As New Form
+            Dim combo = NewCombo("mp4", "avi", "mkv")
+            form.Controls.Add(combo)
+            Dim popup As GPopup = Nothing
+            AddHandler form.Shown,
+                Sub()
+                    Dim button = DirectCast(combo.Controls(0), GImageButtonRound)
+                    Press(button)
+                    popup = DirectCast(button.Tag, GPopup)
+                    DirectCast(popup.Content, GImageListBox).SelectedIndex = 2
+                    Press(button)
+                    form.DialogResult = DialogResult.OK
+                End Sub
+
+            Assert.Equal(DialogResult.OK, form.ShowDialog())
+
+            Assert.Equal("mkv", combo.SelectedItem)
+            ' The closed list goes with its combo.
+            Assert.False(popup.IsDisposed)
+            combo.Dispose()
+            Assert.True(popup.IsDisposed)
         End Using
     End Sub
 

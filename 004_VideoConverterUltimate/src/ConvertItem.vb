@@ -102,7 +102,8 @@ Public Class ConvertItem
 
     Protected Overrides Sub OnEnter(e As EventArgs)
         MyBase.OnEnter(e)
-        [Select](True)
+        ' A row that gets the focus becomes the page's selection, as a click makes it.
+        TryCast(Parent, ConvertPage)?.ShowSelectedItem(Me)
     End Sub
 
     Private Sub btnRemove_Click(sender As Object, e As EventArgs) Handles btnRemove.Click

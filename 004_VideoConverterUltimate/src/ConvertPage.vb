@@ -264,6 +264,9 @@ Partial Public Class ConvertPage
 
     Public Sub ShowSelectedItem(item As ConvertItem)
         SelectedItem = item
+        For Each pli In _items
+            pli.Select(pli Is item)
+        Next
 
     End Sub
 

@@ -185,6 +185,23 @@ Public Class ConvertTests
     End Sub
 
     <Fact>
+    Public Sub ARowThatGetsTheFocusIsTheOnlySelectedOne()
+        Using page = NewPage()
+            For Each name In {"a.mp4", "b.mp4", "c.mp4"}
+                page.lv_source.AddItem(Path.Combine(Folder, name))
+            Next
+            Dim items = page.lv_source.ItemsList
+            ' A click on the first row focuses it, then a button of the third row (its size
+            ' dialog) takes the focus.
+            Raise(items(0), "OnEnter", EventArgs.Empty)
+            Raise(items(2), "OnEnter", EventArgs.Empty)
+
+            Assert.Same(items(2), page.lv_source.SelectedItem)
+            Assert.Equal({Color.White, Color.White, Color.FromArgb(232, 246, 253)}, items.Select(Function(i) i.BackColor))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MoveUpAndDownStopAtTheEnds()
         Using page = NewPage()
             For Each name In {"a.mp4", "b.mp4", "c.mp4"}

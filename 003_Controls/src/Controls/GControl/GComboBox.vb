@@ -923,6 +923,9 @@ Public Class GComboBox(Of TItem)
                 popupList.Size = New Size(CInt(Math.Max(BtnBackground.Width - 2, itemSize + 8 + If(popupList.Items.Count > MaxDropDownItems, 20, Nothing))), Convert.ToInt32(Math.Min(popupList.Items.Count, MaxDropDownItems) * popupList.ItemHeight))
             End Using
             Dim popup As New GPopup(popupList)
+            ' A closed list goes with the combo, not at once: Mono's dialog loop still reaches
+            ' the last one shown, and one left to the finalizer ends the program with an error.
+            _components.Add(popup)
 
             popup.Padding = New Padding(1)
             popup.ShowingAnimation = PopupAnimations.TopToBottom Or PopupAnimations.Slide
@@ -966,9 +969,6 @@ Public Class GComboBox(Of TItem)
                     ' Clearing Tag and DroppedDown together means the next press opens a new list
                     ' instead of closing one.
                     DirectCast(o, Control).Tag = Nothing
-                    ' A closed list is never shown again, so it goes now: under Mono one left to
-                    ' the finalizer ends the program with an error.
-                    BeginInvoke(New Action(AddressOf popup.Dispose))
                 End Sub
             AddHandler popup.Closing, AddressOf OnPopupClosing
             popup.Show(BtnBackground, 0, BtnBackground.Height)
