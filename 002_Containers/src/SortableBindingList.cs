@@ -3,6 +3,7 @@ using System.Collections;
 using System.Collections.Generic;
 using System.ComponentModel;
 using System.Runtime.CompilerServices;
+using System.Runtime.Serialization;
 using System.Threading;
 using PublicUntility.Helper;
 using PublicUntility.Interfaces;
@@ -20,8 +21,8 @@ namespace Containers
         private readonly IComparer<TItem> _generalComparer;
         private volatile bool _isSorted;
         /// <summary>
-        /// Non-serialized fields take default values after deserialization: Ascending, a null
-        /// descriptor and a null context wrapper.
+        /// Non-serialized fields take default values after deserialization: Ascending and a null
+        /// descriptor. The context wrapper is rebuilt from the deserializing thread.
         /// </summary>
         [NonSerialized]
         private volatile ListSortDirection _listSortDirection;
@@ -111,6 +112,12 @@ namespace Containers
             _comparer = comparer;
         }
 
+        [OnDeserialized]
+        private void RestoreSynchronizationContext(StreamingContext context)
+        {
+            SynchronizationContext = System.Threading.SynchronizationContext.Current;
+        }
+
 
         /// <summary>
         /// Adds a new unique item to the end of the <see cref="T:System.ComponentModel.BindingList`1">collection</see> and returns a <see langword="true"/> if the item is unique. Else, return <see langword="false"/> if the collection already has that item.
@@ -118,19 +125,26 @@ namespace Containers
         /// <returns>
         /// <see langword="true"/> if the new object unique was successfully added to the <see cref="T:System.ComponentModel.BindingList`1">collection</see>. Else, return <see langword="false"/> if the collection already has that item.
         /// </returns>
-        [MethodImpl(MethodImplOptions.Synchronized)]
         public bool AddDistinct(TItem item)
         {
-            // Contains uses the item's Equals. The Synchronized attribute locks on this instance,
-            // so the check and the add cannot interleave with another AddDistinct call.
-            if (Contains(item))
+            // Contains uses the item's Equals. The check and the add run on the captured context
+            // under a lock on this instance, so they cannot interleave with another AddDistinct call.
+            var added = false;
+            _synchronizationContext.ExecuteSend(() =>
             {
-                return false;
-            }
+                lock (this)
+                {
+                    if (Contains(item))
+                    {
+                        return;
+                    }
 
-            // Add goes through InsertItem, so it runs on the captured synchronization context.
-            Add(item);
-            return true;
+                    // Add goes through InsertItem, so it runs on the captured synchronization context.
+                    Add(item);
+                    added = true;
+                }
+            });
+            return added;
         }
 
         /// <summary>
