@@ -211,6 +211,11 @@ namespace PublicUntility.Extension
                     }
                 }
             }
+            int remainingCount;
+            if (dicControlFreezedPaintingCount.TryGetValue(control, out remainingCount) && remainingCount == 0)
+            {
+                dicControlFreezedPaintingCount.TryRemove(control, out remainingCount);
+            }
         }
 
         /// <summary>
