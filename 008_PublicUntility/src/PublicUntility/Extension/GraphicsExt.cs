@@ -32,7 +32,7 @@ namespace PublicUntility.Extension
         static GraphicsExt()
         {
             // Khởi tạo reflection để gọi các phương thức của lớp Graphics
-            GraphicsExt.StatusCheckMethod = typeof(Graphics).GetMethod("GdipDrawDriverString", BindingFlags.Instance | BindingFlags.NonPublic);
+            GraphicsExt.StatusCheckMethod = typeof(Graphics).GetMethod("CheckErrorStatus", BindingFlags.Instance | BindingFlags.NonPublic);
             GraphicsExt.NativeGraphicsField = typeof(Graphics).GetField("nativeGraphics", BindingFlags.Instance | BindingFlags.NonPublic);
             GraphicsExt.NativeFontField = typeof(Font).GetField("nativeFont", BindingFlags.Instance | BindingFlags.NonPublic);
             GraphicsExt.NativeBrushField = typeof(Brush).GetField("nativeBrush", BindingFlags.Instance | BindingFlags.NonPublic);
@@ -381,7 +381,7 @@ namespace PublicUntility.Extension
                                 // is 0.8.
                                 PathGradientBrush brush = new PathGradientBrush(path)
                                 {
-                                    CenterPoint = new PointF(rectangle.Width / Convert.ToSingle(2), rectangle.Height / Convert.ToSingle(2)),
+                                    CenterPoint = new PointF(rectangle.X + (rectangle.Width / Convert.ToSingle(2)), rectangle.Y + (rectangle.Height / Convert.ToSingle(2))),
                                     FocusScales = new PointF(Convert.ToSingle(1) - ((2f * arg.ShadowWidth) / rectangle.Width), Convert.ToSingle(1) - ((2f * arg.ShadowWidth) / rectangle.Height))
                                 };
                                 ColorBlend blend = new ColorBlend
