@@ -272,10 +272,9 @@ namespace PublicUntility.Extension
                     IsNotValueType = !typeof(TSource).IsValueType;
                     if (IsNotValueType)
                     {
-                        // For reference types, two references that compare equal under the Visual
-                        // Basic object comparison count as equal before any delegate runs, so the
-                        // delegates are not called when both arguments are null.
-                        IsNull = Operators.ConditionalCompareObjectEqual(x, y, false);
+                        // For reference types, two identical references count as equal before any
+                        // delegate runs, so the delegates are not called when both arguments are null.
+                        IsNull = object.ReferenceEquals(x, y);
                         if (IsNull)
                         {
                             ret =  true;
@@ -346,13 +345,13 @@ namespace PublicUntility.Extension
                         }
                         else
                         {
-                            // With no hash delegate, each reference hashes by identity, so the
-                            // equality delegate only decides between items that land in the same
-                            // hash bucket.
+                            // With no hash delegate, items share one hash when an equality delegate
+                            // is given, so that delegate decides every pair. Without either delegate,
+                            // each reference hashes by identity.
                             var arghash = HashFunc == null;
                             if (arghash)
                             {
-                                ret = RuntimeHelpers.GetHashCode(item);
+                                ret = EqualityFunc == null ? RuntimeHelpers.GetHashCode(item) : 0;
                             }
                             else
                             {
@@ -1013,6 +1012,9 @@ namespace PublicUntility.Extension
             {
                 throw new ArgumentOutOfRangeException(MyProject.Res.ArgCount);
             }
+
+            if (count == 0)
+                yield break;
 
             // The queue keeps at most count of the most recent items. The oldest one is dropped
             // before each new item is enqueued.
