@@ -276,7 +276,7 @@ namespace PublicUntility.Extension
                             new float[] { 0f, -1f, 0f, 0f, 0f },
                             new float[] { 0f, 0f, -1f, 0f, 0f },
                             new float[] { 0f, 0f, 0f, 1f, 0f },
-                            new float[] { 1f, 1f, 1f, 1f, 1f } }), ColorMatrixFlag.Default, ColorAdjustType.Bitmap);
+                            new float[] { 1f, 1f, 1f, 0f, 1f } }), ColorMatrixFlag.Default, ColorAdjustType.Bitmap);
                             withBlock.DrawImage(image, new Rectangle(Point.Empty, bitmap.Size), 0, 0, image.Width, image.Height, GraphicsUnit.Pixel, withBlock1);
                         }
                         finally
