@@ -105,7 +105,7 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static int SignedLoWord(int n)
         {
-            return checked((short) LoWord(n));
+            return unchecked((short) LoWord(n));
         }
 
         /// <summary>
@@ -125,7 +125,7 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static int SignedHiWord(int n)
         {
-            return checked((short) HiWord(n));
+            return unchecked((short) HiWord(n));
         }
 
         /// <summary>
@@ -754,7 +754,7 @@ namespace PublicUntility.Extension
 
                 default:
                     // Bytes are printed as a whole number with no decimals.
-                    return string.Format("{0} B", size);
+                    return string.Format("{0}", size);
             }
         }
 
