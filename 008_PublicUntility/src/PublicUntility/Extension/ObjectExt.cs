@@ -30,7 +30,7 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static string AllToString(object @object)
         {
-            var properties = @object.GetType().GetProperties();
+            var properties = @object.GetType().GetProperties().Where(info => info.GetIndexParameters().Length == 0).ToArray();
             var fields = @object.GetType().GetFields();
 
             // The widest name across properties and fields sets a shared column, so values line
@@ -147,7 +147,7 @@ namespace PublicUntility.Extension
             try
             {
                 var ctor2 = type.GetConstructors(BindingFlags.NonPublic | BindingFlags.Public | BindingFlags.Instance)
-                                .Where(ctor => !string.Equals(ctor.Name, ".ctor", StringComparison.OrdinalIgnoreCase))
+                                .Where(ctor => string.Equals(ctor.Name, ".ctor", StringComparison.OrdinalIgnoreCase))
                                 .ToArray();
 
                 // Only constructors whose parameter count equals the argument count are tried
@@ -320,7 +320,7 @@ namespace PublicUntility.Extension
         {
             // The hex digits are always two-digit uppercase, so the result is the prefix plus 8
             // characters.
-            return $@"{prefix}{color.A:X2}{color.R:X2}{color.G:X2}{color.B:X2}";
+            return $@"{prefix}{color.A:X2}{color.B:X2}{color.G:X2}{color.R:X2}";
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
