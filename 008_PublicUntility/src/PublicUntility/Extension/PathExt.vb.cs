@@ -39,10 +39,10 @@ namespace PublicUntility.Extension
 	    public static bool DeleteFile(string path, FileOperationFlags flags = default)
         {
             bool DeleteFileRet = default;
-            if (!File.Exists(path))
+            if (!File.Exists(path) && !Directory.Exists(path))
             {
-                // A missing path counts as success, so a directory also returns true here without
-                // being touched because File.Exists is false for it.
+                // A path that is neither an existing file nor an existing directory counts as
+                // success.
                 DeleteFileRet = true;
                 return DeleteFileRet;
             }
@@ -53,7 +53,7 @@ namespace PublicUntility.Extension
                 // end of this single-item list.
                 var op = new SHFILEOPSTRUCT {
                     wFunc = FileOperationType.FO_DELETE,
-                    pFrom = path + '\0',
+                    pFrom = Path.GetFullPath(path) + '\0',
                     fFlags = flags
                 };
                 // SHFileOperation returns zero on success. A user cancel can still return zero, so
@@ -78,9 +78,8 @@ namespace PublicUntility.Extension
 	    public static string GetTempFilePath()
         {
             string GetTempFilePathRet = default;
-            // This binds late with a null target and instance, so the call is resolved at run time
-            // and not against the overload below.
-            GetTempFilePathRet = Conversions.ToString(NewLateBinding.LateGet(null, null, "GetTempFilePath", new object[] {}, null, null, null));
+            // This calls the overload below with no extension, which gives a bare GUID name.
+            GetTempFilePathRet = GetTempFilePath(string.Empty);
             return GetTempFilePathRet;
         }
 
@@ -384,7 +383,7 @@ namespace PublicUntility.Extension
         {
             string ToExplorerParameterRet = default;
             ToExplorerParameterRet = string.Format(
-                "{0}{1}{0}{2}",
+                "{2}{0}{1}{0}",
                 '"',
                 str,
                 select ? "/select," : string.Empty
