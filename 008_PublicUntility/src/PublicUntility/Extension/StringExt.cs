@@ -425,7 +425,7 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static string SplitWord(string str)
         {
-            return string.IsNullOrEmpty(str) ? string.Empty : (str.Any(c => c > sbyte.MaxValue) ? str : (string.Join(ResourceHost.ResourceStrings.wwoVwhdm2s(2748), str.Aggregate(new string[0], (strings, c) => strings))));
+            return string.IsNullOrEmpty(str) ? string.Empty : (str.Any(c => c > sbyte.MaxValue) ? str : (string.Join(ResourceHost.ResourceStrings.wwoVwhdm2s(2748), str.Aggregate(new string[0], (strings, c) => strings.Length == 0 || char.IsUpper(c) ? strings.Concat(new[] {c.ToString()}).ToArray() : strings.Take(strings.Length - 1).Concat(new[] {strings[strings.Length - 1] + c}).ToArray()))));
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
@@ -464,7 +464,7 @@ namespace PublicUntility.Extension
                 {
                     c[i] = '\u3000';
                 }
-                else if (c[i] < 127)
+                else if (c[i] > 32 && c[i] < 127)
                 {
                     // Example: 'A' (65) becomes 65313, which is U+FF21.
                     c[i] = (char) ((ushort) c[i] + 65248);
