@@ -12,7 +12,7 @@ namespace PublicUntility.Helper
     [Serializable]
     public abstract class BindableBase : INotifyPropertyChanging, INotifyPropertyChanged
     {
-        public event PropertyChangedEventHandler PropertyChanged;
+        [field: NonSerialized] public event PropertyChangedEventHandler PropertyChanged;
 
         /// <summary>
         /// Static events are shared by all BindableBase types, so a handler here sees changes from
@@ -20,7 +20,7 @@ namespace PublicUntility.Helper
         /// </summary>
         public static event PropertyChangedEventHandler PropertyChangedStatic;
 
-        public event PropertyChangingEventHandler PropertyChanging;
+        [field: NonSerialized] public event PropertyChangingEventHandler PropertyChanging;
 
         public static event PropertyChangingEventHandler PropertyChangingStatic;
 
