@@ -184,17 +184,17 @@ Public Class FormSkinFrameMain
         Return New Rectangle(menuRect.Left - buttonSeparateSpacing - FormSkinFrameMain.buttonSize.Width, menuRect.Top, FormSkinFrameMain.buttonSize.Width, FormSkinFrameMain.buttonSize.Height)
     End Function
 
-    Private Sub DrawButtonAlert(ByVal graphics As Graphics, ByVal btnRect As Rectangle, ByVal img As Image, ByVal num As Integer)
+    Private Sub DrawButtonAlert(ByVal graphics As Graphics, ByVal btnRect As Rectangle, ByVal img As Image, ByVal count As Integer)
         If MyBase.DesignMode Then
             Return
         End If
         graphics.DrawImage(img, btnRect)
         ' Counts up to 99 are shown as digits and 100 or more as "99+". For example, 7 gives "7"
         ' and 150 gives "99+".
-        Dim num2 As String = (If((num < 100), num.ToString, "99+"))
+        Dim countText As String = (If((count < 100), count.ToString, "99+"))
         ' The text sits in a 12 x 9 box, 14 px in from the button's right edge, and is
         ' right-aligned. A single digit is drawn 3 px down and longer text 1 px down.
-        graphics.DrawString(num2, New Font("Microsoft Sans Serif", 6, FontStyle.Regular, GraphicsUnit.Point), Brushes.DarkRed, New RectangleF(CSng((btnRect.Right - 14)), CSng((btnRect.Top + If((num2.Length = 1), 3, 1))), 12, 9), New StringFormat With {
+        graphics.DrawString(countText, New Font("Microsoft Sans Serif", 6, FontStyle.Regular, GraphicsUnit.Point), Brushes.DarkRed, New RectangleF(CSng((btnRect.Right - 14)), CSng((btnRect.Top + If((countText.Length = 1), 3, 1))), 12, 9), New StringFormat With {
     .Alignment = StringAlignment.Far
 })
     End Sub

@@ -25,7 +25,7 @@ Public Module TextFile
     End Function
 
     Public Function WriteLog(ByVal _LogFile As String, ByVal Msg As String) As Boolean
-        Dim flag As Boolean = False
+        Dim written As Boolean = False
         Dim sw As StreamWriter = Nothing
         Try
             If Not File.Exists(_LogFile) Then
@@ -36,14 +36,14 @@ Public Module TextFile
 
             Dim now As DateTime = DateTime.Now
             sw.WriteLine("LogTime:" + now.ToString() + " " + "Msg:" + Msg)
-            flag = True
+            written = True
         Catch ex As Exception
 
         End Try
         If sw IsNot Nothing Then
             sw.Close()
         End If
-        Return flag
+        Return written
     End Function
 
     Public Sub WriteTemp(user As String, password As String)
