@@ -22,10 +22,7 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource> AddHead<TSource>(this IEnumerable<TSource> source, TSource head)
         {
-            bool IsNull;
-
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
@@ -53,9 +50,7 @@ namespace PublicUntility.Extension
             // equality in both steps.
             ForEach(Enumerable.Distinct(objects, comparer), (item) =>
                 {
-                    bool NotContains = !list.Contains(item, comparer);
-
-                    if (NotContains)
+                    if (!list.Contains(item, comparer))
                     {
                         list.Add(item);
                     }
@@ -75,8 +70,8 @@ namespace PublicUntility.Extension
                 {
                     // BindingSource is not generic, so only its items of type TItem are compared.
                     // Items of any other type never count as duplicates.
-                    bool Contains = comparer != null;
-                    if (Contains)
+                    bool Contains;
+                    if (comparer != null)
                     {
                         Contains = bindingSource.OfType<TItem>().Contains(item, comparer);
                     }
@@ -99,10 +94,7 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource> Concat<TSource>(IEnumerable<IEnumerable<TSource>> sources)
         {
-            bool IsNull;
-
-            IsNull = sources == null;
-            if (IsNull)
+            if (sources == null)
             {
                 throw new ArgumentNullException(CustTypes.Res.ArgSources);
             }
@@ -113,10 +105,7 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource> Concat<TSource>(params IEnumerable<TSource>[] sources)
         {
-            bool IsNull;
-
-            IsNull = sources == null;
-            if (IsNull)
+            if (sources == null)
             {
                 throw new ArgumentNullException(CustTypes.Res.ArgSources);
             }
@@ -127,21 +116,15 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         private static IEnumerable<TSource> _Concat<TSource>(IEnumerable<IEnumerable<TSource>> source)
         {
-            IEnumerable<IEnumerable<TSource>> _source;
-
-            _source = source;
             // Each inner sequence is copied to an array before any of its items are yielded, so
             // one inner sequence is read in full before its first item appears.
-            return _source.SelectMany((items) => items.ToArray());
+            return source.SelectMany((items) => items.ToArray());
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static bool ContainsAtLeast<TSource>(this IEnumerable<TSource> source, int count)
         {
-            bool IsNull;
-
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
@@ -154,25 +137,21 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource> Distinct<TSource, TKey>(this IEnumerable<TSource> source, Func<TSource, TKey> keySelector, IEqualityComparer<TKey> comparer = null)
         {
-            bool IsNull;
             HashSet<TKey> list;
             object _comparer;
 
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
 
-            IsNull = keySelector == null;
-            if (IsNull)
+            if (keySelector == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgKeySelector);
             }
 
             _comparer = comparer;
-            IsNull = _comparer == null;
-            if (IsNull)
+            if (_comparer == null)
             {
                 _comparer = EqualityComparer<TKey>.Default;
             }
@@ -182,7 +161,7 @@ namespace PublicUntility.Extension
             list = new HashSet<TKey>((IEqualityComparer<TKey>)_comparer);
             foreach (TSource s in source)
             {
-                if (!(bool)list.Add(keySelector(s)))
+                if (!list.Add(keySelector(s)))
                     continue;
                 yield return s;
             }
@@ -193,10 +172,7 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource> Distinct<TSource>(this IEnumerable<TSource> source, Func<TSource, TSource, bool> equals, Func<TSource, int> getHashCode = null)
         {
-            IEnumerable<TSource> ret;
-
-            ret = source.Distinct(EqualityComparerHelper<TSource>.CreateComparer(equals, getHashCode));
-            return ret;
+            return source.Distinct(EqualityComparerHelper<TSource>.CreateComparer(equals, getHashCode));
         }
 
         /// <summary>
@@ -213,19 +189,13 @@ namespace PublicUntility.Extension
             [MethodImpl(MethodImplOptions.NoInlining)]
             public static IEqualityComparer<TSource> CreateComparer<TKey>(Func<TSource, TKey> keySelector, IEqualityComparer<TKey> comparer = null)
             {
-                IEqualityComparer<TSource> ret;
-
-                ret = new DelegateEqualityComparer<TKey>(keySelector, comparer);
-                return ret;
+                return new DelegateEqualityComparer<TKey>(keySelector, comparer);
             }
 
             [MethodImpl(MethodImplOptions.NoInlining)]
             public static IEqualityComparer<TSource> CreateComparer(Func<TSource, TSource, bool> equals, Func<TSource, int> getHashCode = null)
             {
-                IEqualityComparer<TSource> ret;
-
-                ret = new DelegateEqualityComparer<TSource>(equals, getHashCode);
-                return ret;
+                return new DelegateEqualityComparer<TSource>(equals, getHashCode);
             }
 
             private class DelegateEqualityComparer<TKey> : IEqualityComparer<TSource>
@@ -241,8 +211,7 @@ namespace PublicUntility.Extension
                     object _cmp;
 
                     _cmp = comparer;
-                    var argicmp = _cmp == null;
-                    if (argicmp)
+                    if (_cmp == null)
                     {
                         _cmp = EqualityComparer<TKey>.Default;
                     }
@@ -266,35 +235,27 @@ namespace PublicUntility.Extension
                 public virtual Boolean Equals(TSource x, TSource y)
                 {
                     bool ret;
-                    bool IsNotValueType;
-                    bool IsNull;
 
-                    IsNotValueType = !typeof(TSource).IsValueType;
-                    if (IsNotValueType)
+                    if (!typeof(TSource).IsValueType)
                     {
                         // For reference types, two identical references count as equal before any
                         // delegate runs, so the delegates are not called when both arguments are null.
-                        IsNull = object.ReferenceEquals(x, y);
-                        if (IsNull)
+                        if (object.ReferenceEquals(x, y))
                         {
-                            ret =  true;
-                            return ret;
+                            return true;
                         }
 
                         // Exactly one null argument makes the pair unequal, so the key selector
                         // and equality function never receive null for reference types.
-                        IsNull = x == null || y == null;
-                        if (IsNull)
+                        if (x == null || y == null)
                         {
-                            ret = false;
-                            return ret;
+                            return false;
                         }
                     }
 
                     // A key selector takes precedence. Without one, the equality delegate is used,
                     // and object.Equals is used when that delegate is also absent.
-                    var argnotnull = KeySelector != null;
-                    if (argnotnull)
+                    if (KeySelector != null)
                     {
                         ret = InnerComparer.Equals(KeySelector(x), KeySelector(y));
                     }
@@ -314,13 +275,11 @@ namespace PublicUntility.Extension
                 public virtual Int32 GetHashCode(TSource item)
                 {
                     int ret;
-                    bool IsValueType;
                     bool IsNull;
 
-                    // The flag is true for reference types, so only those can reach the null-item
+                    // The test is true for reference types, so only those can reach the null-item
                     // branch. Value types go straight to the key or hash function.
-                    IsValueType = !typeof(TSource).IsValueType;
-                    if (IsValueType)
+                    if (!typeof(TSource).IsValueType)
                     {
                         IsNull = item == null;
                     }
@@ -329,8 +288,7 @@ namespace PublicUntility.Extension
                         IsNull = false;
                     }
 
-                    var arg = IsNull;
-                    if (arg)
+                    if (IsNull)
                     {
                         ret = RuntimeHelpers.GetHashCode(null);
                     }
@@ -338,8 +296,7 @@ namespace PublicUntility.Extension
                     {
                         // The hash follows the same order of precedence as Equals: key selector,
                         // then the hash delegate, then the identity hash from RuntimeHelpers.
-                        var argKeySel = KeySelector != null;
-                        if (argKeySel)
+                        if (KeySelector != null)
                         {
                             ret = InnerComparer.GetHashCode(KeySelector(item));
                         }
@@ -348,8 +305,7 @@ namespace PublicUntility.Extension
                             // With no hash delegate, items share one hash when an equality delegate
                             // is given, so that delegate decides every pair. Without either delegate,
                             // each reference hashes by identity.
-                            var arghash = HashFunc == null;
-                            if (arghash)
+                            if (HashFunc == null)
                             {
                                 ret = EqualityFunc == null ? RuntimeHelpers.GetHashCode(item) : 0;
                             }
@@ -372,22 +328,17 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource> Do<TSource>(this IEnumerable<TSource> source, Action<TSource> onNext, Action<Exception> onError)
         {
-            bool IsNull;
-
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
 
-            IsNull = onNext == null;
-            if (IsNull)
+            if (onNext == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgOnNext);
             }
 
-            IsNull = onError == null;
-            if (IsNull)
+            if (onError == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgOnError);
             }
@@ -398,28 +349,22 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource> Do<TSource>(this IEnumerable<TSource> source, Action<TSource> onNext, Action<Exception> onError, Action onCompleted)
         {
-            bool IsNull;
-
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
 
-            IsNull = onNext == null;
-            if (IsNull)
+            if (onNext == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgOnNext);
             }
 
-            IsNull = onError == null;
-            if (IsNull)
+            if (onError == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgOnError);
             }
 
-            IsNull = onCompleted == null;
-            if (IsNull)
+            if (onCompleted == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgOnCompleted);
             }
@@ -430,8 +375,6 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         private static IEnumerable<TSource> _Do<TSource>(IEnumerable<TSource> source, Action<TSource> onNext, Action<Exception> onError, Action onCompleted)
         {
-            Exception ex;
-
             foreach (TSource item in source)
             {
                 try
@@ -441,12 +384,11 @@ namespace PublicUntility.Extension
                     // yielded.
                     onNext(item);
                 }
-                catch (Exception exception1)
+                catch (Exception ex)
                 {
                     // This records the exception in the Visual Basic runtime error state before
                     // onError runs.
-                    ProjectData.SetProjectError(exception1);
-                    ex = exception1;
+                    ProjectData.SetProjectError(ex);
                     onError(ex);
                     throw;
                 }
@@ -464,22 +406,17 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource> Do<TSource>(this IEnumerable<TSource> source, Action<TSource, int> onNext, Action<Exception> onError)
         {
-            bool IsNull;
-
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
 
-            IsNull = onNext == null;
-            if (IsNull)
+            if (onNext == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgOnNext);
             }
 
-            IsNull = onError == null;
-            if (IsNull)
+            if (onError == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgOnError);
             }
@@ -490,28 +427,22 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource> Do<TSource>(this IEnumerable<TSource> source, Action<TSource, int> onNext, Action<Exception> onError, Action onCompleted)
         {
-            bool IsNull;
-
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
 
-            IsNull = onNext == null;
-            if (IsNull)
+            if (onNext == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgOnNext);
             }
 
-            IsNull = onError == null;
-            if (IsNull)
+            if (onError == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgOnError);
             }
 
-            IsNull = onCompleted == null;
-            if (IsNull)
+            if (onCompleted == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgOnCompleted);
             }
@@ -523,7 +454,6 @@ namespace PublicUntility.Extension
         private static IEnumerable<TSource> _Do<TSource>(IEnumerable<TSource> source, Action<TSource, int> onNext, Action<Exception> onError, Action onCompleted)
         {
             int i;
-            Exception ex;
 
             i = 0;
             foreach (TSource item in source)
@@ -534,10 +464,9 @@ namespace PublicUntility.Extension
                     // increment throws OverflowException after int.MaxValue items.
                     onNext(item, checked(i++));
                 }
-                catch (Exception exception1)
+                catch (Exception ex)
                 {
-                    ProjectData.SetProjectError(exception1);
-                    ex = exception1;
+                    ProjectData.SetProjectError(ex);
                     onError(ex);
                     throw;
                 }
@@ -553,10 +482,7 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource> EndWith<TSource>(this IEnumerable<TSource> source, params TSource[] values)
         {
-            bool IsNull;
-
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
@@ -566,8 +492,7 @@ namespace PublicUntility.Extension
             foreach (TSource item in source)
                 yield return item;
 
-            var arg0 = values;
-            foreach (TSource value in arg0)
+            foreach (TSource value in values)
                 yield return value;
 
             yield break;
@@ -576,17 +501,14 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static void ForEach<TSource>(IEnumerable<TSource> source, Action<TSource, int> action)
         {
-            bool IsNull;
             int i;
 
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
 
-            IsNull = action == null;
-            if (IsNull)
+            if (action == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgAction);
             }
@@ -606,16 +528,12 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static void ForEach<TSource>(IEnumerable<TSource> source, Func<TSource, Task> action)
         {
-            bool IsNull;
-
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
 
-            IsNull = action == null;
-            if (IsNull)
+            if (action == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgAction);
             }
@@ -629,17 +547,14 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static void ForEach<TSource>(IEnumerable<TSource> source, Func<TSource, int, Task> action)
         {
-            bool IsNull;
             int i;
 
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
 
-            IsNull = action == null;
-            if (IsNull)
+            if (action == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgAction);
             }
@@ -655,16 +570,12 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static void ForEach<TSource>(this IEnumerable<TSource> source, Action<TSource> action)
         {
-            bool IsNull;
-
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
 
-            IsNull = action == null;
-            if (IsNull)
+            if (action == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgAction);
             }
@@ -678,21 +589,17 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource[]> GroupEvery<TSource>(IEnumerable<TSource> source, int count)
         {
-            bool IsNull;
-
             int i;
             TSource[] ar;
 
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
 
             // A chunk size of zero or less is rejected, since no array of that size could hold an
             // item.
-            IsNull = count <= 0;
-            if (IsNull)
+            if (count <= 0)
             {
                 throw new ArgumentOutOfRangeException(MyProject.Res.ArgCount);
             }
@@ -724,37 +631,27 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static int IndexOf<TSource>(IEnumerable<TSource> source, TSource value)
         {
-            int ret;
-            ret = (IndexOf(source, value, EqualityComparer<TSource>.Default));
-
-            return ret;
+            return IndexOf(source, value, EqualityComparer<TSource>.Default);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static int IndexOf<TSource>(IEnumerable<TSource> source, TSource value, IEqualityComparer<TSource> comparer)
         {
-            int ret;
-            ret = (IndexOf(source, value, 0, comparer));
-            return ret;
+            return IndexOf(source, value, 0, comparer);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static int IndexOf<TSource>(IEnumerable<TSource> source, TSource value, int startIndex)
         {
-            int ret;
-            ret = (IndexOf(source, value, startIndex, EqualityComparer<TSource>.Default));
-            return ret;
+            return IndexOf(source, value, startIndex, EqualityComparer<TSource>.Default);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static int IndexOf<TSource>(IEnumerable<TSource> source, TSource value, int startIndex, IEqualityComparer<TSource> comparer)
         {
-            int ret;
-            bool IsNull;
             int i;
 
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
@@ -768,14 +665,12 @@ namespace PublicUntility.Extension
             {
                 if (i >= startIndex && comparer.Equals(s, value))
                 {
-                    ret = i;
-                    return ret;
+                    return i;
                 }
                 i = checked(i + 1);
             }
 
-            ret = -1;
-            return ret;
+            return -1;
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
@@ -795,10 +690,8 @@ namespace PublicUntility.Extension
         public static bool IsNullOrWhiteSpace(IEnumerable source)
         {
             bool ret;
-            bool IsNull;
 
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 ret = true;
             }
@@ -811,8 +704,7 @@ namespace PublicUntility.Extension
                     bool _ret;
 
                     var qIEn = o as IEnumerable;
-                    var fenull = qIEn != null;
-                    if (fenull)
+                    if (qIEn != null)
                     {
                         _ret = IsNullOrWhiteSpace(qIEn);
                     }
@@ -831,23 +723,17 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static int LastIndexOf<TSource>(IEnumerable<TSource> source, TSource value)
         {
-            int ret;
-            ret = LastIndexOf(source, value, EqualityComparer<TSource>.Default);
-            return ret;
+            return LastIndexOf(source, value, EqualityComparer<TSource>.Default);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static int LastIndexOf<TSource>(IEnumerable<TSource> source, TSource value, IEqualityComparer<TSource> comparer)
         {
-            int ret;
-            bool IsNull;
             TSource[] others;
             int i;
-            TSource[] _others;
             int _i;
 
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
@@ -858,15 +744,13 @@ namespace PublicUntility.Extension
             others = source.Reverse().ToArray();
             i = checked((int)Math.Round(others.Length - 1d));
 
-            _others = others;
             _i = 0;
 
-            while (_i < _others.Length)
+            while (_i < others.Length)
             {
-                if (comparer.Equals(_others[_i], value))
+                if (comparer.Equals(others[_i], value))
                 {
-                    ret = i;
-                    return ret;
+                    return i;
                 }
                 i = checked(i - 1);
                 checked
@@ -874,31 +758,26 @@ namespace PublicUntility.Extension
                     _i += 1;
                 }
             }
-            ret = -1;
 
-            return ret;
+            return -1;
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource> Patch<TSource>(IEnumerable<TSource> oldersSource, IEnumerable<TSource> newersSource, Func<TSource, TSource, TSource> patchFunc)
         {
-            bool IsNull;
             List<TSource> _newers;
 
-            IsNull = oldersSource == null;
-            if (IsNull)
+            if (oldersSource == null)
             {
                 throw new ArgumentNullException(CustTypes.Res.ArgOldersSource);
             }
 
-            IsNull = newersSource == null;
-            if (IsNull)
+            if (newersSource == null)
             {
                 throw new ArgumentNullException(CustTypes.Res.ArgNewesrSource);
             }
 
-            IsNull = patchFunc == null;
-            if (IsNull)
+            if (patchFunc == null)
             {
                 throw new ArgumentNullException(CustTypes.Res.ArgPatchFunc);
             }
@@ -916,10 +795,7 @@ namespace PublicUntility.Extension
                 // older item.
                 _newer = _newers.FirstOrDefault((souce) =>
                                                     {
-                                                        bool _ret;
-
-                                                        _ret = object.Equals(souce, older);
-                                                        return _ret;
+                                                        return object.Equals(souce, older);
                                                     });
                 if (_newer == null)
                 {
@@ -942,31 +818,27 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource> SkipLast<TSource>(this IEnumerable<TSource> source, int count)
         {
-            bool IsNull;
-            Queue<TSource> q;
+            Queue<TSource> queue;
 
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
 
-            IsNull = count < 0;
-            if (IsNull)
+            if (count < 0)
             {
                 throw new ArgumentOutOfRangeException(MyProject.Res.ArgCount);
             }
 
             // The queue delays output by count items. Only items with at least count successors
             // are released, so with count 2 over 5 items the first 3 are yielded.
-            q = new Queue<TSource>();
-            foreach (TSource i in source)
+            queue = new Queue<TSource>();
+            foreach (TSource item in source)
             {
-                q.Enqueue(i);
-                var argq_count_count = q.Count > count;
-                if (argq_count_count)
+                queue.Enqueue(item);
+                if (queue.Count > count)
                 {
-                    yield return q.Dequeue();
+                    yield return queue.Dequeue();
                 }
             }
 
@@ -976,17 +848,13 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource> StartWith<TSource>(this IEnumerable<TSource> source, params TSource[] values)
         {
-            bool IsNull;
-
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
 
-            var arg0 = values;
             // The given values come first, in array order, and are followed by the source items.
-            foreach (TSource value in arg0)
+            foreach (TSource value in values)
                 yield return value;
 
             foreach (TSource item in source)
@@ -998,17 +866,14 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource> TakeLast<TSource>(this IEnumerable<TSource> source, int count)
         {
-            bool IsNull;
             Queue<TSource> queue;
 
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
 
-            IsNull = count < 0;
-            if (IsNull)
+            if (count < 0)
             {
                 throw new ArgumentOutOfRangeException(MyProject.Res.ArgCount);
             }
@@ -1019,15 +884,14 @@ namespace PublicUntility.Extension
             // The queue keeps at most count of the most recent items. The oldest one is dropped
             // before each new item is enqueued.
             queue = new Queue<TSource>(count);
-            foreach (TSource item2 in source)
+            foreach (TSource item in source)
             {
-                var argqueue_count__count = queue.Count >= count;
-                if (argqueue_count__count)
+                if (queue.Count >= count)
                 {
                     queue.Dequeue();
                 }
 
-                queue.Enqueue(item2);
+                queue.Enqueue(item);
             }
 
             // The kept items are released only after the source ends, in their original order.
@@ -1042,11 +906,9 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static IEnumerable<TSource> TakeWhileAggregate<TSource, TAccumulate>(this IEnumerable<TSource> source, TAccumulate seed, Func<TAccumulate, TSource, TAccumulate> func, Func<TAccumulate, Boolean> predicate)
         {
-            bool IsNull;
             TAccumulate accumulator;
 
-            IsNull = source == null;
-            if (IsNull)
+            if (source == null)
             {
                 throw new ArgumentNullException(MyProject.Res.ArgSource);
             }
@@ -1085,19 +947,13 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static string ToString<TSource>(IEnumerable<TSource> source, string separator)
         {
-            string ret;
-
-            ret = string.Join(separator, source.Select((item) =>
+            return string.Join(separator, source.Select((item) =>
                                                            {
-                                                               string valueStr;
-
                                                                // Null items become empty text, and other items are
                                                                // formatted with the invariant culture so the output
                                                                // does not depend on the current locale.
-                                                               valueStr = item == null ? "" : Convert.ToString(item, CultureInfo.InvariantCulture);
-                                                               return valueStr;
+                                                               return item == null ? "" : Convert.ToString(item, CultureInfo.InvariantCulture);
                                                            }));
-            return ret;
         }
     }
 }
