@@ -226,8 +226,7 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static object InvokeAllways(Control control, Delegate method, params object[] args)
         {
-            object r = InvokeAllways(control, true, method, args);
-            return r;
+            return InvokeAllways(control, true, method, args);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
@@ -242,18 +241,16 @@ namespace PublicUntility.Extension
                 }
                 else
                 {
-                    object result;
                     if (control != null && (!needHandle || control.IsHandleCreated) && (!control.Disposing && !control.IsDisposed) && control.InvokeRequired)
                     {
                         // Re-enters this method on the UI thread, where InvokeRequired is false,
                         // so the delegate runs there.
-                        result = control.Invoke(new Func<Control, bool, Delegate, object[], object>(InvokeAllways), new object[] { control, needHandle, method, args });
+                        r = control.Invoke(new Func<Control, bool, Delegate, object[], object>(InvokeAllways), new object[] { control, needHandle, method, args });
                     }
                     else
                     {
-                        result = method.DynamicInvoke(args);
+                        r = method.DynamicInvoke(args);
                     }
-                    r = result;
                 }
             }
             catch (ObjectDisposedException)
@@ -266,8 +263,7 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static object InvokeIfRequired(Control control, Delegate method, params object[] args)
         {
-            object r = InvokeIfRequired(control, true, method, args);
-            return r;
+            return InvokeIfRequired(control, true, method, args);
         }
 
         /// <summary>
@@ -280,20 +276,18 @@ namespace PublicUntility.Extension
             object r;
             try
             {
-                object result;
                 if (method == null || control == null || (needHandle && !control.IsHandleCreated) || (control.Disposing || control.IsDisposed))
                 {
-                    result = null;
+                    r = null;
                 }
                 else if (!control.InvokeRequired)
                 {
-                    result = method.DynamicInvoke(args);
+                    r = method.DynamicInvoke(args);
                 }
                 else
                 {
-                    result = control.Invoke(new Func<Control, bool, Delegate, object[], object>(InvokeIfRequired), new object[] { control, needHandle, method, args });
+                    r = control.Invoke(new Func<Control, bool, Delegate, object[], object>(InvokeIfRequired), new object[] { control, needHandle, method, args });
                 }
-                r = result;
             }
             catch (ObjectDisposedException)
             {
@@ -422,14 +416,14 @@ namespace PublicUntility.Extension
         public static TextFormatFlags CreateTextFormatFlags(ButtonBase button)
         {
             TextFormatFlags r;
-            TextFormatFlags? flag = (TextFormatFlags?)pTextFormatFlags.Invoke(button, new object[] { });
-            if (!flag.HasValue)
+            TextFormatFlags? flags = (TextFormatFlags?)pTextFormatFlags.Invoke(button, new object[] { });
+            if (!flags.HasValue)
             {
                 r = TextFormatFlags.Default;
             }
             else
             {
-                r = flag.GetValueOrDefault();
+                r = flags.GetValueOrDefault();
             }
             return r;
         }
@@ -511,13 +505,12 @@ namespace PublicUntility.Extension
         {
             // cbStruct must hold the marshalled size of the structure for the edit control to
             // accept EM_SHOWBALLOONTIP.
-            NativeMethods.EditBalloonTip edit2 = new NativeMethods.EditBalloonTip();
-            edit2.cbStruct = Marshal.SizeOf(typeof(NativeMethods.EditBalloonTip));
-            edit2.pszText = text;
-            edit2.pszTitle = title;
-            edit2.ttiIcon = icon;
-            NativeMethods.EditBalloonTip lParam = edit2;
-            NativeMethods.SendMessage(edit, NativeMethods.WindowMessages.EM_SHOWBALLOONTIP, 0, ref lParam);
+            NativeMethods.EditBalloonTip balloonTip = new NativeMethods.EditBalloonTip();
+            balloonTip.cbStruct = Marshal.SizeOf(typeof(NativeMethods.EditBalloonTip));
+            balloonTip.pszText = text;
+            balloonTip.pszTitle = title;
+            balloonTip.ttiIcon = icon;
+            NativeMethods.SendMessage(edit, NativeMethods.WindowMessages.EM_SHOWBALLOONTIP, 0, ref balloonTip);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]

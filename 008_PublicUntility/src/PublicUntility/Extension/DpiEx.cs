@@ -321,7 +321,7 @@ namespace PublicUntility.Extension
 
             // Without force the image is taken as drawn for 200% and scaled relative to that; with
             // force it is taken as drawn for 100%.
-            float scale = (float)(!force ? 2.0 : 1.0);
+            float scale = !force ? 2f : 1f;
             // Returns the original when the target scale already matches on both axes, so the
             // cache is never filled with same-size copies.
             if (MathExt.ApproxEquals(scale, ScaleX) && MathExt.ApproxEquals(scale, ScaleY))
@@ -374,8 +374,7 @@ namespace PublicUntility.Extension
         {
             // The float inputs are rounded to int before scaling, so fractions are lost twice.
             // Example: 1.5 rounds to 2, which at 1.25 gives 2.5 and rounds to 2.
-            Padding scaledPadding = GetScaledPadding(System.Convert.ToInt32(left), System.Convert.ToInt32(top), System.Convert.ToInt32(right), System.Convert.ToInt32(bottom));
-            return scaledPadding;
+            return GetScaledPadding(System.Convert.ToInt32(left), System.Convert.ToInt32(top), System.Convert.ToInt32(right), System.Convert.ToInt32(bottom));
         }
 
         /// <summary>
@@ -389,9 +388,7 @@ namespace PublicUntility.Extension
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         public static Padding GetScaledPadding(int left, int top, int right, int bottom)
         {
-            Padding other = new(left, top, right, bottom);
-            Padding scaledPadding = GetScaledPadding(other);
-            return scaledPadding;
+            return GetScaledPadding(new Padding(left, top, right, bottom));
         }
 
         /// <summary>
@@ -423,8 +420,7 @@ namespace PublicUntility.Extension
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         public static Point GetScaledPoint(int x, int y)
         {
-            Point scaledPoint = GetScaledPoint(new Point(x, y));
-            return scaledPoint;
+            return GetScaledPoint(new Point(x, y));
         }
 
         /// <summary>
@@ -454,8 +450,7 @@ namespace PublicUntility.Extension
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         public static PointF GetScaledPoint(float x, float y)
         {
-            PointF scaledPoint = GetScaledPoint(new PointF(x, y));
-            return scaledPoint;
+            return GetScaledPoint(new PointF(x, y));
         }
 
         /// <summary>
@@ -487,8 +482,7 @@ namespace PublicUntility.Extension
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         public static Size GetScaledSize(int width, int height)
         {
-            Size scaledSize = GetScaledSize(new Size(width, height));
-            return scaledSize;
+            return GetScaledSize(new Size(width, height));
         }
 
         /// <summary>
@@ -518,8 +512,7 @@ namespace PublicUntility.Extension
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         public static SizeF GetScaledSize(float width, float height)
         {
-            SizeF scaledSize = GetScaledSize(new SizeF(width, height));
-            return scaledSize;
+            return GetScaledSize(new SizeF(width, height));
         }
 
         /// <summary>
@@ -532,8 +525,7 @@ namespace PublicUntility.Extension
         {
             // The value is scaled as a float and then rounded half to even, so 2 at 1.25 gives 2.5
             // and comes back as 2.
-            int scaledValue = (int)System.Convert.ToInt32(GetScaledValue((float)val, scaleXY));
-            return scaledValue;
+            return System.Convert.ToInt32(GetScaledValue((float)val, scaleXY));
         }
 
         /// <summary>
@@ -608,9 +600,9 @@ namespace PublicUntility.Extension
             {
                 // FromHwnd with IntPtr.Zero gives a Graphics for the screen, so a zero handle
                 // still returns a DPI.
-                using (Graphics v = Graphics.FromHwnd(handle))
+                using (Graphics graphics = Graphics.FromHwnd(handle))
                 {
-                    dpi = new PointF(v.DpiX, v.DpiY);
+                    dpi = new PointF(graphics.DpiX, graphics.DpiY);
                 }
 
                 return true;
@@ -657,8 +649,8 @@ namespace PublicUntility.Extension
             PointF dpi = default;
             PointF scale = default;
             RefreshDpi(control, out dpi, out scale);
-            scaleX = (float)scale.X;
-            scaleY = (float)scale.Y;
+            scaleX = scale.X;
+            scaleY = scale.Y;
         }
 
         /// <summary>
@@ -673,8 +665,8 @@ namespace PublicUntility.Extension
             PointF dpi = default;
             PointF scale = default;
             RefreshDpi(handle, out dpi, out scale);
-            scaleX = (float)scale.X;
-            scaleY = (float)scale.Y;
+            scaleX = scale.X;
+            scaleY = scale.Y;
         }
 
         /// <summary>
@@ -717,7 +709,7 @@ namespace PublicUntility.Extension
                 {
                     // When the invoke gives back nothing, the result falls back to 96 DPI at a
                     // scale of 1, the same as the defaults.
-                    dpi = new PointF(96f, 96f);
+                    dpi = new PointF(DefaultDpiX, DefaultDpiY);
                     scale = new PointF(1f, 1f);
                 }
             }

@@ -467,7 +467,7 @@ namespace PublicUntility.Extension
                 else if (c[i] > 32 && c[i] < 127)
                 {
                     // Example: 'A' (65) becomes 65313, which is U+FF21.
-                    c[i] = (char) ((ushort) c[i] + 65248);
+                    c[i] = (char) (c[i] + 65248);
                 }
             }
             return new string(c);
