@@ -79,17 +79,16 @@ namespace PublicUntility.Extension
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static GraphicsPath CreateRoundPath(this RectangleF rectangle, ArcRadiusF arcRadius, float scaleX = 1f, float scaleY = 1f)
         {
-            GraphicsPath path1;
             GraphicsPath path = new GraphicsPath();
             if (!rectangle.IsEmpty)
             {
                 if (!arcRadius.IsEmpty)
                 {
                     // Negative radii are raised to zero, so those corners come out square.
-                    arcRadius = new ArcRadiusF(MathExt.Clamp(arcRadius.LeftTop, Convert.ToSingle(0), float.MaxValue), MathExt.Clamp(arcRadius.RightTop, Convert.ToSingle(0), float.MaxValue), MathExt.Clamp(arcRadius.LeftBottom, Convert.ToSingle(0), float.MaxValue), MathExt.Clamp(arcRadius.RightBottom, Convert.ToSingle(0), float.MaxValue));
+                    arcRadius = new ArcRadiusF(MathExt.Clamp(arcRadius.LeftTop, 0f, float.MaxValue), MathExt.Clamp(arcRadius.RightTop, 0f, float.MaxValue), MathExt.Clamp(arcRadius.LeftBottom, 0f, float.MaxValue), MathExt.Clamp(arcRadius.RightBottom, 0f, float.MaxValue));
                     // A zero or negative scale would collapse the arcs, so it falls back to 1.
-                    scaleX = (scaleX <= 0f) ? Convert.ToSingle(1) : scaleX;
-                    scaleY = (scaleY <= 0f) ? Convert.ToSingle(1) : scaleY;
+                    scaleX = (scaleX <= 0f) ? 1f : scaleX;
+                    scaleY = (scaleY <= 0f) ? 1f : scaleY;
                     if (arcRadius.LeftTop > 0f)
                     {
                         // A radius below 2 is too small for a visible arc, so only a zero-length
@@ -97,55 +96,55 @@ namespace PublicUntility.Extension
                         // radius.
                         if (arcRadius.LeftTop <= 1.99999f)
                         {
-                            path.AddLine((float)rectangle.Left, rectangle.Top, (float)rectangle.Left, rectangle.Top);
+                            path.AddLine(rectangle.Left, rectangle.Top, rectangle.Left, rectangle.Top);
                         }
                         else
                         {
                             // Radius times scale sets the arc box size, so with radius 5 and
                             // scaleX 2 the box is 20 wide and the top edge starts 10 from the
                             // left.
-                            path.AddArc((float)rectangle.Left, rectangle.Top, (Convert.ToSingle(2) * arcRadius.LeftTop) * scaleX, (Convert.ToSingle(2) * arcRadius.LeftTop) * scaleY, Convert.ToSingle(180), Convert.ToSingle(90));
+                            path.AddArc(rectangle.Left, rectangle.Top, (2f * arcRadius.LeftTop) * scaleX, (2f * arcRadius.LeftTop) * scaleY, 180f, 90f);
                         }
                     }
                     // Edges join the corner arcs at the radius offsets, so the AddArc and AddLine
                     // calls must stay in this order for the figure to connect.
-                    path.AddLine(new PointF(((float)rectangle.Left) + (arcRadius.LeftTop * scaleX), (float)rectangle.Top), new PointF(((float)rectangle.Right) - (arcRadius.RightTop * scaleX), (float)rectangle.Top));
+                    path.AddLine(new PointF(rectangle.Left + (arcRadius.LeftTop * scaleX), rectangle.Top), new PointF(rectangle.Right - (arcRadius.RightTop * scaleX), rectangle.Top));
                     if (arcRadius.RightTop > 0f)
                     {
                         if (arcRadius.RightTop <= 1.99999f)
                         {
-                            path.AddLine((float)rectangle.Right, (float)rectangle.Top, (float)rectangle.Right, (float)rectangle.Top);
+                            path.AddLine(rectangle.Right, rectangle.Top, rectangle.Right, rectangle.Top);
                         }
                         else
                         {
-                            path.AddArc(((float)rectangle.Right) - ((arcRadius.RightTop * 2f) * scaleX), (float)rectangle.Top, (arcRadius.RightTop * 2f) * scaleX, (arcRadius.RightTop * 2f) * scaleY, Convert.ToSingle(270), Convert.ToSingle(90));
+                            path.AddArc(rectangle.Right - ((arcRadius.RightTop * 2f) * scaleX), rectangle.Top, (arcRadius.RightTop * 2f) * scaleX, (arcRadius.RightTop * 2f) * scaleY, 270f, 90f);
                         }
                     }
-                    path.AddLine(new PointF((float)rectangle.Right, ((float)rectangle.Top) + (arcRadius.RightTop * scaleY)), new PointF((float)rectangle.Right, ((float)rectangle.Bottom) - (arcRadius.RightBottom * scaleY)));
+                    path.AddLine(new PointF(rectangle.Right, rectangle.Top + (arcRadius.RightTop * scaleY)), new PointF(rectangle.Right, rectangle.Bottom - (arcRadius.RightBottom * scaleY)));
                     if (arcRadius.RightBottom > 0f)
                     {
                         if (arcRadius.RightBottom <= 1.99999f)
                         {
-                            path.AddLine((float)rectangle.Right, (float)rectangle.Bottom, (float)rectangle.Right, (float)rectangle.Bottom);
+                            path.AddLine(rectangle.Right, rectangle.Bottom, rectangle.Right, rectangle.Bottom);
                         }
                         else
                         {
-                            path.AddArc(((float)rectangle.Right) - ((arcRadius.RightBottom * 2f) * scaleX), ((float)rectangle.Bottom) - ((arcRadius.RightBottom * 2f) * scaleY), (arcRadius.RightBottom * 2f) * scaleX, (arcRadius.RightBottom * 2f) * scaleY, Convert.ToSingle(0), Convert.ToSingle(90));
+                            path.AddArc(rectangle.Right - ((arcRadius.RightBottom * 2f) * scaleX), rectangle.Bottom - ((arcRadius.RightBottom * 2f) * scaleY), (arcRadius.RightBottom * 2f) * scaleX, (arcRadius.RightBottom * 2f) * scaleY, 0f, 90f);
                         }
                     }
-                    path.AddLine(new PointF(((float)rectangle.Right) - (arcRadius.RightBottom * scaleX), (float)rectangle.Bottom), new PointF(((float)rectangle.Left) + (arcRadius.LeftBottom * scaleX), (float)rectangle.Bottom));
+                    path.AddLine(new PointF(rectangle.Right - (arcRadius.RightBottom * scaleX), rectangle.Bottom), new PointF(rectangle.Left + (arcRadius.LeftBottom * scaleX), rectangle.Bottom));
                     if (arcRadius.LeftBottom > 0f)
                     {
                         if (arcRadius.LeftBottom <= 1.99999f)
                         {
-                            path.AddLine((float)rectangle.Left, (float)rectangle.Bottom, (float)rectangle.Left, (float)rectangle.Bottom);
+                            path.AddLine(rectangle.Left, rectangle.Bottom, rectangle.Left, rectangle.Bottom);
                         }
                         else
                         {
-                            path.AddArc((float)rectangle.Left, ((float)rectangle.Bottom) - ((arcRadius.LeftBottom * 2f) * scaleY), (arcRadius.LeftBottom * 2f) * scaleX, (arcRadius.LeftBottom * 2f) * scaleY, Convert.ToSingle(90), Convert.ToSingle(90));
+                            path.AddArc(rectangle.Left, rectangle.Bottom - ((arcRadius.LeftBottom * 2f) * scaleY), (arcRadius.LeftBottom * 2f) * scaleX, (arcRadius.LeftBottom * 2f) * scaleY, 90f, 90f);
                         }
                     }
-                    path.AddLine(new PointF((float)rectangle.Left, ((float)rectangle.Bottom) - (arcRadius.LeftBottom * scaleY)), new PointF((float)rectangle.Left, ((float)rectangle.Top) + (arcRadius.LeftTop * scaleY)));
+                    path.AddLine(new PointF(rectangle.Left, rectangle.Bottom - (arcRadius.LeftBottom * scaleY)), new PointF(rectangle.Left, rectangle.Top + (arcRadius.LeftTop * scaleY)));
                     // Closing the figure joins the left edge back to the top-left arc.
                     path.CloseFigure();
                 }
@@ -154,14 +153,13 @@ namespace PublicUntility.Extension
                     path.AddRectangle(rectangle);
                 }
             }
-            path1 = path;
-            return path1;
+            return path;
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static void DrawDriverString(Graphics graphics, string text, Font font, Brush brush, PointF[] positions, Matrix matrix = null)
         {
-            IntPtr zero;
+            IntPtr matrixHandle;
             if (graphics == null)
             {
                 throw new ArgumentNullException("graphics");
@@ -184,18 +182,17 @@ namespace PublicUntility.Extension
             }
             // The native handles are read from private fields by reflection; the HandleRef
             // wrappers below keep the managed owners alive until the native call returns.
-            IntPtr ptr = (IntPtr)GraphicsExt.NativeGraphicsField.GetValue(graphics);
-            IntPtr ptr2 = (IntPtr)GraphicsExt.NativeFontField.GetValue(font);
-            IntPtr ptr3 = (IntPtr)GraphicsExt.NativeBrushField.GetValue(brush);
+            IntPtr graphicsHandle = (IntPtr)GraphicsExt.NativeGraphicsField.GetValue(graphics);
+            IntPtr fontHandle = (IntPtr)GraphicsExt.NativeFontField.GetValue(font);
+            IntPtr brushHandle = (IntPtr)GraphicsExt.NativeBrushField.GetValue(brush);
             if (matrix != null)
             {
-                zero = (IntPtr)GraphicsExt.NativeMatrixField.GetValue(matrix);
+                matrixHandle = (IntPtr)GraphicsExt.NativeMatrixField.GetValue(matrix);
             }
             else
             {
-                zero = IntPtr.Zero;
+                matrixHandle = IntPtr.Zero;
             }
-            IntPtr ptr4 = zero;
             // Positions are copied into the native point layout one to one; GDI+ reads one
             // position per character of text, so the array should hold at least text.Length
             // entries.
@@ -203,13 +200,13 @@ namespace PublicUntility.Extension
             // The native call runs first and its status is handed to Graphics' private
             // status-check method, which turns a non-zero GDI+ status into the usual managed
             // exception.
-            GraphicsExt.StatusCheckMethod.Invoke(graphics, new object[] { NativeMethods.GdipDrawDriverString(new HandleRef(graphics, ptr), text, text.Length, new HandleRef(font, ptr2), new HandleRef(brush, ptr3), pointfArray, NativeMethods.DriverStringOptions.CmapLookup, new HandleRef(matrix, ptr4)) });
+            GraphicsExt.StatusCheckMethod.Invoke(graphics, new object[] { NativeMethods.GdipDrawDriverString(new HandleRef(graphics, graphicsHandle), text, text.Length, new HandleRef(font, fontHandle), new HandleRef(brush, brushHandle), pointfArray, NativeMethods.DriverStringOptions.CmapLookup, new HandleRef(matrix, matrixHandle)) });
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static void DrawImage(Graphics graphics, Image image, RectangleF destRect, float srcX, float srcY, float srcWidth, float srcHeight, GraphicsUnit srcUnit, ImageAttributes imageAttrs)
         {
-            IntPtr zero;
+            IntPtr imageAttrsHandle;
             if (graphics == null)
             {
                 throw new ArgumentNullException("graphics");
@@ -218,19 +215,19 @@ namespace PublicUntility.Extension
             {
                 throw new ArgumentNullException("image");
             }
-            IntPtr ptr = (IntPtr)GraphicsExt.NativeGraphicsField.GetValue(graphics);
-            IntPtr ptr2 = (IntPtr)GraphicsExt.NativeImageField.GetValue(image);
+            IntPtr graphicsHandle = (IntPtr)GraphicsExt.NativeGraphicsField.GetValue(graphics);
+            IntPtr imageHandle = (IntPtr)GraphicsExt.NativeImageField.GetValue(image);
             if (imageAttrs == null)
             {
-                zero = IntPtr.Zero;
+                imageAttrsHandle = IntPtr.Zero;
             }
             else
             {
-                zero = (IntPtr)GraphicsExt.NativeImageAttributesField.GetValue(imageAttrs);
+                imageAttrsHandle = (IntPtr)GraphicsExt.NativeImageAttributesField.GetValue(imageAttrs);
             }
             // The status goes through Graphics' own private status check, so a failing GDI+ call
             // throws the same exceptions Graphics.DrawImage would, except for metafiles below.
-            int status = NativeMethods.GdipDrawImageRectRect(new HandleRef(graphics, ptr), new HandleRef(image, ptr2), destRect.X, destRect.Y, destRect.Width, destRect.Height, srcX, srcY, srcWidth, srcHeight, (int)srcUnit, new HandleRef(imageAttrs, zero), null, new HandleRef(null, IntPtr.Zero));
+            int status = NativeMethods.GdipDrawImageRectRect(new HandleRef(graphics, graphicsHandle), new HandleRef(image, imageHandle), destRect.X, destRect.Y, destRect.Width, destRect.Height, srcX, srcY, srcWidth, srcHeight, (int)srcUnit, new HandleRef(imageAttrs, imageAttrsHandle), null, new HandleRef(null, IntPtr.Zero));
             // A non-zero status is dropped for EMF images only, so a failed metafile draw is
             // silent while every other format still throws.
             if ((status != 0) && image.RawFormat.Equals(ImageFormat.Emf))
@@ -274,7 +271,7 @@ namespace PublicUntility.Extension
             // needs a window handle.
             if (((ctrl != null) && (bitmap != null)) && (ctrl.IsHandleCreated && !ctrl.IsDisposed))
             {
-                IntPtr dst = IntPtr.Zero;
+                IntPtr oldObject = IntPtr.Zero;
                 IntPtr hObject = IntPtr.Zero;
                 IntPtr hdc = NativeMethods.GetDC(IntPtr.Zero);
                 IntPtr hdcDest = NativeMethods.CreateCompatibleDC(hdc);
@@ -285,18 +282,17 @@ namespace PublicUntility.Extension
                     NativeMethods.SIZE psize = new NativeMethods.SIZE(ctrl.Width, ctrl.Height);
                     // AlphaFormat 1 tells the blend to use per-pixel alpha, so the bitmap's alpha
                     // channel sets the window's transparency.
-                    NativeMethods.BlendFunction function = new NativeMethods.BlendFunction
+                    NativeMethods.BlendFunction pblend = new NativeMethods.BlendFunction
                     {
                         BlendOp = 0,
                         BlendFlags = 0,
                         SourceConstantAlpha = 0xff,
                         AlphaFormat = 1
                     };
-                    NativeMethods.BlendFunction pblend = function;
                     // The GDI bitmap is created with a transparent background colour so that alpha
                     // survives the copy.
                     hObject = bitmap.GetHbitmap(Color.FromArgb(0));
-                    dst = NativeMethods.SelectObject(hdcDest, hObject);
+                    oldObject = NativeMethods.SelectObject(hdcDest, hObject);
                     NativeMethods.UpdateLayeredWindow(ctrl.Handle, hdc, ref pptDst, ref psize, hdcDest, ref pptSrc, 0, ref pblend, NativeMethods.UpdateLayeredWindowFlags.ULW_ALPHA);
                 }
                 finally
@@ -305,7 +301,7 @@ namespace PublicUntility.Extension
                     // because GDI will not delete an object that is still selected.
                     if (hObject != IntPtr.Zero)
                     {
-                        NativeMethods.SelectObject(hdcDest, dst);
+                        NativeMethods.SelectObject(hdcDest, oldObject);
                         NativeMethods.DeleteObject(hObject);
                     }
                     NativeMethods.ReleaseDC(IntPtr.Zero, hdc);
@@ -327,11 +323,11 @@ namespace PublicUntility.Extension
             }
             Size size = image.Size;
             // The smaller of the two ratios fits the whole image. For a 100x50 image in a 200x200
-            // rect, num is 2 and num2 is 4, so it is drawn 200x100 and centred vertically at top +
-            // 50.
-            float num = destRect.Width / ((float)size.Width);
-            float num2 = destRect.Height / ((float)size.Height);
-            graphics.DrawImage(image, (num < num2) ? new RectangleF(destRect.Left, destRect.Top + ((destRect.Height - (size.Height * num)) / 2f), destRect.Width, size.Height * num) : new RectangleF(destRect.Left + ((destRect.Width - (size.Width * num2)) / 2f), destRect.Top, size.Width * num2, destRect.Height));
+            // rect, widthRatio is 2 and heightRatio is 4, so it is drawn 200x100 and centred
+            // vertically at top + 50.
+            float widthRatio = destRect.Width / ((float)size.Width);
+            float heightRatio = destRect.Height / ((float)size.Height);
+            graphics.DrawImage(image, (widthRatio < heightRatio) ? new RectangleF(destRect.Left, destRect.Top + ((destRect.Height - (size.Height * widthRatio)) / 2f), destRect.Width, size.Height * widthRatio) : new RectangleF(destRect.Left + ((destRect.Width - (size.Width * heightRatio)) / 2f), destRect.Top, size.Width * heightRatio, destRect.Height));
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
@@ -347,8 +343,8 @@ namespace PublicUntility.Extension
             if ((g != null) && !arg.Rectangle.IsEmpty)
             {
                 // Non-positive scales fall back to 1 so the later inflates and paths stay valid.
-                arg.ScaleX = (arg.ScaleX <= 0f) ? Convert.ToSingle(1) : arg.ScaleX;
-                arg.ScaleY = (arg.ScaleY <= 0f) ? Convert.ToSingle(1) : arg.ScaleY;
+                arg.ScaleX = (arg.ScaleX <= 0f) ? 1f : arg.ScaleX;
+                arg.ScaleY = (arg.ScaleY <= 0f) ? 1f : arg.ScaleY;
                 rectangle = arg.Rectangle;
                 PixelOffsetMode pixelOffsetMode = g.PixelOffsetMode;
                 // The shadow and background use half-pixel offset for smooth edges; the mode is
@@ -363,43 +359,42 @@ namespace PublicUntility.Extension
                     // Outer corners get the radius, times RadiusFactor when that is positive, plus
                     // ShadowWidth, so the shadow ring keeps a roughly even thickness around the
                     // curves.
-                    GraphicsPath path = CreateRoundPath(rectangle, new ArcRadiusF((arg.CornerRadius.LeftTop * ((arg.RadiusFactor <= 0f) ? Convert.ToSingle(1) : arg.RadiusFactor)) + arg.ShadowWidth, (arg.CornerRadius.RightTop * ((arg.RadiusFactor <= 0f) ? Convert.ToSingle(1) : arg.RadiusFactor)) + arg.ShadowWidth, (arg.CornerRadius.LeftBottom * ((arg.RadiusFactor <= 0f) ? Convert.ToSingle(1) : arg.RadiusFactor)) + arg.ShadowWidth, (arg.CornerRadius.RightBottom * ((arg.RadiusFactor <= 0f) ? Convert.ToSingle(1) : arg.RadiusFactor)) + arg.ShadowWidth), arg.ScaleX, arg.ScaleY);
+                    GraphicsPath outerPath = CreateRoundPath(rectangle, new ArcRadiusF((arg.CornerRadius.LeftTop * ((arg.RadiusFactor <= 0f) ? 1f : arg.RadiusFactor)) + arg.ShadowWidth, (arg.CornerRadius.RightTop * ((arg.RadiusFactor <= 0f) ? 1f : arg.RadiusFactor)) + arg.ShadowWidth, (arg.CornerRadius.LeftBottom * ((arg.RadiusFactor <= 0f) ? 1f : arg.RadiusFactor)) + arg.ShadowWidth, (arg.CornerRadius.RightBottom * ((arg.RadiusFactor <= 0f) ? 1f : arg.RadiusFactor)) + arg.ShadowWidth), arg.ScaleX, arg.ScaleY);
                     try
                     {
-                        GraphicsPath path2 = CreateRoundPath(rect, arg.CornerRadius, arg.ScaleX, arg.ScaleY);
+                        GraphicsPath innerPath = CreateRoundPath(rect, arg.CornerRadius, arg.ScaleX, arg.ScaleY);
                         try
                         {
                             // The clip is the outer path minus the inner path, so only the ring is
                             // filled and the panel itself stays untouched by the shadow.
-                            Region clip = new Region(path);
+                            Region clip = new Region(outerPath);
                             try
                             {
-                                clip.Exclude(path2);
+                                clip.Exclude(innerPath);
                                 // The gradient runs from the outer colour at the path edge to the
                                 // inner colour. FocusScales shrinks the solid centre area by
                                 // ShadowWidth on each side; for width 100 and ShadowWidth 10 that
                                 // is 0.8.
-                                PathGradientBrush brush = new PathGradientBrush(path)
+                                PathGradientBrush brush = new PathGradientBrush(outerPath)
                                 {
-                                    CenterPoint = new PointF(rectangle.X + (rectangle.Width / Convert.ToSingle(2)), rectangle.Y + (rectangle.Height / Convert.ToSingle(2))),
-                                    FocusScales = new PointF(Convert.ToSingle(1) - ((2f * arg.ShadowWidth) / rectangle.Width), Convert.ToSingle(1) - ((2f * arg.ShadowWidth) / rectangle.Height))
+                                    CenterPoint = new PointF(rectangle.X + (rectangle.Width / 2f), rectangle.Y + (rectangle.Height / 2f)),
+                                    FocusScales = new PointF(1f - ((2f * arg.ShadowWidth) / rectangle.Width), 1f - ((2f * arg.ShadowWidth) / rectangle.Height))
                                 };
                                 ColorBlend blend = new ColorBlend
                                 {
-                                    Positions = new[] { Convert.ToSingle(0), Convert.ToSingle(1) },
+                                    Positions = new[] { 0f, 1f },
                                     Colors = new[] { arg.ShadowColorOuter, arg.ShadowColorInner }
                                 };
                                 brush.InterpolationColors = blend;
-                                PathGradientBrush obj2 = brush;
                                 try
                                 {
-                                    g.FillRegion(obj2, clip);
+                                    g.FillRegion(brush, clip);
                                 }
                                 finally
                                 {
-                                    if (obj2 != null)
+                                    if (brush != null)
                                     {
-                                        obj2.Dispose();
+                                        brush.Dispose();
                                     }
                                 }
                             }
@@ -413,17 +408,17 @@ namespace PublicUntility.Extension
                         }
                         finally
                         {
-                            if (path2 != null)
+                            if (innerPath != null)
                             {
-                                path2.Dispose();
+                                innerPath.Dispose();
                             }
                         }
                     }
                     finally
                     {
-                        if (path != null)
+                        if (outerPath != null)
                         {
-                            path.Dispose();
+                            outerPath.Dispose();
                         }
                     }
                     // Later layers are drawn inside the shadow ring.
@@ -433,30 +428,30 @@ namespace PublicUntility.Extension
                 {
                     // The caller's brush is cloned so that disposing it here leaves the caller's
                     // own brush usable.
-                    Brush brush3 = arg.BackgroundBrush.Clone() as Brush;
+                    Brush backgroundBrush = arg.BackgroundBrush.Clone() as Brush;
                     try
                     {
-                        if (brush3 != null)
+                        if (backgroundBrush != null)
                         {
-                            GraphicsPath path4 = CreateRoundPath(rectangle, arg.CornerRadius, arg.ScaleX, arg.ScaleY);
+                            GraphicsPath backgroundPath = CreateRoundPath(rectangle, arg.CornerRadius, arg.ScaleX, arg.ScaleY);
                             try
                             {
-                                g.FillPath(brush3, path4);
+                                g.FillPath(backgroundBrush, backgroundPath);
                             }
                             finally
                             {
-                                if (path4 != null)
+                                if (backgroundPath != null)
                                 {
-                                    path4.Dispose();
+                                    backgroundPath.Dispose();
                                 }
                             }
                         }
                     }
                     finally
                     {
-                        if (brush3 != null)
+                        if (backgroundBrush != null)
                         {
-                            brush3.Dispose();
+                            backgroundBrush.Dispose();
                         }
                     }
                 }
@@ -472,9 +467,9 @@ namespace PublicUntility.Extension
                         // A pen wider than one pixel is drawn centred on the path, so the
                         // rectangle and radii are pulled in by half the extra width. For width 3
                         // and scale 1 the offset is -1, then another -0.5, giving -1.5 per side.
-                        float num2 = (1f - width) / 2f;
-                        rectangle.Inflate(num2 - (arg.ScaleX / 2f), num2 - (arg.ScaleX / 2f));
-                        arcRadiusF = new ArcRadiusF(arcRadiusF.LeftTop + num2, arcRadiusF.RightTop + num2, arcRadiusF.LeftBottom + num2, arcRadiusF.RightBottom + num2);
+                        float inset = (1f - width) / 2f;
+                        rectangle.Inflate(inset - (arg.ScaleX / 2f), inset - (arg.ScaleX / 2f));
+                        arcRadiusF = new ArcRadiusF(arcRadiusF.LeftTop + inset, arcRadiusF.RightTop + inset, arcRadiusF.LeftBottom + inset, arcRadiusF.RightBottom + inset);
                     }
                     Pen pen = arg.BorderPen.Clone() as Pen;
                     try
@@ -482,19 +477,19 @@ namespace PublicUntility.Extension
                         if (pen != null)
                         {
                             pen.Width = width;
-                            GraphicsPath path5 = CreateRoundPath(rectangle, arcRadiusF, arg.ScaleX, arg.ScaleY);
+                            GraphicsPath borderPath = CreateRoundPath(rectangle, arcRadiusF, arg.ScaleX, arg.ScaleY);
                             try
                             {
-                                g.DrawPath(pen, path5);
+                                g.DrawPath(pen, borderPath);
                                 // The rectangle shrinks by the pen width so the inner border is
                                 // drawn inside the outer one.
                                 rectangle.Inflate(-1f * pen.Width, -1f * pen.Width);
                             }
                             finally
                             {
-                                if (path5 != null)
+                                if (borderPath != null)
                                 {
-                                    path5.Dispose();
+                                    borderPath.Dispose();
                                 }
                             }
                         }
@@ -510,40 +505,40 @@ namespace PublicUntility.Extension
                 if (arg.DrawInnerBorder)
                 {
                     ArcRadiusF cornerRadius = arg.CornerRadius;
-                    float num3 = arg.InnerBorderPen.Width * arg.ScaleX;
-                    if (num3 > 1f)
+                    float innerWidth = arg.InnerBorderPen.Width * arg.ScaleX;
+                    if (innerWidth > 1f)
                     {
                         // This uses the same half-width inset as the outer border.
-                        float num4 = (1f - num3) / 2f;
-                        rectangle.Inflate(num4 - (arg.ScaleX / 2f), num4 - (arg.ScaleX / 2f));
-                        cornerRadius = new ArcRadiusF(cornerRadius.LeftTop + num4, cornerRadius.RightTop + num4, cornerRadius.LeftBottom + num4, cornerRadius.RightBottom + num4);
+                        float innerInset = (1f - innerWidth) / 2f;
+                        rectangle.Inflate(innerInset - (arg.ScaleX / 2f), innerInset - (arg.ScaleX / 2f));
+                        cornerRadius = new ArcRadiusF(cornerRadius.LeftTop + innerInset, cornerRadius.RightTop + innerInset, cornerRadius.LeftBottom + innerInset, cornerRadius.RightBottom + innerInset);
                     }
-                    Pen pen2 = arg.InnerBorderPen.Clone() as Pen;
+                    Pen innerPen = arg.InnerBorderPen.Clone() as Pen;
                     try
                     {
-                        if (pen2 != null)
+                        if (innerPen != null)
                         {
-                            pen2.Width = num3;
-                            GraphicsPath path6 = CreateRoundPath(rectangle, cornerRadius, arg.ScaleX, arg.ScaleY);
+                            innerPen.Width = innerWidth;
+                            GraphicsPath innerBorderPath = CreateRoundPath(rectangle, cornerRadius, arg.ScaleX, arg.ScaleY);
                             try
                             {
-                                g.DrawPath(pen2, path6);
-                                rectangle.Inflate(-1f * pen2.Width, -1f * pen2.Width);
+                                g.DrawPath(innerPen, innerBorderPath);
+                                rectangle.Inflate(-1f * innerPen.Width, -1f * innerPen.Width);
                             }
                             finally
                             {
-                                if (path6 != null)
+                                if (innerBorderPath != null)
                                 {
-                                    path6.Dispose();
+                                    innerBorderPath.Dispose();
                                 }
                             }
                         }
                     }
                     finally
                     {
-                        if (pen2 != null)
+                        if (innerPen != null)
                         {
-                            pen2.Dispose();
+                            innerPen.Dispose();
                         }
                     }
                 }
@@ -586,8 +581,8 @@ namespace PublicUntility.Extension
             // 0.0033 and close to 300,000 sizes between 1 and 1000; one array of this length is
             // built on every call.
             float step = precision / 30f;
-            float[] numArray = Enumerable.Range(0, Convert.ToInt32(Math.Ceiling((double)((maxSize - minSize) / step)))).Select<int, float>(i => (i * step) + minSize).ToArray<float>();
-            float num2 = -1f;
+            float[] sizes = Enumerable.Range(0, Convert.ToInt32(Math.Ceiling((double)((maxSize - minSize) / step)))).Select<int, float>(i => (i * step) + minSize).ToArray<float>();
+            float result = -1f;
             // Typographic format with trailing spaces measured, so the width reflects the text
             // itself without GDI+ padding.
             StringFormat format = new StringFormat(StringFormat.GenericTypographic)
@@ -596,23 +591,22 @@ namespace PublicUntility.Extension
                 LineAlignment = StringAlignment.Center,
                 FormatFlags = StringFormatFlags.MeasureTrailingSpaces
             };
-            StringFormat format2 = format;
             try
             {
-                int num3 = numArray.GetLowerBound(0);
-                int num4 = numArray.GetUpperBound(0);
-                int index = num3;
+                int low = sizes.GetLowerBound(0);
+                int high = sizes.GetUpperBound(0);
+                int index = low;
                 // This is a binary search over candidate sizes, which relies on measured width
                 // growing with font size. It stops early once the width is within precision of the
                 // target.
-                while (num3 <= num4)
+                while (low <= high)
                 {
                     // The midpoint is rounded, not truncated.
-                    index = Convert.ToInt32(Math.Round((double)(((double)(num3 + num4)) / 2.0)));
-                    Font font = new Font(fontFamily, numArray[index]);
+                    index = Convert.ToInt32(Math.Round((low + high) / 2.0));
+                    Font font = new Font(fontFamily, sizes[index]);
                     try
                     {
-                        SizeF ef = graphics.MeasureString(text, font, PointF.Empty, format2);
+                        SizeF ef = graphics.MeasureString(text, font, PointF.Empty, format);
                         // If nothing comes within precision, the last size tried is returned,
                         // which may be a little too wide or too narrow.
                         if (Math.Abs((float)(ef.Width - expectWidth)) < precision)
@@ -621,11 +615,11 @@ namespace PublicUntility.Extension
                         }
                         if (ef.Width > expectWidth)
                         {
-                            num4 = index - 1;
+                            high = index - 1;
                         }
                         else if (ef.Width < expectWidth)
                         {
-                            num3 = index + 1;
+                            low = index + 1;
                         }
                     }
                     finally
@@ -636,27 +630,27 @@ namespace PublicUntility.Extension
                         }
                     }
                 }
-                num2 = numArray[index];
+                result = sizes[index];
             }
             finally
             {
-                if (format2 != null)
+                if (format != null)
                 {
-                    format2.Dispose();
+                    format.Dispose();
                 }
             }
-            return num2;
+            return result;
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static void ScaleTransform(Graphics graphics, Control control)
         {
-            float num;
-            float num2;
+            float scaleX;
+            float scaleY;
             // The scale factors come from DpiEx for this control, and the transform multiplies
             // into any transform already on the graphics.
-            DpiEx.RefreshDpi(control, out num, out num2);
-            graphics.ScaleTransform(num, num2);
+            DpiEx.RefreshDpi(control, out scaleX, out scaleY);
+            graphics.ScaleTransform(scaleX, scaleY);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]

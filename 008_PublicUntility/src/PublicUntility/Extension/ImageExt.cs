@@ -95,9 +95,7 @@ namespace PublicUntility.Extension
                 {
                     withBlock?.Dispose();
             }}
-            Image AlphaImage = bitmap;
-            
-            return AlphaImage;
+            return bitmap;
         }
 
         /// <summary>
@@ -310,13 +308,13 @@ namespace PublicUntility.Extension
             {
                 // RotateFlip changes an image in place. Working on a clone leaves the caller's
                 // image untouched.
-                var image2 = image.Clone() as Image;
+                var clone = image.Clone() as Image;
                 // RotateNoneFlipNone would change nothing, so the clone is returned as it is.
-                if (image2 is object && rotateFlip != RotateFlipType.RotateNoneFlipNone)
+                if (clone is object && rotateFlip != RotateFlipType.RotateNoneFlipNone)
                 {
-                    image2.RotateFlip(rotateFlip);
+                    clone.RotateFlip(rotateFlip);
                 }
-                return image2;
+                return clone;
             }
         }
         
@@ -384,13 +382,13 @@ namespace PublicUntility.Extension
                         rect = new Rectangle(Point.Empty, imageSize);
                         // Zoom keeps aspect ratio by using the smaller of the two scale factors
                         // and centring along the other axis. Example: 400x200 into 100x100 gives
-                        // num 0.25 and num2 0.5. num is smaller, so the image is drawn 100x50 at y
-                        // 25.
-                        float num = (float)size.Width / (float)imageSize.Width;
-                        float num2 = (float)size.Height / (float)imageSize.Height;
+                        // widthRatio 0.25 and heightRatio 0.5. widthRatio is smaller, so the image
+                        // is drawn 100x50 at y 25.
+                        float widthRatio = (float)size.Width / (float)imageSize.Width;
+                        float heightRatio = (float)size.Height / (float)imageSize.Height;
                         // A zero image width or height gives an infinite or NaN factor here.
                         // Callers need a non-empty source image.
-                        destination = new RectangleF((num < num2) ? 0f : ((size.Width - (float)imageSize.Width * num2) / 2f), (num < num2) ? ((size.Height - (float)imageSize.Height * num) / 2f) : 0f, (num < num2) ? size.Width : ((float)imageSize.Width * num2), (num < num2) ? ((float)imageSize.Height * num) : size.Height);
+                        destination = new RectangleF((widthRatio < heightRatio) ? 0f : ((size.Width - (float)imageSize.Width * heightRatio) / 2f), (widthRatio < heightRatio) ? ((size.Height - (float)imageSize.Height * widthRatio) / 2f) : 0f, (widthRatio < heightRatio) ? size.Width : ((float)imageSize.Width * heightRatio), (widthRatio < heightRatio) ? ((float)imageSize.Height * widthRatio) : size.Height);
                         break;
                     }
                 default:

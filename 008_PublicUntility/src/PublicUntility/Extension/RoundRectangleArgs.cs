@@ -289,10 +289,8 @@ namespace PublicUntility.Extension
 			// Both scales start at 1 so a new instance draws at unscaled size; every other field
 			// keeps its type default (null pens and brush, false flags, zero radius factor and
 			// shadow width, empty rectangle).
-			float num = 1f;
-			float num2 = num;
-			ScaleY = num;
-			ScaleX = num2;
+			ScaleY = 1f;
+			ScaleX = 1f;
 		}
 
 	}
@@ -342,14 +340,12 @@ public static class RuntimeExt
     public static object InvokeGetField(string methodName, object target, params object[] args)
     {
         object functionReturnValue = default(object);
-        object instance = target;
-        object[] argArray = args;
         try
         {
-            System.Type type = instance.GetType();
+            System.Type type = target.GetType();
             // GetField with Public and NonPublic reads a private instance field as well as a
             // public one; args is passed on, and a field read fails if it holds any values.
-            functionReturnValue = type.InvokeMember(methodName, System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.GetField, null, instance, argArray);
+            functionReturnValue = type.InvokeMember(methodName, System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.GetField, null, target, args);
         }
         catch (Exception ex)
         {
@@ -357,7 +353,6 @@ public static class RuntimeExt
             // the member, is swallowed and reported as null, so a caller cannot tell a failed call
             // from a member that really returned null.
             ProjectData.SetProjectError(ex);
-            Exception e = ex;
             // The caught exception is recorded in the VB project error state and then cleared
             // straight away, so Err shows nothing after this returns.
             functionReturnValue = null;
@@ -371,19 +366,16 @@ public static class RuntimeExt
     public static object InvokeGetProperty(string methodName, object target, params object[] args)
     {
         object functionReturnValue = default(object);
-        object instance = target;
-        object[] argArray = args;
         try
         {
-            System.Type type = instance.GetType();
+            System.Type type = target.GetType();
             // GetProperty passes args as index values, so an indexed property needs its indices
             // here and a plain property needs an empty args.
-            functionReturnValue = type.InvokeMember(methodName, System.Reflection.BindingFlags.GetProperty | System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic, null, instance, argArray);
+            functionReturnValue = type.InvokeMember(methodName, System.Reflection.BindingFlags.GetProperty | System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic, null, target, args);
         }
         catch (Exception ex)
         {
             ProjectData.SetProjectError(ex);
-            Exception e = ex;
             functionReturnValue = null;
             ProjectData.ClearProjectError();
         }
@@ -395,21 +387,18 @@ public static class RuntimeExt
     public static object InvokeMethod(string methodName, object target, params object[] args)
     {
         object functionReturnValue = default(object);
-        object instance = target;
-        object[] argArray = args;
         try
         {
             // GetType uses the runtime type of target, so a member that is hidden or private on a
             // base class may not be found through a derived instance.
-            System.Type type = instance.GetType();
+            System.Type type = target.GetType();
             // InvokeMember picks an overload by the runtime types of args; a null element can
             // match more than one overload, and the resulting ambiguity is swallowed as null.
-            functionReturnValue = type.InvokeMember(methodName, System.Reflection.BindingFlags.InvokeMethod | System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic, null, instance, argArray);
+            functionReturnValue = type.InvokeMember(methodName, System.Reflection.BindingFlags.InvokeMethod | System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic, null, target, args);
         }
         catch (Exception ex)
         {
             ProjectData.SetProjectError(ex);
-            Exception e = ex;
             functionReturnValue = null;
             ProjectData.ClearProjectError();
         }
@@ -421,18 +410,15 @@ public static class RuntimeExt
     public static object InvokeStaticGetField(string methodName, System.Type targetType, params object[] args)
     {
         object functionReturnValue = default(object);
-        System.Type type = targetType;
-        object[] argArray = args;
         try
         {
             // Static members are looked up on targetType alone with a null instance; inherited
             // static members are not searched because FlattenHierarchy is not set.
-            functionReturnValue = type.InvokeMember(methodName, System.Reflection.BindingFlags.Static | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.GetField, null, null, argArray);
+            functionReturnValue = targetType.InvokeMember(methodName, System.Reflection.BindingFlags.Static | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.GetField, null, null, args);
         }
         catch (Exception ex)
         {
             ProjectData.SetProjectError(ex);
-            Exception e = ex;
             functionReturnValue = null;
             ProjectData.ClearProjectError();
         }
@@ -444,18 +430,15 @@ public static class RuntimeExt
     public static object InvokeStaticGetProperty(this string methodName, System.Type targetType, params object[] args)
     {
         object functionReturnValue = default(object);
-        System.Type type = targetType;
-        object[] argArray = args;
         try
         {
             // A null targetType throws here, inside the try, so it also comes back as null rather
             // than as an exception.
-            functionReturnValue = type.InvokeMember(methodName, System.Reflection.BindingFlags.Static | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.GetProperty, null, null, argArray);
+            functionReturnValue = targetType.InvokeMember(methodName, System.Reflection.BindingFlags.Static | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.GetProperty, null, null, args);
         }
         catch (Exception ex)
         {
             ProjectData.SetProjectError(ex);
-            Exception e = ex;
             functionReturnValue = null;
             ProjectData.ClearProjectError();
         }
@@ -467,18 +450,15 @@ public static class RuntimeExt
     public static object InvokeStaticMethod(string methodName, System.Type targetType, params object[] args)
     {
         object functionReturnValue = default(object);
-        System.Type type = targetType;
-        object[] argArray = args;
         try
         {
             // A void method gives null whether it ran or failed, so the return value cannot
             // confirm that the call happened.
-            functionReturnValue = type.InvokeMember(methodName, System.Reflection.BindingFlags.Static | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.InvokeMethod, null, null, argArray);
+            functionReturnValue = targetType.InvokeMember(methodName, System.Reflection.BindingFlags.Static | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.InvokeMethod, null, null, args);
         }
         catch (Exception ex)
         {
             ProjectData.SetProjectError(ex);
-            Exception e = ex;
             functionReturnValue = null;
             ProjectData.ClearProjectError();
         }
