@@ -25,11 +25,9 @@ namespace PublicUntility.Extension
 	    [MethodImpl(MethodImplOptions.NoInlining)]
 	    public static bool DeleteCompletelySilent(string path)
         {
-            bool DeleteCompletelySilentRet = default;
             // Only the file is removed outright, because FOF_ALLOWUNDO is not set, and the shell
             // shows no progress, confirmation or error dialog.
-            DeleteCompletelySilentRet = DeleteFile(path, FileOperationFlags.FOF_SILENT | FileOperationFlags.FOF_NOCONFIRMATION | FileOperationFlags.FOF_NOERRORUI);
-            return DeleteCompletelySilentRet;
+            return DeleteFile(path, FileOperationFlags.FOF_SILENT | FileOperationFlags.FOF_NOCONFIRMATION | FileOperationFlags.FOF_NOERRORUI);
         }
 
         /// <summary>
@@ -43,8 +41,7 @@ namespace PublicUntility.Extension
             {
                 // A path that is neither an existing file nor an existing directory counts as
                 // success.
-                DeleteFileRet = true;
-                return DeleteFileRet;
+                return true;
             }
 
             try
@@ -58,8 +55,7 @@ namespace PublicUntility.Extension
                 };
                 // SHFileOperation returns zero on success. A user cancel can still return zero, so
                 // true does not prove the file is gone.
-                DeleteFileRet = SHFileOperation(ref op) == 0;
-                return DeleteFileRet;
+                return SHFileOperation(ref op) == 0;
             }
             catch (Exception ex)
             {
@@ -77,10 +73,8 @@ namespace PublicUntility.Extension
 	    [MethodImpl(MethodImplOptions.NoInlining)]
 	    public static string GetTempFilePath()
         {
-            string GetTempFilePathRet = default;
             // This calls the overload below with no extension, which gives a bare GUID name.
-            GetTempFilePathRet = GetTempFilePath(string.Empty);
-            return GetTempFilePathRet;
+            return GetTempFilePath(string.Empty);
         }
 
         /// <summary>
@@ -91,17 +85,18 @@ namespace PublicUntility.Extension
         {
             string GetTempFilePathRet = default;
             string path;
-            object extStr, guid;
+            string extStr;
+            Guid guid;
             do
             {
                 path = Path.GetTempPath();
                 guid = Guid.NewGuid();
                 // The extension gets a leading dot, so "txt" and ".txt" both give "<guid>.txt". A
                 // null or empty value gives a bare GUID name.
-                extStr = string.IsNullOrEmpty(ext) ? (string)"" : ext.StartsWith(".") ? ext : "." + ext;
+                extStr = string.IsNullOrEmpty(ext) ? "" : ext.StartsWith(".") ? ext : "." + ext;
                 // Only the name is built here. Nothing is created on disk, so another process can
                 // take the same path before the caller uses it.
-                GetTempFilePathRet = Path.Combine(path, string.Format("{0}{1}", RuntimeHelpers.GetObjectValue(guid), RuntimeHelpers.GetObjectValue(extStr)));
+                GetTempFilePathRet = Path.Combine(path, string.Format("{0}{1}", guid, extStr));
             }
             while (File.Exists(GetTempFilePathRet) | Directory.Exists(GetTempFilePathRet));
             return GetTempFilePathRet;
@@ -113,12 +108,10 @@ namespace PublicUntility.Extension
 	    [MethodImpl(MethodImplOptions.NoInlining)]
         public static string GetValidPath(string path, string[] existsPaths = null)
         {
-            string GetValidPathRet = default;
             // The whole path is cleaned first so that the directory and file name split below
             // works on separators that are already valid.
             path = GetValidPathname(path);
-            GetValidPathRet = GetValidPathEx(Path.GetDirectoryName(path), Path.GetFileName(path), existsPaths);
-            return GetValidPathRet;
+            return GetValidPathEx(Path.GetDirectoryName(path), Path.GetFileName(path), existsPaths);
         }
 
         /// <summary>
@@ -127,10 +120,8 @@ namespace PublicUntility.Extension
 	    [MethodImpl(MethodImplOptions.NoInlining)]
         public static string GetValidPathEx(string dir, string name, string[] existsPaths = null)
         {
-            string GetValidPathExRet = default;
             name = GetValidPathname(name);
-            GetValidPathExRet = GetValidPath(dir, Path.GetFileNameWithoutExtension(name), Path.GetExtension(name), existsPaths);
-            return GetValidPathExRet;
+            return GetValidPath(dir, Path.GetFileNameWithoutExtension(name), Path.GetExtension(name), existsPaths);
         }
 
         /// <summary>
@@ -344,11 +335,9 @@ namespace PublicUntility.Extension
 	    [MethodImpl(MethodImplOptions.NoInlining), CLSCompliant(false)]
 	    public static bool SendToRecycleBin(string path, FileOperationFlags flags = default)
         {
-            bool SendToRecycleBinRet = default;
             // Undo is always added to the caller's flags, and the shell honours it only for a
             // fully qualified path.
-            SendToRecycleBinRet = DeleteFile(path, FileOperationFlags.FOF_ALLOWUNDO | flags);
-            return SendToRecycleBinRet;
+            return DeleteFile(path, FileOperationFlags.FOF_ALLOWUNDO | flags);
         }
 
         /// <summary>
@@ -357,9 +346,7 @@ namespace PublicUntility.Extension
 	    [MethodImpl(MethodImplOptions.NoInlining)]
 	    public static bool SendToRecycleBinSilent(string path)
         {
-            bool SendToRecycleBinSilentRet = default;
-            SendToRecycleBinSilentRet = SendToRecycleBin(path, FileOperationFlags.FOF_SILENT | FileOperationFlags.FOF_NOCONFIRMATION | FileOperationFlags.FOF_NOERRORUI);
-            return SendToRecycleBinSilentRet;
+            return SendToRecycleBin(path, FileOperationFlags.FOF_SILENT | FileOperationFlags.FOF_NOCONFIRMATION | FileOperationFlags.FOF_NOERRORUI);
         }
 
         /// <summary>
@@ -368,11 +355,9 @@ namespace PublicUntility.Extension
 	    [MethodImpl(MethodImplOptions.NoInlining)]
 	    public static bool SendToRecycleBinWarning(string path)
         {
-            bool SendToRecycleBinWarningRet = default;
             // Confirmation is suppressed, but the shell still warns when the item is too large for
             // the recycle bin and would be deleted for good.
-            SendToRecycleBinWarningRet = SendToRecycleBin(path, FileOperationFlags.FOF_NOCONFIRMATION | FileOperationFlags.FOF_WANTNUKEWARNING);
-            return SendToRecycleBinWarningRet;
+            return SendToRecycleBin(path, FileOperationFlags.FOF_NOCONFIRMATION | FileOperationFlags.FOF_WANTNUKEWARNING);
         }
 
         /// <summary>
@@ -381,14 +366,12 @@ namespace PublicUntility.Extension
 	    [MethodImpl(MethodImplOptions.NoInlining)]
 	    public static string ToExplorerParameter(string str, bool select = false)
         {
-            string ToExplorerParameterRet = default;
-            ToExplorerParameterRet = string.Format(
+            return string.Format(
                 "{2}{0}{1}{0}",
                 '"',
                 str,
                 select ? "/select," : string.Empty
             );
-            return ToExplorerParameterRet;
         }
     }
 }

@@ -40,11 +40,9 @@ namespace PublicUntility.Extension
             [MethodImpl(MethodImplOptions.NoInlining)]
             private static int CombineHash(int first, int second)
             {
-                int CombineHashRet = default;
                 // This is h*33 ^ second, wrapped on overflow. For example, first 1 and second 2
                 // give 33 ^ 2 = 35.
-                CombineHashRet = unchecked((first << 5) + first) ^ second;
-                return CombineHashRet;
+                return unchecked((first << 5) + first) ^ second;
             }
 
             [MethodImpl(MethodImplOptions.NoInlining)]
@@ -71,9 +69,7 @@ namespace PublicUntility.Extension
             [MethodImpl(MethodImplOptions.NoInlining)]
             public int GetHashCode(Tuple<TKey, Array> obj)
             {
-                int GetHashCodeRet = default;
-                GetHashCodeRet = CombineHash(keyComparer.GetHashCode(obj.Item1), StructuralComparisons.StructuralEqualityComparer.GetHashCode(obj.Item2));
-                return GetHashCodeRet;
+                return CombineHash(keyComparer.GetHashCode(obj.Item1), StructuralComparisons.StructuralEqualityComparer.GetHashCode(obj.Item2));
             }
         }
 
@@ -83,7 +79,6 @@ namespace PublicUntility.Extension
 	    [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
         public static TValue AcquireMapping<TKey, TValue>(TKey key, out bool isNew, IEqualityComparer<TKey> keyParameters, Func<TValue> valueFactory) where TValue : class
         {
-            TValue AcquireMappingRet = default;
             if (valueFactory is null)
                 throw new ArgumentNullException(nameof(valueFactory));
             Tuple<TValue, long> t;
@@ -133,8 +128,7 @@ namespace PublicUntility.Extension
                 }
             }
 
-            AcquireMappingRet = v;
-            return AcquireMappingRet;
+            return v;
         }
 
         /// <summary>
@@ -143,7 +137,6 @@ namespace PublicUntility.Extension
 	    [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
         public static TValue AcquireMapping<TKey, TValue>(TKey key, out bool isNew, IEqualityComparer<TKey> keyParameters = null, params object[] valueParameters) where TValue : class
         {
-            TValue AcquireMappingRet = default;
             isNew = false;
             Tuple<TValue, long> t;
             TValue v;
@@ -184,8 +177,7 @@ namespace PublicUntility.Extension
                 }
             }
 
-            AcquireMappingRet = v;
-            return AcquireMappingRet;
+            return v;
         }
 
         /// <summary>
@@ -194,7 +186,6 @@ namespace PublicUntility.Extension
 	    [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
 	    public static TValue ReleaseMapping<TKey, TValue>(TKey key, IEqualityComparer<TKey> keyParameters = null, params object[] valueParameters) where TValue : class
         {
-            TValue ReleaseMappingRet = default;
             Tuple<TValue, long> t;
             TValue v;
             v = null;
@@ -229,8 +220,7 @@ namespace PublicUntility.Extension
                 }
             }
 
-            ReleaseMappingRet = v;
-            return ReleaseMappingRet;
+            return v;
         }
     }
 }
