@@ -40,7 +40,7 @@ Public Module AppLang
             ' External DTDs and entities are not fetched while loading.
             xmlDoc.XmlResolver = Nothing
             xmlDoc.Load(xmlPath)
-            Dim xmlNodeList As XmlNodeList = xmlDoc.SelectNodes(configpath)
+            Dim xmlNodeList As XmlNodeList = xmlDoc.SelectNodes("//" & configpath)
 
             ' Fewer than two matching nodes counts as no table.
             If xmlNodeList Is Nothing OrElse xmlNodeList.Count < 2 Then Return "NullString"
