@@ -212,7 +212,7 @@ Public Class FormSkinNoActiveShadow
     ''' <summary>
     ''' Places the form from LocValue. Example: shadow 8 on each side, no extra margin, LocValue
     ''' (200,100), size 120x80. TopCenter gives (140,108), BottomCenter gives (140,12) and
-    ''' BottomRight gives (64,12). TopLeft goes to Case Else and uses LocValue as is.
+    ''' BottomRight gives (72,12). TopLeft goes to Case Else and uses LocValue as is.
     ''' </summary>
     Protected Sub UpdateLocation()
         Select Case LocRefer
@@ -236,8 +236,8 @@ Public Class FormSkinNoActiveShadow
                 Dim extra_x As Integer
                 Dim extra_y As Integer
                 If formShadow IsNot Nothing Then
-                    ' Uses Horizontal, which is left plus right, of both paddings.
-                    extra_x = formShadow.ExtraMargin.Horizontal + formShadow.ShadowSize.Horizontal + Me.Width
+                    ' Uses only the right side of both paddings.
+                    extra_x = formShadow.ExtraMargin.Right + formShadow.ShadowSize.Right + Me.Width
                 Else
                     extra_x = Me.Width
                 End If
