@@ -113,6 +113,7 @@ Public Class FormSkinNoActiveShadowEffect
             _extraMargin = newPadding
             UpdateBounds()
             RedrawShadow()
+            Relocation()
         End If
     End Sub
 
@@ -124,9 +125,9 @@ Public Class FormSkinNoActiveShadowEffect
         If Form Is Nothing Then
             Return
         End If
-        ' X subtracts only ShadowSize.Left, while Y subtracts both ShadowSize.Top and
+        ' X subtracts both ShadowSize.Left and ExtraMargin.Left, while Y subtracts both ShadowSize.Top and
         ' ExtraMargin.Top. Example: form at (100,50), shadow 8, extra top 4 gives (92,38).
-        Location = New Point(Form.Left - _shadowSize.Left, Form.Top - _shadowSize.Top - _extraMargin.Top)
+        Location = New Point(Form.Left - _shadowSize.Left - _extraMargin.Left, Form.Top - _shadowSize.Top - _extraMargin.Top)
     End Sub
 
 
