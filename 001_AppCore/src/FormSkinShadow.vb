@@ -38,11 +38,11 @@ Public Class FormSkinShadow
     End Sub
 
     ''' <summary>
-    ''' The shadow is shown again each time the form is activated.
+    ''' The shadow is shown again each time the form is activated in the Normal window state.
     ''' </summary>
     Protected Overrides Sub OnActivated(e As EventArgs)
         MyBase.OnActivated(e)
-        If formShadow IsNot Nothing Then
+        If formShadow IsNot Nothing AndAlso WindowState = FormWindowState.Normal Then
             formShadow.Show()
         End If
     End Sub
