@@ -915,7 +915,7 @@ Public Class GComboBox(Of TItem)
             'GPopup
             Dim itemSize As Double
             Using g As Graphics = popupList.CreateGraphics()
-                itemSize = popupList.Items.OfType(Of Object).Select(Of String)(Function(o1) Convert.ToString(o1)).Max(Function(s) Math.Ceiling(g.MeasureString(s, popupList.Font).Width))
+                itemSize = popupList.Items.OfType(Of Object).Select(Of String)(Function(o1) Convert.ToString(o1)).Select(Function(s) Math.Ceiling(g.MeasureString(s, popupList.Font).Width)).DefaultIfEmpty(0.0).Max()
                 ' The width is the wider of the button minus 2 and the widest item text plus 8,
                 ' plus 20 more when the list will scroll. The height shows at most
                 ' MaxDropDownItems rows. Example: 12 items, limit 8, row height 18 gives a height
@@ -1076,6 +1076,10 @@ Public Class GComboBox(Of TItem)
 
     Private Sub OnButtonSizeChanged(sender As Object, args As EventArgs)
         Text = Text
+        Dim textBinding As Binding = BtnBackground.DataBindings("Text")
+        If textBinding IsNot Nothing Then
+            textBinding.ReadValue()
+        End If
     End Sub
 
     Private Sub OnButtonPaint(sender As Object, args As PaintEventArgs)
