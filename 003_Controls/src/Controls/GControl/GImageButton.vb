@@ -48,8 +48,8 @@ Public Class GImageButton
             If Me.IsHandleCreated AndAlso Not Me.Disposing AndAlso Not Me.IsDisposed Then
                 If value Then
                     Dim point As Point = MousePosition
-                    Me.OnMouseUp(New MouseEventArgs(MouseButtons, 1, point.X, point.Y, 0))
-                    Me.OnMouseLeave(New MouseEventArgs(MouseButtons, 1, point.X, point.Y, 0))
+                    MyBase.OnMouseUp(New MouseEventArgs(MouseButtons, 1, point.X, point.Y, 0))
+                    MyBase.OnMouseLeave(New MouseEventArgs(MouseButtons, 1, point.X, point.Y, 0))
                 End If
                 If Me.BackgroundNormalImage IsNot Nothing Then
                     MyBase.BackgroundImage = If(Not Disabled, Me.BackgroundNormalImage, If(Me.BackgroundDisableImage, Me.BackgroundNormalImage))
@@ -119,7 +119,7 @@ Public Class GImageButton
             Me._normalImage = value
             ' While disabled the base image is left alone; the disabled state chooses DisableImage
             ' or this image when it is next applied.
-            If Enabled Then
+            If Enabled AndAlso Not Me.Disabled Then
                 MyBase.Image = value
             End If
         End Set
@@ -368,7 +368,9 @@ Public Class GImageButton
     Private Sub GImageButton_SizeChanged(ByVal sender As Object, ByVal args As EventArgs)
         Dim clientRectangle = Me.ClientRectangle
         If Me.BackgroundNormalImagePiece IsNot Nothing Then
-            Me.BackgroundNormalImage = New Bitmap(clientRectangle.Width, clientRectangle.Height, Me.BackgroundNormalImagePiece.PixelFormat)
+            Dim oldNormal = Me.BackgroundNormalImage
+            Me.BackgroundNormalImage = New Bitmap(clientRectangle.Width, clientRectangle.Height, Me.BackgroundNormalImagePiece.PixelFormat) With {.Tag = Me}
+            DisposeGenerated(oldNormal, Me.BackgroundNormalImage)
             Using g = Graphics.FromImage(Me.BackgroundNormalImage)
                 Dim offset = 0
                 Dim width = clientRectangle.Width
@@ -384,12 +386,15 @@ Public Class GImageButton
                 ' and a line image, it fills x 1 to 98, which is 98 pixels wide.
                 g.DrawImage(Me.BackgroundNormalImagePiece, New Rectangle(offset, 0, width, clientRectangle.Height), New Rectangle(0, 0, Me.BackgroundNormalImagePiece.Width - 1, Me.BackgroundNormalImagePiece.Height), GraphicsUnit.Pixel)
             End Using
-            ' The property setter has already assigned this, so this line only repeats it.
-            MyBase.BackgroundImage = Me.BackgroundNormalImage
+            ' The property setter shows the normal image; this shows the disabled one instead when
+            ' Disabled.
+            MyBase.BackgroundImage = If(Not Me.Disabled, Me.BackgroundNormalImage, If(Me.BackgroundDisableImage, Me.BackgroundNormalImage))
         End If
 
         If Me.BackgroundDownImagePiece IsNot Nothing Then
-            Me.BackgroundDownImage = New Bitmap(clientRectangle.Width, clientRectangle.Height, Me.BackgroundDownImagePiece.PixelFormat)
+            Dim oldDown = Me.BackgroundDownImage
+            Me.BackgroundDownImage = New Bitmap(clientRectangle.Width, clientRectangle.Height, Me.BackgroundDownImagePiece.PixelFormat) With {.Tag = Me}
+            DisposeGenerated(oldDown, Me.BackgroundDownImage)
             Using g = Graphics.FromImage(Me.BackgroundDownImage)
                 Dim offset = 0
                 Dim width = clientRectangle.Width
@@ -405,7 +410,9 @@ Public Class GImageButton
             End Using
         End If
         If Me.BackgroundHoverImagePiece IsNot Nothing Then
-            Me.BackgroundHoverImage = New Bitmap(clientRectangle.Width, clientRectangle.Height, Me.BackgroundHoverImagePiece.PixelFormat)
+            Dim oldHover = Me.BackgroundHoverImage
+            Me.BackgroundHoverImage = New Bitmap(clientRectangle.Width, clientRectangle.Height, Me.BackgroundHoverImagePiece.PixelFormat) With {.Tag = Me}
+            DisposeGenerated(oldHover, Me.BackgroundHoverImage)
             Using g = Graphics.FromImage(Me.BackgroundHoverImage)
                 Dim offset = 0
                 Dim width = clientRectangle.Width
@@ -421,6 +428,11 @@ Public Class GImageButton
             End Using
         End If
     End Sub
+    Private Sub DisposeGenerated(ByVal oldImage As Image, ByVal newImage As Image)
+        If oldImage Is Nothing OrElse oldImage Is newImage OrElse Not Me.Equals(oldImage.Tag) Then Return
+        If MyBase.BackgroundImage Is oldImage Then MyBase.BackgroundImage = newImage
+        oldImage.Dispose()
+    End Sub
     Private Sub GImageButton_FontChanged(ByVal sender As Object, ByVal args As EventArgs)
         ' Raising SizeChanged rebuilds the sliced backgrounds after a font change.
         Me.OnSizeChanged(EventArgs.Empty)
@@ -429,28 +441,30 @@ Public Class GImageButton
         Dim clientRectangle = Me.ClientRectangle
         Dim g = args.Graphics
         g.SmoothingMode = SmoothingMode.AntiAlias
-        ' Each side is drawn only when it is listed in BorderSides and BorderColor is not empty.
-        ' The Right - 1 and Bottom - 1 offsets keep the one pixel lines inside the client area.
-        If (Me.BorderSides And AnchorStyles.Left) = AnchorStyles.Left AndAlso Not Me.BorderColor.IsEmpty Then
-            g.DrawLine(New Pen(Me.BorderColor),
-                              New Point(0, 0),
-                              New Point(0, clientRectangle.Bottom - 1))
-        End If
-        If (Me.BorderSides And AnchorStyles.Right) = AnchorStyles.Right AndAlso Not Me.BorderColor.IsEmpty Then
-            g.DrawLine(New Pen(Me.BorderColor),
-                              New Point(clientRectangle.Right - 1, 0),
-                              New Point(clientRectangle.Right - 1, clientRectangle.Bottom - 1))
-        End If
-        If (Me.BorderSides And AnchorStyles.Top) = AnchorStyles.Top AndAlso Not Me.BorderColor.IsEmpty Then
-            g.DrawLine(New Pen(Me.BorderColor),
-                              New Point(0, 0),
-                              New Point(clientRectangle.Right - 1, 0))
-        End If
-        If (Me.BorderSides And AnchorStyles.Bottom) = AnchorStyles.Bottom AndAlso Not Me.BorderColor.IsEmpty Then
-            g.DrawLine(New Pen(Me.BorderColor),
-                              New Point(0, clientRectangle.Bottom - 1),
-                              New Point(clientRectangle.Right - 1, clientRectangle.Bottom - 1))
-        End If
+        Using borderPen As New Pen(Me.BorderColor)
+            ' Each side is drawn only when it is listed in BorderSides and BorderColor is not empty.
+            ' The Right - 1 and Bottom - 1 offsets keep the one pixel lines inside the client area.
+            If (Me.BorderSides And AnchorStyles.Left) = AnchorStyles.Left AndAlso Not Me.BorderColor.IsEmpty Then
+                g.DrawLine(borderPen,
+                                  New Point(0, 0),
+                                  New Point(0, clientRectangle.Bottom - 1))
+            End If
+            If (Me.BorderSides And AnchorStyles.Right) = AnchorStyles.Right AndAlso Not Me.BorderColor.IsEmpty Then
+                g.DrawLine(borderPen,
+                                  New Point(clientRectangle.Right - 1, 0),
+                                  New Point(clientRectangle.Right - 1, clientRectangle.Bottom - 1))
+            End If
+            If (Me.BorderSides And AnchorStyles.Top) = AnchorStyles.Top AndAlso Not Me.BorderColor.IsEmpty Then
+                g.DrawLine(borderPen,
+                                  New Point(0, 0),
+                                  New Point(clientRectangle.Right - 1, 0))
+            End If
+            If (Me.BorderSides And AnchorStyles.Bottom) = AnchorStyles.Bottom AndAlso Not Me.BorderColor.IsEmpty Then
+                g.DrawLine(borderPen,
+                                  New Point(0, clientRectangle.Bottom - 1),
+                                  New Point(clientRectangle.Right - 1, clientRectangle.Bottom - 1))
+            End If
+        End Using
     End Sub
 End Class
 End Namespace
