@@ -56,14 +56,16 @@ Namespace Controls.GControl
 							' An empty border colour means no border is drawn. The fill is always
 							' drawn.
 							If borderColor.IsEmpty = False Then
-								g.DrawRoundRectangle(New RoundRectangleArgs() With {
-									.Rectangle = rect,
-									.CornerRadius = Me.CornerRadius,
-									.ScaleX = scaleX,
-									.ScaleY = scaleY,
-									.DrawBorder = True,
-									.BorderPen = New Pen(borderColor)
-									})
+								Using borderPen As Pen = New Pen(borderColor)
+									g.DrawRoundRectangle(New RoundRectangleArgs() With {
+										.Rectangle = rect,
+										.CornerRadius = Me.CornerRadius,
+										.ScaleX = scaleX,
+										.ScaleY = scaleY,
+										.DrawBorder = True,
+										.BorderPen = borderPen
+										})
+								End Using
 							End If
 						End Using
 						' The clone is stored because bmp is disposed when its Using block ends.
@@ -84,14 +86,16 @@ Namespace Controls.GControl
 							End Using
 							Dim borderColor As Color = If(Me.HoverBorderColor.IsEmpty, Me.NormalBorderColor, Me.HoverBorderColor)
 							If borderColor.IsEmpty = False Then
-								g.DrawRoundRectangle(New RoundRectangleArgs() With {
-									.Rectangle = rect,
-									.CornerRadius = Me.CornerRadius,
-									.ScaleX = scaleX,
-									.ScaleY = scaleY,
-									.DrawBorder = True,
-									.BorderPen = New Pen(borderColor)
-									})
+								Using borderPen As Pen = New Pen(borderColor)
+									g.DrawRoundRectangle(New RoundRectangleArgs() With {
+										.Rectangle = rect,
+										.CornerRadius = Me.CornerRadius,
+										.ScaleX = scaleX,
+										.ScaleY = scaleY,
+										.DrawBorder = True,
+										.BorderPen = borderPen
+										})
+								End Using
 							End If
 						End Using
 						btn.BackgroundHoverImage = TryCast(bmp.Clone(), Image)
@@ -109,14 +113,16 @@ Namespace Controls.GControl
 							End Using
 							Dim borderColor As Color = If(Me.DownBorderColor.IsEmpty, (If(Me.HoverBorderColor.IsEmpty, Me.NormalBorderColor, Me.HoverBorderColor)), Me.DownBorderColor)
 							If borderColor.IsEmpty = False Then
-								g.DrawRoundRectangle(New RoundRectangleArgs() With {
-									.Rectangle = rect,
-									.CornerRadius = Me.CornerRadius,
-									.ScaleX = scaleX,
-									.ScaleY = scaleY,
-									.DrawBorder = True,
-									.BorderPen = New Pen(borderColor)
-									})
+								Using borderPen As Pen = New Pen(borderColor)
+									g.DrawRoundRectangle(New RoundRectangleArgs() With {
+										.Rectangle = rect,
+										.CornerRadius = Me.CornerRadius,
+										.ScaleX = scaleX,
+										.ScaleY = scaleY,
+										.DrawBorder = True,
+										.BorderPen = borderPen
+										})
+								End Using
 							End If
 						End Using
 						btn.BackgroundDownImage = TryCast(bmp.Clone(), Image)
@@ -135,14 +141,16 @@ Namespace Controls.GControl
 							End Using
 							Dim borderColor As Color = If(Me.DisableBorderColor.IsEmpty, Me.NormalBorderColor, Me.DisableBorderColor)
 							If borderColor.IsEmpty = False Then
-								g.DrawRoundRectangle(New RoundRectangleArgs() With {
-									.Rectangle = rect,
-									.CornerRadius = Me.CornerRadius,
-									.ScaleX = scaleX,
-									.ScaleY = scaleY,
-									.DrawBorder = True,
-									.BorderPen = New Pen(borderColor)
-									})
+								Using borderPen As Pen = New Pen(borderColor)
+									g.DrawRoundRectangle(New RoundRectangleArgs() With {
+										.Rectangle = rect,
+										.CornerRadius = Me.CornerRadius,
+										.ScaleX = scaleX,
+										.ScaleY = scaleY,
+										.DrawBorder = True,
+										.BorderPen = borderPen
+										})
+								End Using
 							End If
 						End Using
 						btn.BackgroundDisableImage = TryCast(bmp.Clone(), Image)
