@@ -115,9 +115,12 @@ Namespace Controls.GControl
                                 ' The rectangle is one pixel narrower and shorter than the client
                                 ' area because DrawRectangle covers width plus one pixels; a 100
                                 ' by 20 client area gives 0,0,99,19.
-                                g.DrawRectangle(New Pen(BorderColor), _
-                                                New Rectangle(rc.Left, rc.Top, rc.Width - 1, rc.Height - 1))
+                                Using p As New Pen(BorderColor)
+                                    g.DrawRectangle(p, _
+                                                    New Rectangle(rc.Left, rc.Top, rc.Width - 1, rc.Height - 1))
+                                End Using
                             End Using
+                            PublicUntility.Api.NativeMethods.ReleaseDC(m.HWnd, hd)
                             m.Result = IntPtr.Zero
                         End If
                     End If
