@@ -167,7 +167,7 @@ Public Class GComboBoxTests
     End Sub
 
     <Fact>
-    Public Sub APopupAnimationOfNoKindWithholdsVisibleChanged()
+    Public Sub APopupAnimationOfNoKindStillRaisesVisibleChanged()
         Using form As New Form, content As New Panel With {.Size = New Size(60, 40)}
             form.Show()
             Dim popup As New GPopup(content) With {
@@ -184,7 +184,7 @@ Public Class GComboBoxTests
             popup.ShowingAnimation = GPopup.PopupAnimations.TopToBottom
             popup.Show(form, 0, 0)
             Assert.True(popup.Visible)
-            Assert.Equal(2, changes)
+            Assert.Equal(3, changes)
         End Using
     End Sub
 

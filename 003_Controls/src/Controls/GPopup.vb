@@ -133,9 +133,10 @@ Partial Public Class GPopup
             End If
 
             ' A value with none of these kinds, such as a direction alone or a resolved None,
-            ' returns without calling the base handler.
+            ' calls the base handler and returns.
             If (animation And (PopupAnimations.Center Or PopupAnimations.Slide Or _
                     PopupAnimations.Blend Or PopupAnimations.Roll)) = PopupAnimations.None Then
+                MyBase.OnVisibleChanged(e)
                 Return
             End If
         End If
