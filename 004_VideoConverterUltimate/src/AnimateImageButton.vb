@@ -134,7 +134,8 @@ Public Class AnimateImageButton
 		g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
 		Dim rect = GetImageRect()
         ' Pressed takes priority over hover, and hover over normal.
-        g.DrawImage(If(MouseIsDown, ImageDown, If(MouseIsOn, ImageHover, ImageNormal)), rect)
+        Dim img = If(MouseIsDown, ImageDown, If(MouseIsOn, ImageHover, ImageNormal))
+        If img IsNot Nothing Then g.DrawImage(img, rect)
 
         ' The caption box is the image box moved right by ImageTextSpacing, so with a spacing of
         ' 20 the text is centred in x 20 to 36 at the image's height.
