@@ -14,7 +14,7 @@ Partial Public Class TrackBarVertical
     Private Shared ReadOnly nowPen As Pen
     Private Shared ReadOnly passedBrush As Brush
     Private curPos_ As Integer
-    Private maxValue_ As Integer
+    Private maxValue_ As Integer = 100
     Private minValue_ As Integer
     Private mouseDownPos As Point
     Private mouseIsDown As Boolean
