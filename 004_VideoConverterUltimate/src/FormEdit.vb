@@ -419,7 +419,7 @@ Public Class FormEdit
         LoadCrop()
     End Sub
 
-    Private Sub chkCrop_CheckedChanged(sender As Object, e As EventArgs) Handles chkCrop.CheckedChanged, chkCrop.Click
+    Private Sub chkCrop_CheckedChanged(sender As Object, e As EventArgs) Handles chkCrop.CheckedChanged
         ' LoadCrop may then replace the Crop object with a new one through SetUpDownAdjustTargets.
         ConvertTask.EditConfig.Crop.IsCrop = chkCrop.Checked
 

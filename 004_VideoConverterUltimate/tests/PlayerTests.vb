@@ -44,6 +44,8 @@ Public Class PlayerTests
             _form.Show()
             Assert.True(WaitFor(Function() Player.IsPlaying AndAlso Player.Position > 0.3))
             Assert.True(_form.btnPlay.Checked)
+            Click(_form.btnPlay)
+            Assert.False(Player.IsPlaying)
             Click(_form.btnScreenshot)
             Dim snapshot = Directory.GetFiles(snapshots, "*.png").Single()
             Using image = Drawing.Image.FromFile(snapshot)

@@ -177,9 +177,9 @@ Namespace Controls
         ''' <param name="e"></param>
         Protected Overrides Sub OnClick(e As EventArgs)
             ' Checked is flipped before MyBase.OnClick, so Click subscribers already see the new
-            ' value. The False argument means a click raises neither CheckedChanging nor
-            ' CheckedChanged.
-            SetChecked(Not Checked, False)
+            ' value. The True argument means a click raises CheckedChanging and CheckedChanged,
+            ' so it can be vetoed.
+            SetChecked(Not Checked, True)
             MyBase.OnClick(e)
         End Sub
 

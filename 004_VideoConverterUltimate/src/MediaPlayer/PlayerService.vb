@@ -191,12 +191,9 @@ Namespace MediaPlayer
             ''' </summary>
             Private Sub InitObservers()
                 Dim start = TryCast(Components.ChkStart, Controls.ImageCheckBox)
-                ' A click flips Checked without raising CheckedChanged, so both are followed.
                 If start IsNot Nothing Then AddHandler start.CheckedChanged, Sub() Playing = start.Checked
-                If start IsNot Nothing Then AddHandler start.Click, Sub() Playing = start.Checked
                 Dim [loop] = TryCast(Components.ChkLoop, Controls.ImageCheckBox)
                 If [loop] IsNot Nothing Then AddHandler [loop].CheckedChanged, Sub() IsLoop = [loop].Checked
-                If [loop] IsNot Nothing Then AddHandler [loop].Click, Sub() IsLoop = [loop].Checked
                 If TypeOf Components.BtnPrev Is Control Then AddHandler DirectCast(Components.BtnPrev, Control).Click, Sub() SetPositionForward(-5)
                 If TypeOf Components.BtnNext Is Control Then AddHandler DirectCast(Components.BtnNext, Control).Click, Sub() SetPositionForward(5)
                 If TypeOf Components.BtnStop Is Control Then AddHandler DirectCast(Components.BtnStop, Control).Click, Sub() [Stop]()
