@@ -12,9 +12,9 @@ Namespace Controls
         Private _subscriber As IDisposable
 
         <DefaultValue(600)>
-        Public Property Delay As Integer
+        Public Property Delay As Integer = 600
         <DefaultValue(300)>
-        Public Property Interval As Integer
+        Public Property Interval As Integer = 300
 
         Public Sub New()
             InitializeComponent()
