@@ -120,7 +120,7 @@ Partial Public Class ImageVolumeButton
         End If
         ' Assigning BackgroundImageEnabled here also changes the source of the disabled greyscale
         ' image.
-        If Not Me.Muted Then
+        If Me.Muted Then
             Me.BackgroundImageEnabled = Me.NormalBackgroundImageMuted
         End If
         Return MyBase.GetBackgroundImage()
@@ -130,7 +130,7 @@ Partial Public Class ImageVolumeButton
         If Not Me.Enabled Then
             Return Me.DisableImageMuted
         End If
-        If Not Me.Muted Then
+        If Me.Muted Then
             Me.ImageEnabled = Me.NormalImageMuted
         End If
         Return MyBase.GetImage()
