@@ -8,7 +8,7 @@ class LabelEx
 	inherits Label
 	''' <summary>
 	''' Private framework members are looked up once per type. A lookup yields Nothing when the
-	''' member is absent, and OnPaint and WndProc use these results without checking.
+	''' member is absent. OnPaint uses these results without checking, and WndProc checks only the tooltip field.
 	''' </summary>
 	shared sub New()
 		InfoShowToolTip = GetType(ToolTip).GetField("Active", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
@@ -107,6 +107,7 @@ class LabelEx
             ' The wrap width excludes horizontal padding. For example, width 100 with padding 5 on
             ' each side measures the text at 90.
             Dim sizeAuto As Size = .MeasureString(Text, Font, Width - textPadding.Horizontal, measureFormat).ToSize
+            DirectCast(measureFormat, IDisposable).Dispose()
 
             Dim rectfText As RectangleF = ContentAlignToRectangleF(sizeAuto, textPadding, New RectangleF(PointF.Empty, Size))
 
@@ -132,6 +133,7 @@ class LabelEx
             Else
                 g.SetCompatibleString(rectfText, Text, Font, ForeColor, formatString)
             End If
+            DirectCast(formatString, IDisposable).Dispose()
 
         End With
 
@@ -175,7 +177,7 @@ class LabelEx
 		With m
 			Select Case m.Msg
 				Case &HA0 'Win32.WM_NCMOUSEMOVE
-					If Not (DirectCast(InfoShowToolTip.GetValue(Me), Boolean)) Then
+					If InfoShowToolTip IsNot Nothing AndAlso InfoShowToolTip.DeclaringType.IsInstanceOfType(Me) AndAlso Not (DirectCast(InfoShowToolTip.GetValue(Me), Boolean)) Then
 						
 						InfoAnimate.Invoke(Me, Nothing)
 					End If
