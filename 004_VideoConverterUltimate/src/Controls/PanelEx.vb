@@ -54,7 +54,9 @@ Partial Public Class PanelEx
 
     Protected Overrides ReadOnly Property CreateParams() As CreateParams
         Get
-            Return MyBase.CreateParams
+            Dim cp As CreateParams = MyBase.CreateParams
+            If ExStyleTransparent Then cp.ExStyle = cp.ExStyle Or &H20
+            Return cp
         End Get
     End Property
 
