@@ -15,11 +15,17 @@ Partial Public Class TableLayoutPanelEx
     End Sub
 
     ''' <summary>
-    ''' Shadows hides the base property only for callers typed as TableLayoutPanelEx; code holding a
-    ''' Control or TableLayoutPanel reference reaches the base BackColor instead.
+    ''' Passes through to the base BackColor, so callers of any type set the same colour.
     ''' </summary>
     <System.ComponentModel.Category("Appearance"), System.ComponentModel.Bindable(True), System.ComponentModel.DefaultValue(GetType(Drawing.Color), "Transparent")>
     Public Shadows Property BackColor As Drawing.Color
+        Get
+            Return MyBase.BackColor
+        End Get
+        Set(value As Drawing.Color)
+            MyBase.BackColor = value
+        End Set
+    End Property
 
     <System.ComponentModel.Category("Appearance"), System.ComponentModel.Bindable(True), System.ComponentModel.DefaultValue(GetType(Drawing.Color), "")>
     Public Property BorderColor As Drawing.Color
@@ -81,6 +87,9 @@ Partial Public Class TableLayoutPanelEx
 
     Protected Overrides ReadOnly Property DefaultCursor As System.Windows.Forms.Cursor
         Get
+            If Me.CursorDefault Is Nothing Then
+                Return MyBase.DefaultCursor
+            End If
             Return Me.CursorDefault
         End Get
     End Property
