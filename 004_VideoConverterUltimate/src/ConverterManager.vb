@@ -160,8 +160,8 @@ Public Class ConverterManager
     Private Function GetNameFilefirst() As String
         Dim newfile As String = String.Empty
         ' Drops the text from the last dot, so "clip.part1.mp4" gives "clip.part1". A name with no
-        ' dot makes LastIndexOf return -1, and Remove then throws.
-        newfile = IO.Path.GetFileName(Converttp.Docs.Item(0).SourceInfo.FileName).Remove(IO.Path.GetFileName(Converttp.Docs.Item(0).SourceInfo.FileName).LastIndexOf("."))
+        ' dot is kept whole.
+        newfile = IO.Path.GetFileNameWithoutExtension(Converttp.Docs.Item(0).SourceInfo.FileName)
         Return newfile
     End Function
 #End Region
