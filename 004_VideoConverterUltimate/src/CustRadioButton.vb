@@ -95,9 +95,10 @@ Public Class CustRadioButton
         ' 画字符串
         Dim txtColor As Color = Me.ForeColor
         Dim strBrush As Brush = New SolidBrush(txtColor)
-        g.DrawString(Me.Text, Me.Font, strBrush, pevent.ClipRectangle, fs)
+        g.DrawString(Me.Text, Me.Font, strBrush, rec, fs)
         ' 释放资源
         strBrush.Dispose()
+        fs.Dispose()
 
     End Sub
     Protected Overrides Overloads Sub OnTextChanged(ByVal e As EventArgs)
