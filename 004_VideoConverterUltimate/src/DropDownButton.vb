@@ -128,13 +128,17 @@ Public Class DropDownButton
             g.DrawImage(curImage, area)
             ' The frame sits 2 pixels outside the image on every side. For example, a 24x24 image
             ' at (39, 2) gets a 28x28 frame starting at (37, 0).
-            g.DrawRectangle(New Pen(Brushes.Gray), area.X - 2, area.Y - 2, area.Width + 2 * 2, area.Height + 2 * 2)
+            Using framePen As New Pen(Brushes.Gray)
+                g.DrawRectangle(framePen, area.X - 2, area.Y - 2, area.Width + 2 * 2, area.Height + 2 * 2)
+            End Using
 
 
             ' The caption starts 5 pixels right of the image and is 4 pixels taller than it. For a
             ' 200-wide control with a 24-wide image, its width is 200 - 24 - 10 = 166.
             Dim txtArea = New RectangleF(area.Right + 5, 0, Me.Size.Width - area.Width - 10, curImage.Height + 4)
-            g.DrawString("720p " + vbNewLine + "1280*720", New Font("ו‌", 10), Brushes.LightGray, txtArea)
+            Using txtFont As New Font("ו‌", 10)
+                g.DrawString(Me.TextStr, txtFont, Brushes.LightGray, txtArea)
+            End Using
         End If
     End Sub
 
