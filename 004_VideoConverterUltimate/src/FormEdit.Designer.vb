@@ -7,8 +7,13 @@ Partial Class FormEdit
     'Form 重写 Dispose，以清理组件列表。
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-
-        MyBase.Dispose(disposing)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
     End Sub
 
     'Windows 窗体设计器所必需的
@@ -829,7 +834,7 @@ Partial Class FormEdit
         Me.btnOK.Image = Nothing
         Me.btnOK.ImgNormal = Nothing
         Me.btnOK.MouseOverFillColor = System.Drawing.Color.FromArgb(CType(CType(71, Byte), Integer), CType(CType(173, Byte), Integer), CType(CType(220, Byte), Integer))
-        Me.btnOK.MousePressFillColor = System.Drawing.Color.White
+        Me.btnOK.MousePressFillColor = System.Drawing.Color.FromArgb(CType(CType(59, Byte), Integer), CType(CType(176, Byte), Integer), CType(CType(228, Byte), Integer))
         Me.btnOK.MousePressForeColor = System.Drawing.Color.White
         Me.btnOK.Name = "btnOK"
         Me.btnOK.Size = New System.Drawing.Size(78, 26)
