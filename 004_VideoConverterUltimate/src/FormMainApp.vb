@@ -143,8 +143,8 @@ Partial Public Class FormMainApp
         Dim left = (fX - Me.Width) / 2
         Dim top = (fY - Me.Height) / 2
 
-        If Me.Left < 0 Then Me.Left = 0
-        If Me.Top < 0 Then Me.Top = 0
+        If left < 0 Then left = 0
+        If top < 0 Then top = 0
         Me.Left = left
         Me.Top = top
     End Sub
