@@ -18,6 +18,7 @@ Public Class FormMsgBox
 
     Private Sub New(ByVal text As String, ByVal caption As String, ByVal buttons As MessageBoxButtons, ByVal icon As MessageBoxIcon)
         InitializeComponent()
+        chkMsg.Visible = False
 
         textStrFormat = New StringFormat()
         ' This is captured before ShowButtons changes the label height. ShowText and
@@ -77,9 +78,10 @@ Public Class FormMsgBox
     End Sub
 
     Public Shared Shadows Function Show(ByVal owner As System.Windows.Forms.Form, ByVal text As String, ByVal caption As String, ByVal buttons As System.Windows.Forms.MessageBoxButtons, ByVal icon As System.Windows.Forms.MessageBoxIcon) As Windows.Forms.DialogResult
-        Dim msgDialog = New FormMsgBox(text, caption, buttons, icon)
-        msgDialog.clear_shadow_type = ClearShadowType.WestBorder
-        Return msgDialog.ShowDialog(owner)
+        Using msgDialog = New FormMsgBox(text, caption, buttons, icon)
+            msgDialog.clear_shadow_type = ClearShadowType.WestBorder
+            Return msgDialog.ShowDialog(owner)
+        End Using
     End Function
 
     Public Shared Shadows Function Show(ByVal text As String, ByVal caption As String, ByVal buttons As System.Windows.Forms.MessageBoxButtons, ByVal icon As System.Windows.Forms.MessageBoxIcon) As Windows.Forms.DialogResult
@@ -91,13 +93,15 @@ Public Class FormMsgBox
     End Function
 
     Public Shared Shadows Function Show(ByVal owner As System.Windows.Forms.Form, ByVal text As String, ByVal caption As String, ByVal buttons As System.Windows.Forms.MessageBoxButtons, ByVal icon As System.Windows.Forms.MessageBoxIcon, showChecker As Boolean, ByRef checkerRet As Boolean, Optional checkerText As String = "") As Windows.Forms.DialogResult
-        Dim msgDialog As FormMsgBox = New FormMsgBox(text, caption, buttons, icon)
-        msgDialog.clear_shadow_type = ClearShadowType.WestBorder
-        msgDialog.chkMsg.Text = checkerText
-        msgDialog.ShowCheckBox = showChecker
-        Dim ret = msgDialog.ShowDialog(owner)
-        checkerRet = msgDialog.CheckerResult
-        Return ret
+        Using msgDialog As FormMsgBox = New FormMsgBox(text, caption, buttons, icon)
+            msgDialog.clear_shadow_type = ClearShadowType.WestBorder
+            msgDialog.chkMsg.Text = checkerText
+            msgDialog.chkMsg.Visible = showChecker
+            msgDialog.ShowCheckBox = showChecker
+            Dim ret = msgDialog.ShowDialog(owner)
+            checkerRet = msgDialog.CheckerResult
+            Return ret
+        End Using
     End Function
 
     Private Sub ShowButtons(ByVal buttons As System.Windows.Forms.MessageBoxButtons)
@@ -106,7 +110,7 @@ Public Class FormMsgBox
         pnlButtons.Visible = True
         lbMessage.Height = pnlButtons.Top - lbMessage.Top - 20
         ' btnOK always returns DialogResult.OK and btnCancel always returns Cancel, whatever text
-        ' they show, so Yes and Retry reach the caller as OK.
+        ' they show, so Yes and Retry reach the caller as OK and No as Cancel.
         Select Case buttons
             Case MessageBoxButtons.AbortRetryIgnore
                 ' we have only OK!
@@ -133,10 +137,12 @@ Public Class FormMsgBox
                 Me.AcceptButton = btnOK
                 Me.CancelButton = btnCancel
             Case MessageBoxButtons.YesNo
-                btnCancel.Visible = False
+                btnCancel.Text = "No"
+                btnCancel.Visible = True
                 btnOK.Visible = True
                 btnOK.Text = "Yes"
                 Me.AcceptButton = btnOK
+                Me.CancelButton = btnCancel
             Case MessageBoxButtons.YesNoCancel
                 btnCancel.Visible = True
                 btnOK.Visible = True

@@ -144,9 +144,14 @@ Public Class ConvertTests
             Dim task = page.lv_source.ItemsList(0).TaskItem
             Dim btnStop = page.Controls.OfType(Of FlowLayoutPanel)().Single().Controls.OfType(Of Button)().Single(Function(b) b.Text = AppCore.AppLang.GetLang("btnStop"))
             Dim told = 0
-            Dialogs.WhenShown(Of FormMsgBox)(Sub(box) box.btnCancel.PerformClick())
+            Dim checkerShown = True
+            Dialogs.WhenShown(Of FormMsgBox)(Sub(box)
+                                                 checkerShown = box.chkMsg.Visible
+                                                 box.btnCancel.PerformClick()
+                                             End Sub)
             Click(btnStop)
             Assert.False(task.Stopped)
+            Assert.False(checkerShown)
 
             ConverterManager.Instance.StartConvert()
             Dialogs.WhenShown(Of FormMsgBox)(Sub(box)
