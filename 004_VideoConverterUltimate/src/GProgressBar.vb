@@ -130,7 +130,7 @@ Partial Public Class GProgressBar
     ''' The button images must be set first, because SetElementOffset only acts once a default
     ''' button image exists.
     ''' </summary>
-    Private Sub PlayProgressBar_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PlayProgressBar_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.SetBtnImage()
         Me.SetElementOffset()
     End Sub
@@ -392,7 +392,6 @@ Partial Public Class GProgressBar
             Else
                 ' Without a back image the surface is cleared to light grey.
                 e.Graphics.Clear(Color.FromArgb(&HEE, &HEE, &HEE))
-                MyBase.OnPaint(e)
             End If
 
             If Not Me.ForeImage Is Nothing Then
@@ -414,7 +413,6 @@ Partial Public Class GProgressBar
                 e.Graphics.DrawImage(Me.ProgressBackImage, 0, 0, Me.Width, Me.Height)
             Else
                 e.Graphics.Clear(Color.FromArgb(&HEE, &HEE, &HEE))
-                MyBase.OnPaint(e)
             End If
 
             If Not Me.ForeImage Is Nothing Then
@@ -422,7 +420,9 @@ Partial Public Class GProgressBar
                 ' to it.
                 e.Graphics.DrawImage(Me.ForeImage, 0, 0, w + Me.ElementOffset_X, Me.Height)
             Else
-                e.Graphics.Clear(Color.FromArgb(255, 0, 0))
+                Using foreBrush As New SolidBrush(Color.FromArgb(255, 0, 0))
+                    e.Graphics.FillRectangle(foreBrush, 0, 0, w + Me.ElementOffset_X, Me.Height)
+                End Using
             End If
 
             MyBase.OnPaint(e)
