@@ -123,10 +123,11 @@ Partial Public Class GTextBox
             Case WM_NCPAINT 'Border
 
                 If Not Me._BorderColor.Equals(Color.Empty) Then
-                    Dim g As Graphics = Graphics.FromHwnd(Me.Handle)
-                    ' Width - 1 and Height - 1 keep the one-pixel outline inside the window, e.g.
-                    ' 0..99 for a width of 100.
-                    g.DrawRectangle(New Pen(Me._BorderColor, 1), 0, 0, Me.Width - 1, Me.Height - 1)
+                    Using g As Graphics = Graphics.FromHwnd(Me.Handle), p As New Pen(Me._BorderColor, 1)
+                        ' Width - 1 and Height - 1 keep the one-pixel outline inside the window, e.g.
+                        ' 0..99 for a width of 100.
+                        g.DrawRectangle(p, 0, 0, Me.Width - 1, Me.Height - 1)
+                    End Using
                 End If
 
             Case WM_PAINT 'Text
