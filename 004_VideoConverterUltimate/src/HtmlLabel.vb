@@ -76,6 +76,17 @@ Public Partial Class HtmlLabel
     ''' </summary>
     Sub SetTexts(ByVal normalTexts() As String, ByVal hightTexts() As String)
 
+        If Me.normalLabels IsNot Nothing Then
+            For Each lable As Label In Me.normalLabels
+                lable.Dispose()
+            Next
+        End If
+        If Me.hightLabels IsNot Nothing Then
+            For Each lable As Label In Me.hightLabels
+                lable.Dispose()
+            Next
+        End If
+
         Me.normalLabels = New List(Of Label)
         Me.hightLabels = New List(Of Label)
 
