@@ -286,9 +286,8 @@ Public Class ImageButtonEx
 			Return MyBase.Text
 		End Get
 		Set
+			' MyBase.Text raises OnTextChanged for a new value, and the override below repaints.
 			MyBase.Text = value
-			' Text changes trigger a repaint through the OnTextChanged override below.
-			OnTextChanged(EventArgs.Empty)
 		End Set
 	End Property
 
@@ -389,6 +388,7 @@ Public Class ImageButtonEx
 	''' <param name="e"></param>
 	''' <remarks></remarks>
 	Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+		MyBase.OnTextChanged(e)
 		Invalidate()
 	End Sub
 
