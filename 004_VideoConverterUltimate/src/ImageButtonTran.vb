@@ -198,10 +198,10 @@ Imports System.ComponentModel
         If Not Me.Enabled Then
             img_ = If(ImageDisabled, ImageNormal)
         Else
-            If MouseIsOn Then img_ = ImageHover
+            If MouseIsOn AndAlso ImageHover IsNot Nothing Then img_ = ImageHover
             ' Checked after hover so the pressed image wins when the pointer is both over and
             ' down.
-            If MouseIsDown Then img_ = ImageDown
+            If MouseIsDown AndAlso ImageDown IsNot Nothing Then img_ = ImageDown
         End If
 
         If img_ IsNot Nothing Then
