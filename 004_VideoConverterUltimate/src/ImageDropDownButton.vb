@@ -51,7 +51,7 @@ Public Class ImageDropDownButton
 
     Private Shared ReadOnly arrowSize As New SizeF(8, 5)
 
-    Private imageSize_ As Size
+    Private imageSize_ As New Size(24, 24)
 
     Private Property MouseIsDown() As Boolean
         Get
@@ -89,15 +89,16 @@ Public Class ImageDropDownButton
         ' upward while held.
         Dim pointArr2 As PointF() = {New PointF(x0, y0), New PointF(x0 + arrowSize.Width, y0), New PointF(x0 + arrowSize.Width / 2, y0 - arrowSize.Height)}
 
-        Dim arrow As GraphicsPath = New GraphicsPath()
+        Using arrow As GraphicsPath = New GraphicsPath()
 
-        If Me.MouseIsDown Then
-            arrow.AddPolygon(pointArr2)
-        Else
-            arrow.AddPolygon(pointArr1)
-        End If
+            If Me.MouseIsDown Then
+                arrow.AddPolygon(pointArr2)
+            Else
+                arrow.AddPolygon(pointArr1)
+            End If
 
-        graphics.FillPath(Brushes.Black, arrow)
+            graphics.FillPath(Brushes.Black, arrow)
+        End Using
 
     End Sub
 
