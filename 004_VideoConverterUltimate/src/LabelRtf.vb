@@ -204,8 +204,8 @@ Public Class LabelRtf
 
                     'SetScrollPos combined with the preceding
                     If msgfltr.msg <> WM_MOUSEMOVE OrElse msgfltr.wParam <> CType(1, IntPtr) OrElse msgfltr.lParam.ToInt64 < 0 OrElse msgfltr.lParam.ToInt64 > CType(65535, Long) Then
-                        SendMessage(Handle, 1070, New IntPtr(pt.X), IntPtr.Zero)
-                        SendMessage(Handle, 1070, New IntPtr(pt.Y), IntPtr.Zero)
+                        SendMessage(Handle, &H114, New IntPtr((pt.X << 16) Or 4), IntPtr.Zero)
+                        SendMessage(Handle, &H115, New IntPtr((pt.Y << 16) Or 4), IntPtr.Zero)
                     End If
                 Else
                     ' Other notifications pass through unchanged.
