@@ -69,7 +69,9 @@ Namespace ListWatermarkStyle
         Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
 
             ' Add color
-            e.Graphics.FillRectangle(New SolidBrush(Me.BackColor), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using backBrush As New SolidBrush(Me.BackColor)
+                e.Graphics.FillRectangle(backBrush, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
 
             ' check if any border is required
             If Me.BorderSides <> AnchorStyles.None Then
@@ -92,7 +94,9 @@ Namespace ListWatermarkStyle
                                                                  AnchorStyles.Bottom,
                                                                  1,
                                                                  2))
-                e.Graphics.DrawRectangle(New Pen(Me.BorderColor), rectBorder)
+                Using borderPen As New Pen(Me.BorderColor)
+                    e.Graphics.DrawRectangle(borderPen, rectBorder)
+                End Using
             End If
         End Sub
 
