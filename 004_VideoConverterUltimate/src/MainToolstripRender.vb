@@ -82,10 +82,10 @@ Public Class MainToolstripRender
     Private checkItemBorderPen As New Pen(New SolidBrush(Color.FromArgb(116, 168, 226)))
     Dim strFormat As StringFormat = New StringFormat()
     Protected Overrides Sub OnRenderArrow(ByVal e As ToolStripArrowRenderEventArgs)
-        MyBase.OnRenderArrow(e)
 #If Not BaseTools Then
         e.ArrowColor = Color.Black
 #End If
+        MyBase.OnRenderArrow(e)
     End Sub
     Private Sub OnRenderDefaultImage(ByVal e As ToolStripItemImageRenderEventArgs)
     End Sub
@@ -101,7 +101,9 @@ Public Class MainToolstripRender
             ' the fill sits just inside the border. For a 16x16 area at (2,2), the border spans 2
             ' to 19 and the fill covers 3 to 18.
             e.Graphics.DrawRectangle(checkItemBorderPen, e.ImageRectangle.X, e.ImageRectangle.Y, e.ImageRectangle.Width + 1, e.ImageRectangle.Height + 1)
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(192, 221, 247)), e.ImageRectangle.X + 1, e.ImageRectangle.Y + 1, e.ImageRectangle.Width, e.ImageRectangle.Height)
+            Using checkFillBrush As New SolidBrush(Color.FromArgb(192, 221, 247))
+                e.Graphics.FillRectangle(checkFillBrush, e.ImageRectangle.X + 1, e.ImageRectangle.Y + 1, e.ImageRectangle.Width, e.ImageRectangle.Height)
+            End Using
         End If
 #End If
     End Sub
