@@ -140,7 +140,7 @@ Public Class RoundControl
             Dim control As RoundControl = TryCast(Me.Parent, RoundControl)
             ' Only ever clears hover, when the pointer falls outside the parent or the parent's
             ' child at that point is not this control.
-            If Not ((control.ClientRectangle.Contains(Point.Add(Me.Location, New Size(e.Location))) AndAlso (control.GetChildAtPoint(Point.Subtract(Point.Add(Me.Location, New Size(e.Location)), CType(control.Location, Size))) Is Me))) Then
+            If Not ((control.ClientRectangle.Contains(Point.Add(Me.Location, New Size(e.Location))) AndAlso (control.GetChildAtPoint(Point.Add(Me.Location, New Size(e.Location))) Is Me))) Then
                 Me.MouseInRegion = False
             End If
         End If
