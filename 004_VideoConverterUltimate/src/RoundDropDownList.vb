@@ -138,7 +138,7 @@ Public Class RoundDropDownList
 
         If MyBase.ShowRoundBG = True Then
             e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
-            Dim BgBrush1 As System.Drawing.Brush = Nothing
+            Dim BgBrush1 As System.Drawing.Brush = New SolidBrush(Me.BackColor)
             Dim bgPen As Pen
 
             ' Fills the whole client area with the parent's back color so the corners outside the
@@ -151,6 +151,7 @@ Public Class RoundDropDownList
             bgPen = normalBorderPen1
 
             e.Graphics.FillPath(BgBrush1, MyBase.RoundBG(New System.Drawing.Rectangle(0, 0, MyBase.Width - 1, MyBase.Height - 1), MyBase.RoundRectRadius))
+            BgBrush1.Dispose()
             e.Graphics.DrawPath(bgPen, MyBase.RoundBG(New System.Drawing.Rectangle(0, 0, MyBase.Width - 1, MyBase.Height - 1), MyBase.RoundRectRadius))
 
 
