@@ -13,7 +13,9 @@ Imports System.Drawing.Drawing2D
     Private Sub OnTextBoxTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txtstr.TextChanged
         ' Text changes repaint the control at once, so the base border and the inner box's enabled
         ' state stay current.
-        OnPaint(New PaintEventArgs(Me.CreateGraphics, Me.ClientRectangle))
+        Using g As System.Drawing.Graphics = Me.CreateGraphics
+            OnPaint(New PaintEventArgs(g, Me.ClientRectangle))
+        End Using
     End Sub
 
     Private Sub OnTextBoxSizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txtstr.SizeChanged
