@@ -51,8 +51,10 @@ Public Class SubConvertItem
         ' This call also sets the title and the duration.
         TaskItemOutFilesize(Item)
         lbDuration.Text = Item.GetPlayDurationString
-        lbResolution.Text = Item.OutputSetting.VideoSetting.NewVideoSize
-        lbFormat.Text = Item.OutputSetting.Format
+        If Item.OutputSetting IsNot Nothing Then
+            lbResolution.Text = Item.OutputSetting.VideoSetting.NewVideoSize
+            lbFormat.Text = Item.OutputSetting.Format
+        End If
     End Sub
     Public Sub TaskItemOutFilesize(ByVal Item As TaskItem)
         If Item Is Nothing Then
@@ -90,6 +92,8 @@ Public Class SubConvertItem
         MyBase.OnPaintBackground(e)
 
         ' Width - 1 and Height - 1 keep the right and bottom edges inside the control.
-        e.Graphics.DrawRectangle(New Pen(BorderColor), 0, 0, Width - 1, Height - 1)
+        Using borderPen As New Pen(BorderColor)
+            e.Graphics.DrawRectangle(borderPen, 0, 0, Width - 1, Height - 1)
+        End Using
     End Sub
 End Class
