@@ -161,7 +161,7 @@ Public Class TaskItem
         SemaphoreInitialize.Wait()
         Try
             SetConvertOutParams(OriginalConvertTask)
-            OriginalConvertTask.SetProgressChangedHandler(AddressOf ConvertOnProgressChanged)
+            OriginalConvertTask.SetProgressChangedHandler(DirectCast([Delegate].Combine(New VideoProgressEventHandler(AddressOf ConvertOnProgressChanged), handler), VideoProgressEventHandler))
 
             If tempDir IsNot Nothing Then Task.AutoRunTempDir = tempDir
 
@@ -345,6 +345,7 @@ Public Class TaskItem
             ' Reassigning the same task is ignored, so handlers are not rewired and no change is
             ' signalled.
             If Equals(value, _task) Then Return
+            If _task IsNot Nothing Then RemoveHandler _task.ProgressChanged, AddressOf ConvertOnProgressChanged
             _task = value
             OnConvertTaskChanged()
         End Set
