@@ -214,7 +214,7 @@ Public Class TileButton
                 ' The caption box starts at x=16 and leaves 15 px on the right; a 100 px wide tile
                 ' gets 16..85, 42 px high from y=39.
                 If Me.SelectColor.IsEmpty Then
-                    g.DrawString(Me.Title, Me.Font, selectedTextBrush, New RectangleF(16, 39, Me.Width - 31, 42), textFmt)
+                    g.DrawString(Me.Title, Me.Font, If(Me.IsSelected, selectedTextBrush, hoverTextBrush), New RectangleF(16, 39, Me.Width - 31, 42), textFmt)
                 Else
                     Using brush As New SolidBrush(Me.SelectColor)
                         g.DrawString(Me.Title, Me.Font, brush, New RectangleF(16, 39, Me.Width - 31, 42), textFmt)
@@ -247,17 +247,20 @@ Public Class TileButton
 
         Dim rc = Me.ClientRectangle
         ' Separator on the bottom pixel row, drawn in every state.
-        g.DrawLine(New Pen(Color.FromArgb(&H27, &H26, &H25)), 0, Me.Height - 1, Me.Width - 1, Me.Height - 1)
+        Using linePen As New Pen(Color.FromArgb(&H27, &H26, &H25))
+            g.DrawLine(linePen, 0, Me.Height - 1, Me.Width - 1, Me.Height - 1)
+        End Using
 
         If Me.IsSelected OrElse Me.IsHovered Then
             ' For a 100x80 client this gives 3.5,3.5,92,72, truncated to 3,3,92,72; the 4 px pen
             ' centred on that edge stays within 1..97. Dash lengths scale with pen width, so {6,2}
             ' draws 24 px dashes with 8 px gaps.
             Dim r = New RectangleF(CType(rc.X, Single) + 3.5F, CType(rc.Y, Single) + 3.5F, CType(rc.Width, Single) - 8.0F, CType(rc.Height, Single) - 8.0F)
-            Dim p = New Pen(Color.FromArgb(&HFF, &H74, &H5F), 4.0F)
-            p.DashStyle = Drawing2D.DashStyle.Custom
-            p.DashPattern = New Single() {6, 2}
-            g.DrawRectangle(p, CInt(Math.Truncate(r.X)), CInt(Math.Truncate(r.Y)), CInt(r.Width), CInt(r.Height))
+            Using p As New Pen(Color.FromArgb(&HFF, &H74, &H5F), 4.0F)
+                p.DashStyle = Drawing2D.DashStyle.Custom
+                p.DashPattern = New Single() {6, 2}
+                g.DrawRectangle(p, CInt(Math.Truncate(r.X)), CInt(Math.Truncate(r.Y)), CInt(r.Width), CInt(r.Height))
+            End Using
         End If
     End Sub
 End Class
