@@ -77,6 +77,7 @@ Public Class VolumeVertical
   End Sub
 
   Protected Overrides Sub OnLoad(e As EventArgs)
+    MyBase.OnLoad(e)
     ' Read the owner before replacing it; being owned by the background keeps this form in front.
     bkgForm.Owner = Me.Owner
     bkgForm.Height = Me.Height + VolumeVerticalBkg.ToOwnerPadding.Bottom
