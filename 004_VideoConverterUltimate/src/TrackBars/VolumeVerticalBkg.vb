@@ -62,6 +62,7 @@ Public Class VolumeVerticalBkg
   End Sub
 
   Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+    MyBase.OnLoad(e)
     ' Hidden forms skip painting; OnVisibleChanged paints when shown.
     If Not Me.Visible Then Return
     Me.UpdateSkin()
