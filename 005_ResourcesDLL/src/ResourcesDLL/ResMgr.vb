@@ -3,7 +3,7 @@ Imports System.IO
 Namespace ResourcesDLL
 Public Class ResMgr
     Private Shared pic As Icon = Nothing
-    Private Shared _imagePath As String = Application.StartupPath & "Resources\Images\"
+    Private Shared _imagePath As String = Path.Combine(Application.StartupPath, "Resources\Images\")
     Private Shared _table As Images = New ResTableNormal
     Private Shared _form_shadow As Image
     Public Shared Property form_shadow As Image
