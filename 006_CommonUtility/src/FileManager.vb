@@ -46,21 +46,24 @@ Public Partial Module FileManager
     End Function
 
     ''' <summary>
-    ''' Yields one piece: the text before the first character that isSeparator accepts, or all
-    ''' of cmd when none does.
+    ''' Yields the pieces of cmd between the characters that isSeparator accepts, or all of cmd
+    ''' when none does.
     ''' </summary>
     Private Function CommandLineSplit(cmd As String, isSeparator As Func(Of Char, Boolean)) As IEnumerable(Of String)
         If String.IsNullOrEmpty(cmd) Then
             Return Nothing
         End If
 
+        Dim pieces As New List(Of String)()
         Dim cur As Integer = 0
         For idx = 0 To cmd.Length - 1
             If isSeparator(cmd(idx)) Then
-                Return {cmd.Substring(cur, idx - cur)}
+                pieces.Add(cmd.Substring(cur, idx - cur))
+                cur = idx + 1
             End If
         Next
-        Return {cmd.Substring(cur)}
+        pieces.Add(cmd.Substring(cur))
+        Return pieces
     End Function
 
     ''' <summary>
@@ -135,7 +138,7 @@ Public Partial Module FileManager
             Return
         End If
 
-        url = "explorer " + DequoteCommandLine(url.Trim(), """"c) + "explorer "
+        url = DequoteCommandLine(url.Trim(), """"c)
 
         Dim ie As String = Nothing
         Try
