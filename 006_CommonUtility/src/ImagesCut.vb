@@ -33,15 +33,16 @@ Public Class ImagesCut
         If x + w > Sw Then w = Sw - x
         If y + h > Sh Then h = Sh - y
         Try
-            ' The result keeps the source pixel format; any exception while drawing yields Nothing
-            ' instead of propagating.
-            Nimg = New Bitmap(w, h, OImg.PixelFormat)
+            ' The result keeps the source pixel format, except that an indexed source gives 32bpp ARGB;
+            ' any exception while drawing yields Nothing instead of propagating.
+            Nimg = New Bitmap(w, h, If((OImg.PixelFormat And System.Drawing.Imaging.PixelFormat.Indexed) <> 0, System.Drawing.Imaging.PixelFormat.Format32bppArgb, OImg.PixelFormat))
             Dim g As Graphics = Graphics.FromImage(Nimg)
             g.CompositingQuality = Drawing2D.CompositingQuality.HighQuality '质量
             g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
             g.DrawImage(OImg, New Rectangle(0, 0, w, h), New Rectangle(x, y, w, h), GraphicsUnit.Pixel)
             g.Dispose()
         Catch
+            If Nimg IsNot Nothing Then Nimg.Dispose()
             Nimg = Nothing
         End Try
     End Sub
