@@ -5,6 +5,7 @@ Namespace MessagePro
 Public Class LogManager
     Private Shared logFile As String
     Private Shared isInitialized As Boolean
+    Private Shared traceListener As System.Diagnostics.TextWriterTraceListener
 
     Public Shared Property IsDebug As Boolean
     Public Shared ReadOnly Property LogFileName() As String
@@ -25,13 +26,19 @@ Public Class LogManager
     End Function
 
     Public Shared Sub SetLogFile(ByVal fileName As String)
+        If traceListener IsNot Nothing Then
+            System.Diagnostics.Trace.Listeners.Remove(traceListener)
+            traceListener.Close()
+            traceListener = Nothing
+        End If
         logFile = fileName
-        ' The old file is deleted before the listener for it is created. Each call adds another
-        ' listener, and earlier ones stay.
+        ' The old file is deleted before the listener for it is created. Each call replaces
+        ' the listener added by the previous call.
         LogManager.ClearLog()
 
         Dim tr As New System.Diagnostics.TextWriterTraceListener(fileName)
         System.Diagnostics.Trace.Listeners.Add(tr)
+        traceListener = tr
         ' AutoFlush pushes every line to the file without an explicit Flush.
         System.Diagnostics.Debug.AutoFlush = True
         System.Diagnostics.Trace.AutoFlush = True
