@@ -11,12 +11,16 @@ Namespace Global.ShellLaunch
             Dim launched As Boolean = False
             Try
                 Dim keyName As String = ""
-                Dim command As String = CStr(Registry.ClassesRoot.OpenSubKey(keyName, False).GetValue(Nothing, Nothing))
+                Dim command As String = Nothing
+                Using key As RegistryKey = Registry.ClassesRoot.OpenSubKey(keyName, False)
+                    command = CStr(key.GetValue(Nothing, Nothing))
+                End Using
                 ' The command must begin with a quoted executable path. Index 1 is the text inside
                 ' the first pair of quotes, and any other shape throws into the fallback.
                 Dim appPath As String = command.Split(New Char() {""""c})(1)
                 If Not useStartInfo Then
                     Process.Start(appPath, target)
+                    launched = True
                 Else
                     Dim proc As New Process()
                     proc.StartInfo.FileName = appPath
