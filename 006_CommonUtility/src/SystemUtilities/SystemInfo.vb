@@ -12,15 +12,15 @@ Friend Module SystemInfo
         If Not (bytes >= Double.MinValue) Then
             S = "Greater than a Tera byte"
         ElseIf bytes <= 1024 Then
-            S = [String].Format("{0:NN} bytes", bytes)
+            S = [String].Format("{0:N} bytes", bytes)
         ElseIf bytes <= 1024 * 1024 Then
-            S = [String].Format("{0:NN} Kb", bytes / 1024)
+            S = [String].Format("{0:N} Kb", bytes / 1024)
         ElseIf bytes <= 1024 * 1024 * 1024 Then
-            S = [String].Format("{0:NN} Mb", bytes / 1024 / 1024)
+            S = [String].Format("{0:N} Mb", bytes / 1024 / 1024)
         ElseIf bytes <= 1024.0 * 1024 * 1024 * 1024 Then
-            S = [String].Format("{0:NN} Gb", bytes / 1024 / 1024 / 1024)
+            S = [String].Format("{0:N} Gb", bytes / 1024 / 1024 / 1024)
         Else
-            S = [String].Format("{0:NN} Tb", bytes / 1024 / 1024 / 1024 / 1024)
+            S = [String].Format("{0:N} Tb", bytes / 1024 / 1024 / 1024 / 1024)
         End If
 
         Return S
