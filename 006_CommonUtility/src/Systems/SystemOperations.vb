@@ -40,15 +40,16 @@ Namespace Systems
         End Function
 
         Private Sub ADBShellPoweroff()
-            Dim Exep As New Process()
-            Exep.StartInfo.FileName = "adb.exe"
-            Exep.StartInfo.Arguments = "shell reboot -p"
-            Exep.StartInfo.CreateNoWindow = True
-            Exep.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
-            Exep.Start()
-            ' Blocks the calling thread until adb exits; a missing adb.exe throws from Start, and
-            ' Shutdown logs it.
-            Exep.WaitForExit()
+            Using Exep As New Process()
+                Exep.StartInfo.FileName = "adb.exe"
+                Exep.StartInfo.Arguments = "shell reboot -p"
+                Exep.StartInfo.CreateNoWindow = True
+                Exep.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
+                Exep.Start()
+                ' Blocks the calling thread until adb exits; a missing adb.exe throws from Start, and
+                ' Shutdown logs it.
+                Exep.WaitForExit()
+            End Using
         End Sub
 
         Private Function ShutdownComputer() As Boolean
@@ -65,6 +66,7 @@ Namespace Systems
 
             LookupPrivilegeValue(Nothing, "SeShutdownPrivilege", Tp.Luid)
             AdjustTokenPrivileges(Htok, False, Tp, 0, IntPtr.Zero, IntPtr.Zero)
+            If Htok <> IntPtr.Zero Then PublicUntility.Api.NativeMethods.CloseHandle(Htok)
 
             ' &H1 is EWX_SHUTDOWN. Only this result reaches the caller, and False sends Shutdown
             ' to the adb fallback.
