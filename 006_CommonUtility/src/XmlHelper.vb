@@ -23,6 +23,7 @@ Public Class XmlHelper
             End If
             doc.Save(path)
         Catch
+            Throw
         End Try
     End Sub
 
@@ -102,6 +103,7 @@ Public Class XmlHelper
             End If
             doc.Save(path)
         Catch
+            Throw
         End Try
     End Sub
 End Class
