@@ -127,7 +127,7 @@ Namespace keyboard
                 i_modifier = i_modifier Or &H4
             End If
             'win key preseed will block other application
-            If modifiers = Keys.LWin OrElse modifiers = Keys.RWin Then
+            If (modifiers And Keys.KeyCode) = Keys.LWin OrElse (modifiers And Keys.KeyCode) = Keys.RWin Then
                 i_modifier = i_modifier Or &H8
             End If
 
