@@ -36,7 +36,7 @@ Namespace ProfileManager
             ' IsNew is copied, so a copy of [New] still equals [New].
             IsNew = other.IsNew
 
-            AudioInfo = New ExternalAudioInfo(other.AudioInfo)
+            AudioInfo = If(other.AudioInfo Is Nothing, Nothing, New ExternalAudioInfo(other.AudioInfo))
             ' StreamInfos is deep-cloned so that the copy and the source do not share array
             ' entries.
             StreamInfos = DeepCopyHelper.DeepClone(Of StreamInfo())(other.StreamInfos)
@@ -122,7 +122,7 @@ Namespace ProfileManager
             End If
             ' Codec is hashed with OrdinalIgnoreCase to match the case-insensitive comparison in
             ' Equals. For example, "AAC" and "aac" give the same hash.
-            Return ((((IsNew.GetHashCode() * 397) Xor (If(Not Codec Is Nothing, StringComparer.OrdinalIgnoreCase.GetHashCode(Codec), 0))) * 397) Xor (If(StreamInfos Is Nothing, 0, StreamInfos.GetHashCode()))) * 397 Xor (If(AudioInfo Is Nothing, 0, AudioInfo.GetHashCode()))
+            Return CInt(((((((CLng(IsNew.GetHashCode()) * 397) Xor (If(Not Codec Is Nothing, StringComparer.OrdinalIgnoreCase.GetHashCode(Codec), 0))) * 397) Xor (If(StreamInfos Is Nothing, 0, StreamInfos.GetHashCode()))) * 397 Xor (If(AudioInfo Is Nothing, 0, AudioInfo.GetHashCode()))) And &H7FFFFFFFL))
         End Function
 
         Public Shared Operator =(ByVal left As ProfileAudio, ByVal right As ProfileAudio) As Boolean
@@ -217,7 +217,7 @@ Namespace ProfileManager
                 Return IsNew.GetHashCode()
             End If
 
-            Return ((IsNew.GetHashCode() * 397) Xor If(StreamInfos IsNot Nothing, StreamInfos.GetHashCode(), 0)) * 397 Xor If(SubInfo Is Nothing, 0, SubInfo.GetHashCode())
+            Return CInt((((CLng(IsNew.GetHashCode()) * 397) Xor If(StreamInfos IsNot Nothing, StreamInfos.GetHashCode(), 0)) * 397 Xor If(SubInfo Is Nothing, 0, SubInfo.GetHashCode())) And &H7FFFFFFFL)
         End Function
 
         Shared Operator =(left As ProfileSubtitle, right As ProfileSubtitle) As Boolean
@@ -393,7 +393,7 @@ Namespace ProfileManager
         End Function
 
         Public Overrides Function GetHashCode() As Integer
-            Return (Guid.GetHashCode() * 397) Xor (If(Name Is Nothing, 0, Name.GetHashCode()))
+            Return CInt(((CLng(Guid.GetHashCode()) * 397) Xor (If(Name Is Nothing, 0, Name.GetHashCode()))) And &H7FFFFFFFL)
         End Function
 
         Public Shared Operator =(ByVal left As ProfilePreset, ByVal right As ProfilePreset) As Boolean
@@ -439,7 +439,7 @@ Namespace ProfileManager
         End Function
 
         Public Overrides Function GetHashCode() As Integer
-            Return ((((CInt(CodecID) * 141) Xor (If(CodecName Is Nothing, 0, CodecName.GetHashCode()))) * 141 Xor Index) * 141) Xor (If(Language Is Nothing, 0, Language.GetHashCode()))
+            Return CInt(((((CLng(CInt(CodecID)) * 141) Xor (If(CodecName Is Nothing, 0, CodecName.GetHashCode()))) * 141 Xor Index) * 141 Xor (If(Language Is Nothing, 0, Language.GetHashCode()))) And &H7FFFFFFFL)
         End Function
 
         Public Shared Operator =(ByVal left As StreamInfo, ByVal right As StreamInfo) As Boolean
@@ -478,7 +478,7 @@ Namespace ProfileManager
         End Operator
 
         Public Overrides Function ToString() As String
-            Return String.Format("{0} {1} ({2}{3})", Language, CodecName, Index, If(String.IsNullOrEmpty(Language), String.Empty, ", Language"))
+            Return String.Format("{0} ({1}{2})", CodecName, Index, If(String.IsNullOrEmpty(Language), String.Empty, ", " & Language))
         End Function
     End Class
 
