@@ -306,7 +306,9 @@ Public Class ImageListBoxPreset
 			' The icon is centered in a 48-pixel slot starting 10 pixels in. A 32x32 icon lands at
 			' left+18 and top+9 in a 50-pixel row. The text at left+64 clears this slot.
 			g.DrawImageUnscaled(preseticon, CInt((rect.Left + 10 + (48 - preseticon.Width) / 2)), CInt((rect.Top + (ItemHeight - preseticon.Height) / 2)))
-			g.DrawLine(New Pen(Color.FromArgb(237, 238, 240), 2), New Point(rect.Left, rect.Bottom), New Point(rect.Right, rect.Bottom))
+			Using linePen As New Pen(Color.FromArgb(237, 238, 240), 2)
+				g.DrawLine(linePen, New Point(rect.Left, rect.Bottom), New Point(rect.Right, rect.Bottom))
+			End Using
 
 			bufferedGraphics.Render()
 		End Using
