@@ -236,7 +236,6 @@ Public Class ProfileBox
 
     Private Sub listProfile_Click(sender As Object, e As EventArgs) Handles listProfile.Click
 
-        listProfile.BackColor = Color.Red
 
 
     End Sub
