@@ -194,9 +194,11 @@ Public Class FormSkinFrameMain
         Dim countText As String = (If((count < 100), count.ToString, "99+"))
         ' The text sits in a 12 x 9 box, 14 px in from the button's right edge, and is
         ' right-aligned. A single digit is drawn 3 px down and longer text 1 px down.
-        graphics.DrawString(countText, New Font("Microsoft Sans Serif", 6, FontStyle.Regular, GraphicsUnit.Point), Brushes.DarkRed, New RectangleF(CSng((btnRect.Right - 14)), CSng((btnRect.Top + If((countText.Length = 1), 3, 1))), 12, 9), New StringFormat With {
-    .Alignment = StringAlignment.Far
-})
+        Using countFont As New Font("Microsoft Sans Serif", 6, FontStyle.Regular, GraphicsUnit.Point), countFormat As New StringFormat With {
+            .Alignment = StringAlignment.Far
+        }
+            graphics.DrawString(countText, countFont, Brushes.DarkRed, New RectangleF(CSng((btnRect.Right - 14)), CSng((btnRect.Top + If((countText.Length = 1), 3, 1))), 12, 9), countFormat)
+        End Using
     End Sub
 
     ''' <summary>

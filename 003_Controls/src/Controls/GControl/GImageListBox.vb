@@ -262,14 +262,16 @@ Public Class GImageListBox
 						End Using
 					End Using
 					If Not DownBorderColor.IsEmpty Then
-						g.DrawRoundRectangle(New RoundRectangleArgs() With {
-							.Rectangle = itemRect,
-							.CornerRadius = CornerRadius,
-							.ScaleX = scaleX,
-							.ScaleY = scaleY,
-							.DrawBorder = True,
-							.BorderPen = New Pen(DownBorderColor)
-							})
+						Using borderPen As New Pen(DownBorderColor)
+							g.DrawRoundRectangle(New RoundRectangleArgs() With {
+								.Rectangle = itemRect,
+								.CornerRadius = CornerRadius,
+								.ScaleX = scaleX,
+								.ScaleY = scaleY,
+								.DrawBorder = True,
+								.BorderPen = borderPen
+								})
+						End Using
 					End If
 					Using foreBrush As New SolidBrush((If(Enabled, If(DownForeColor.IsEmpty, NormalForeColor, DownForeColor), SystemColors.ControlDark)))
 						' Text sits 6 px from the left and is centred on ItemHeight rather than
@@ -285,14 +287,16 @@ Public Class GImageListBox
 						End Using
 					End Using
 					If Not HoverBorderColor.IsEmpty Then
-						g.DrawRoundRectangle(New RoundRectangleArgs() With {
-							.Rectangle = itemRect,
-							.CornerRadius = CornerRadius,
-							.ScaleX = scaleX,
-							.ScaleY = scaleY,
-							.DrawBorder = True,
-							.BorderPen = New Pen(HoverBorderColor)
-							})
+						Using borderPen As New Pen(HoverBorderColor)
+							g.DrawRoundRectangle(New RoundRectangleArgs() With {
+								.Rectangle = itemRect,
+								.CornerRadius = CornerRadius,
+								.ScaleX = scaleX,
+								.ScaleY = scaleY,
+								.DrawBorder = True,
+								.BorderPen = borderPen
+								})
+						End Using
 					End If
 					Using foreBrush As New SolidBrush((If(Enabled, If(HoverForeColor.IsEmpty, NormalForeColor, HoverForeColor), SystemColors.ControlDark)))
 						g.DrawString(itemText, args.Font, foreBrush, itemRect.Left + 6, itemRect.Top + (ItemHeight - fontSize.Height) / 2)

@@ -197,7 +197,9 @@ Public Class ImageListBoxPreset
 				Using b6 As Brush = New SolidBrush(NormalForeColor)
 					Dim preseticon As Image = getPresetCacheIcon(Item, preset.ImageName)
 					g.DrawImageUnscaled(preseticon, CInt((rect.Left + 10 + (48 - preseticon.Width) / 2)), CInt((rect.Top + (ItemHeight - preseticon.Height) / 2)))
-					g.DrawLine(New Pen(Color.FromArgb(237, 238, 240), 2), New Point(rect.Left, rect.Bottom), New Point(rect.Right, rect.Bottom))
+					Using linePen As New Pen(Color.FromArgb(237, 238, 240), 2)
+						g.DrawLine(linePen, New Point(rect.Left, rect.Bottom), New Point(rect.Right, rect.Bottom))
+					End Using
 				End Using
 			End If
 
