@@ -78,7 +78,8 @@ Public Class FormSkinShadow
 
     Protected Overrides Sub OnVisibleChanged(e As EventArgs)
 
-        ' The shadow is created and shown before the base raises VisibleChanged.
+        ' The shadow is created, and shown in the Normal window state, before the base raises
+        ' VisibleChanged.
         If Visible AndAlso Not DesignMode Then
             If formShadow Is Nothing Then
                 formShadow = New FormSkinShadowEffect(Me) With {
@@ -90,7 +91,7 @@ Public Class FormSkinShadow
             End If
 
             formShadow.TopMost = TopMost
-            formShadow.Show()
+            If WindowState = FormWindowState.Normal Then formShadow.Show()
         End If
 
         MyBase.OnVisibleChanged(e)
