@@ -139,8 +139,8 @@ Public Class GComboBox(Of TItem)
             If IsHandleCreated AndAlso Not Disposing AndAlso Not IsDisposed Then
                 If value Then
                     Dim current As Point = MousePosition
-                    OnMouseUp(New MouseEventArgs(MouseButtons, 1, current.X, current.Y, 0))
-                    OnMouseLeave(New MouseEventArgs(MouseButtons, 1, current.X, current.Y, 0))
+                    MyBase.OnMouseUp(New MouseEventArgs(MouseButtons, 1, current.X, current.Y, 0))
+                    MyBase.OnMouseLeave(New MouseEventArgs(MouseButtons, 1, current.X, current.Y, 0))
                 End If
 
                 ' ForeColor follows the state only when a normal colour has been set. An empty
