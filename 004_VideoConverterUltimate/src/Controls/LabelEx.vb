@@ -59,7 +59,7 @@ class LabelEx
 
 	Protected Overrides ReadOnly Property DefaultCursor() As Cursor
         Get
-            Return CursorDefault
+            Return If(CursorDefault, MyBase.DefaultCursor)
         End Get
     End Property
 

@@ -64,9 +64,8 @@ Partial Public Class PanelEx
 
     Protected Overrides ReadOnly Property DefaultCursor() As Cursor
         Get
-            ' Whatever CursorDefault holds is used as the default cursor; set CursorDefault before
-            ' relying on the Cursor property falling back to it.
-            Return CursorDefault
+            ' CursorDefault is used as the default cursor; while it is Nothing the base default is.
+            Return If(CursorDefault, MyBase.DefaultCursor)
         End Get
     End Property
 
