@@ -42,7 +42,7 @@ Public Class DropDownButton
 
     Public Property DropDownCtrl As ToolStripDropDown
 
-    Private imageSize_ As Size
+    Private imageSize_ As New Size(24, 24)
     Private textStr_ As String
 
     Private mouseIsOn_ As Boolean

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 <DefaultEvent("Click")> Partial Public Class ImageButtonTran
     Inherits UserControl
-    Private imageSize_ As Size
+    Private imageSize_ As New Size(24, 24)
 
     Private mouseIsOn_ As Boolean
     Private mouseIsDown_ As Boolean

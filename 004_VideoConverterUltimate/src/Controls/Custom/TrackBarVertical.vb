@@ -18,7 +18,7 @@ Partial Public Class TrackBarVertical
     Private minValue_ As Integer
     Private mouseDownPos As Point
     Private mouseIsDown As Boolean
-    Private val As Integer
+    Private val As Integer = 1
     Public Event ValueChanged As EventHandler
     Friend ReadOnly Property CurPos() As Integer
         Get
@@ -47,7 +47,7 @@ Partial Public Class TrackBarVertical
         End Set
     End Property
     <System.ComponentModel.DefaultValue(10)>
-    Public Property [Step]() As Integer
+    Public Property [Step]() As Integer = 10
     <System.ComponentModel.DefaultValue(1)>
     Public Property Value() As Integer
         Get
