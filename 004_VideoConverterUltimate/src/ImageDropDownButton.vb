@@ -111,9 +111,9 @@ Public Class ImageDropDownButton
         If Me.Enabled Then
             Dim img As Image
 
-            If Me.MouseIsDown Then
+            If Me.MouseIsDown AndAlso Me.ImageDown IsNot Nothing Then
                 img = Me.ImageDown
-            ElseIf Me.MouseIsOn Then
+            ElseIf Me.MouseIsOn AndAlso Me.ImageHover IsNot Nothing Then
                 img = Me.ImageHover
             Else
                 img = Me.ImageNormal

@@ -209,7 +209,7 @@ Public Class TileButton
         ' Without ImageNormal nothing is drawn, not even the caption, whatever the state.
         If Me.ImageNormal IsNot Nothing Then
             If Me.IsSelected OrElse Me.IsHovered Then
-                g.DrawImage(If(Me.IsSelected, Me.ImageSelected, Me.ImageHover), 11, 9)
+                g.DrawImage(If(If(Me.IsSelected, Me.ImageSelected, Me.ImageHover), Me.ImageNormal), 11, 9)
 
                 ' The caption box starts at x=16 and leaves 15 px on the right; a 100 px wide tile
                 ' gets 16..85, 42 px high from y=39.
