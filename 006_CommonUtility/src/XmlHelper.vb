@@ -71,6 +71,7 @@ Public Class XmlHelper
             End If
             doc.Save(path)
         Catch
+            Throw
         End Try
     End Sub
 
