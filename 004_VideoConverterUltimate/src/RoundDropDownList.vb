@@ -150,9 +150,11 @@ Public Class RoundDropDownList
 
             bgPen = normalBorderPen1
 
-            e.Graphics.FillPath(BgBrush1, MyBase.RoundBG(New System.Drawing.Rectangle(0, 0, MyBase.Width - 1, MyBase.Height - 1), MyBase.RoundRectRadius))
-            BgBrush1.Dispose()
-            e.Graphics.DrawPath(bgPen, MyBase.RoundBG(New System.Drawing.Rectangle(0, 0, MyBase.Width - 1, MyBase.Height - 1), MyBase.RoundRectRadius))
+            Using bgPath = MyBase.RoundBG(New System.Drawing.Rectangle(0, 0, MyBase.Width - 1, MyBase.Height - 1), MyBase.RoundRectRadius)
+                e.Graphics.FillPath(BgBrush1, bgPath)
+                BgBrush1.Dispose()
+                e.Graphics.DrawPath(bgPen, bgPath)
+            End Using
 
 
         End If
