@@ -61,7 +61,7 @@ Public Module AppFont
 
     Dim _logger As ILog = LogManager.GetLogger(GetType(AppFont))
 
-    Private _currentLanguage As String = ""
+    Private _currentFontName As String = ""
 
     ''' <summary>
     ''' Runs once, on first use of the module, before callers set the language or the system font
@@ -110,7 +110,7 @@ Public Module AppFont
 
         Dim current As String = GetCurrentFont()
 
-        If Not String.IsNullOrEmpty(_currentLanguage) AndAlso _currentLanguage = current Then
+        If Not String.IsNullOrEmpty(_currentFontName) AndAlso _currentFontName = current Then
             ' Don't update fonts if there is no language change
             Return
         End If

@@ -32,14 +32,14 @@ Public Class FormSkinControlMovable
         Dim ctrl As Control = TryCast(sender, Control)
 
         If ctrl IsNot Nothing AndAlso currentControl Is ctrl Then
-            Dim delta = ctrl.PointToScreen(e.Location)
+            Dim cursorOnScreen = ctrl.PointToScreen(e.Location)
             ' Example: form at (100,100) and a press at screen (150,120); with the cursor at
             ' (160,125), the form moves to (110,105).
-            Me.Location = New Point(savPos.X + (delta.X - savPt.X), savPos.Y + (delta.Y - savPt.Y))
+            Me.Location = New Point(savPos.X + (cursorOnScreen.X - savPt.X), savPos.Y + (cursorOnScreen.Y - savPt.Y))
         End If
     End Sub
 
-    Private Sub ctrlMoouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub ctrlMouseUp(sender As Object, e As MouseEventArgs)
         Dim ctrl As Control = TryCast(sender, Control)
 
         If ctrl IsNot Nothing AndAlso ctrl Is currentControl Then
@@ -51,7 +51,7 @@ Public Class FormSkinControlMovable
     Protected Sub RegisterMovableControl(ctrl As Control)
         If ctrl IsNot Nothing Then
             AddHandler ctrl.MouseDown, AddressOf ctrlMouseDown
-            AddHandler ctrl.MouseUp, AddressOf ctrlMoouseUp
+            AddHandler ctrl.MouseUp, AddressOf ctrlMouseUp
         End If
     End Sub
 
@@ -60,7 +60,7 @@ Public Class FormSkinControlMovable
             RemoveHandler ctrl.MouseDown, AddressOf ctrlMouseDown
             ' MouseMove is removed too in case the control is unregistered mid-drag.
             RemoveHandler ctrl.MouseMove, AddressOf ctrlMouseMove
-            RemoveHandler ctrl.MouseUp, AddressOf ctrlMoouseUp
+            RemoveHandler ctrl.MouseUp, AddressOf ctrlMouseUp
         End If
     End Sub
 End Class

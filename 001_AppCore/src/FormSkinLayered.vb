@@ -38,7 +38,7 @@ Public Class FormSkinLayered
 
             blend.BlendOp = SkinBase.Win32.AC_SRC_OVER
             ' Constant alpha 255 leaves opacity entirely to the bitmap's per-pixel alpha.
-            blend.SourceConstantAlpha = Byte.Parse("255")
+            blend.SourceConstantAlpha = 255
             blend.AlphaFormat = SkinBase.Win32.AC_SRC_ALPHA
             blend.BlendFlags = 0
 

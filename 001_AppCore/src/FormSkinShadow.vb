@@ -99,14 +99,14 @@ Public Class FormSkinShadow
 
     Protected Sub SetComposited(composited As Boolean)
         ' Read, change, write keeps every bit except &H2000000.
-        Dim cp = Win32.GetWindowLong(Handle, -20)
+        Dim exStyle = Win32.GetWindowLong(Handle, Win32.GWL_EXSTYLE)
 
         If composited Then
-            cp = cp Or &H2000000
+            exStyle = exStyle Or &H2000000
         Else
-            cp = cp And Not &H2000000
+            exStyle = exStyle And Not &H2000000
         End If
-        Win32.SetWindowLong(Handle, -20, cp)
+        Win32.SetWindowLong(Handle, Win32.GWL_EXSTYLE, exStyle)
     End Sub
 
     ''' <summary>
