@@ -37,7 +37,7 @@ Partial Public Class GPopup
             MyBase.SetBounds(bounds)
             ' Base bounds are applied first, then the host is resized to match the panel, so the
             ' panel's size always overrides layout.
-            Me.Size = CType(Me.Control, Control).Size
+            Me.Size = Me.Control.Size
         End Sub
 
         ''' <summary>

@@ -1045,11 +1045,11 @@ Public Class GComboBox(Of TItem)
     Protected Overrides Sub WndProc(ByRef m As Message)
         MyBase.WndProc(m)
 
-        ' When Disabled, the result of message 132 is replaced after the base handler has run.
+        ' When Disabled, the result of WM_NCHITTEST is replaced after the base handler has run.
         ' When enabled, the base result is kept.
-        Const msg As Integer = 132
+        Const WM_NCHITTEST As Integer = &H84
 
-        If Disabled AndAlso m.Msg = msg Then
+        If Disabled AndAlso m.Msg = WM_NCHITTEST Then
             m.Result = New IntPtr(-1)
         End If
     End Sub

@@ -249,7 +249,7 @@ Public Class GImageListBox
 				End Using
 
 				Dim itemText = Me.GetItemText(Items(args.Index))
-				Dim fontSize = g.MeasureString(itemText, args.Font)
+				Dim textSize = g.MeasureString(itemText, args.Font)
 
 				' Selected is tested before hover, so a selected item under the mouse keeps its
 				' Down colours and never shows the Hover ones.
@@ -277,7 +277,7 @@ Public Class GImageListBox
 						' Text sits 6 px from the left and is centred on ItemHeight rather than
 						' the bounds height. With ItemHeight 24 and a measured height of 16, it
 						' starts 4 px below the top.
-						g.DrawString(itemText, args.Font, foreBrush, itemRect.Left + 6, itemRect.Top + (ItemHeight - fontSize.Height) / 2)
+						g.DrawString(itemText, args.Font, foreBrush, itemRect.Left + 6, itemRect.Top + (ItemHeight - textSize.Height) / 2)
 					End Using
 				ElseIf (args.State And DrawItemState.HotLight) = DrawItemState.HotLight OrElse
 						args.Index = IndexFromPoint(PointToClient(MousePosition)) Then
@@ -299,11 +299,11 @@ Public Class GImageListBox
 						End Using
 					End If
 					Using foreBrush As New SolidBrush((If(Enabled, If(HoverForeColor.IsEmpty, NormalForeColor, HoverForeColor), SystemColors.ControlDark)))
-						g.DrawString(itemText, args.Font, foreBrush, itemRect.Left + 6, itemRect.Top + (ItemHeight - fontSize.Height) / 2)
+						g.DrawString(itemText, args.Font, foreBrush, itemRect.Left + 6, itemRect.Top + (ItemHeight - textSize.Height) / 2)
 					End Using
 				Else
 					Using foreBrush As New SolidBrush((If(Enabled, NormalForeColor, SystemColors.ControlDark)))
-						g.DrawString(itemText, args.Font, foreBrush, itemRect.Left + 6, itemRect.Top + (ItemHeight - fontSize.Height) / 2)
+						g.DrawString(itemText, args.Font, foreBrush, itemRect.Left + 6, itemRect.Top + (ItemHeight - textSize.Height) / 2)
 					End Using
 				End If
 
