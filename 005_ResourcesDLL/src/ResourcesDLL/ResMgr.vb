@@ -20,14 +20,12 @@ Public Class ResMgr
         End Get
     End Property
     Public Shared Function GetImage(filename As String) As Image
-        filename = _imagePath & filename.TrimEnd & ""
+        filename = _imagePath & filename.TrimEnd
         ' A missing file returns Nothing without throwing.
         If filename = "" OrElse IO.File.Exists(filename.Trim) = False Then Return Nothing
         ' Image.FromFile keeps the file locked until the returned image is disposed, and throws on
         ' an unreadable file instead of returning Nothing.
-        Dim img As Image = Drawing.Image.FromFile(filename)
-        If img Is Nothing Then Return Nothing
-        Return img
+        Return Drawing.Image.FromFile(filename)
     End Function
     Public Shared Property Icon As Icon
         Get
