@@ -197,11 +197,11 @@ Partial Public Class ConvertPage
         MoveItems(-1, TryCast(sender, ConvertItem))
     End Sub
 
-    Private Sub MoveItems(index As Int32, pli As ConvertItem)
+    Private Sub MoveItems(offset As Int32, pli As ConvertItem)
         If _items.Any() Then
             Dim sourceIndex = _items.IndexOf(pli)
-            Dim destIndex As Int32 = sourceIndex + index
-            ' index is a +1/-1 offset. A move past either end (first up, last down) is ignored.
+            Dim destIndex As Int32 = sourceIndex + offset
+            ' offset is +1 or -1. A move past either end (first up, last down) is ignored.
             If 0 <= destIndex AndAlso destIndex < _items.Count Then
                 pli = _items(sourceIndex)
                 _items.RemoveAt(sourceIndex)

@@ -60,15 +60,15 @@ Public Class DropDownButton
     End Sub
 
     Private Function GetForeColor() As Color
-        Dim clrBy255 As Integer = 20
+        Dim gray As Integer = 20
 
         If Me.mouseIsDown_ Then
-            clrBy255 = 60
+            gray = 60
         ElseIf Me.mouseIsOn_ Then
-            clrBy255 = 20
+            gray = 20
         End If
 
-        Return Color.FromArgb(clrBy255, clrBy255, clrBy255)
+        Return Color.FromArgb(gray, gray, gray)
     End Function
 
     Protected Overrides Sub OnClick(ByVal e As EventArgs)

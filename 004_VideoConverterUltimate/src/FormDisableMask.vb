@@ -26,11 +26,11 @@ Public Class FormDisableMask
     End Sub
     Private Sub DrawBackground(ByVal graphics As System.Drawing.Graphics)
         graphics.SmoothingMode = Drawing2D.SmoothingMode.None
-        Dim rectDest1 = New Rectangle(0, 0, Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height)
+        Dim workArea = New Rectangle(0, 0, Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height)
         ' Same check as the shared constructor, so the brush and pen are never used while Nothing.
         If Not SysInfoFx.Is64bit Then
-            graphics.DrawRectangle(bkgPen, rectDest1)
-            graphics.FillRectangle(bkgBrush, rectDest1)
+            graphics.DrawRectangle(bkgPen, workArea)
+            graphics.FillRectangle(bkgBrush, workArea)
         End If
     End Sub
     ''' <summary>

@@ -101,8 +101,8 @@ Partial Public Class FormMainApp
         Try
             If Not Me.DirectExiting Then
                 ' Only OK exits; Cancel keeps the app running.
-                Dim btn0 = FormMsgBox.Show(Me, Xdoc.Lang.Msg_sureexit, Xdoc.Lang.AppName, MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
-                If btn0 = DialogResult.OK Then
+                Dim answer = FormMsgBox.Show(Me, Xdoc.Lang.Msg_sureexit, Xdoc.Lang.AppName, MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
+                If answer = DialogResult.OK Then
                     Me.DirectExit()
                 End If
             Else
@@ -136,12 +136,12 @@ Partial Public Class FormMainApp
         Me.Close()
     End Sub
     Protected Sub CenterScreen()
-        Dim fX = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width
-        Dim fY = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height - 80 '80 Width of Taskbar
+        Dim screenWidth = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width
+        Dim usableHeight = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height - 80 '80 Width of Taskbar
         ' Example: a 1920x1080 screen gives a height of 1000. A 998x502 window then gets left 461
         ' and top 249.
-        Dim left = (fX - Me.Width) / 2
-        Dim top = (fY - Me.Height) / 2
+        Dim left = (screenWidth - Me.Width) / 2
+        Dim top = (usableHeight - Me.Height) / 2
 
         If left < 0 Then left = 0
         If top < 0 Then top = 0

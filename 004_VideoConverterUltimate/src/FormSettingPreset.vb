@@ -175,8 +175,8 @@ Public Class FormSettingPreset
         Public Function Compare(ByVal x As String, ByVal y As String) As Integer Implements IComparer(Of String).Compare
             ' Entries mix "x" and "X", so both are separators. Each entry needs exactly one
             ' separator with numeric parts, or CDec or the index throws.
-            Dim arrX As String() = x.Split(New Char() {CChar("x"), CChar("X")})
-            Dim arrY As String() = y.Split(New Char() {CChar("x"), CChar("X")})
+            Dim arrX As String() = x.Split(New Char() {"x"c, "X"c})
+            Dim arrY As String() = y.Split(New Char() {"x"c, "X"c})
             ' Width decides first and height breaks ties, e.g. "3840x2880" > "3840x2400" >
             ' "3840x2160".
             If CDec(arrX(0)).CompareTo(CDec(arrY(0))) <> 0 Then

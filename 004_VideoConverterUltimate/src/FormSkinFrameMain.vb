@@ -224,13 +224,13 @@ Public Class FormSkinFrameMain
             ' The measured text includes the extra "test", so centering uses a wider width than
             ' the drawn title. For example, a title rect at left 0 and width 900 with a measured
             ' width of 150 gives x = 450 - 75 - 21 = 354.
-            Dim rectangleF As SizeF = graphics.MeasureString(Me.Text+"test", Me.TitleFont)
+            Dim textSize As SizeF = graphics.MeasureString(Me.Text+"test", Me.TitleFont)
             Dim rectangle As Rectangle = Me.GetTitleRect
-            Dim x As Single = ((rectangle.Left + (rectangle.Width \ 2)) - (rectangleF.Width \ 2))
+            Dim x As Single = ((rectangle.Left + (rectangle.Width \ 2)) - (textSize.Width \ 2))
             x=x - 21
             ' The baseline is placed 10 px above the vertical center of the title rect.
             Dim y As Single = (rectangle.Top + ((rectangle.Height \ 2) - 10))
-            graphics.DrawString(Me.Text, Me.TitleFont, WinTitleBrush, CSng((x)), CSng((y)))
+            graphics.DrawString(Me.Text, Me.TitleFont, WinTitleBrush, x, y)
             
         End If
     End Sub
@@ -253,9 +253,9 @@ Public Class FormSkinFrameMain
         ' Each menu box entry adds the separator spacing plus one button width and inner spacing,
         ' less 10 overall. For example, 2 entries with spacing 4 and inner spacing 1 give 8 + 38 -
         ' 10 = 36 px left of the minimize button.
-        Dim count As Integer = (((Me.MenuBoxSizes.Count * Me.buttonSeparateSpacing) +((FormSkinFrameMain.buttonSize.Width + Me.buttonInnerSpacing) * Me.MenuBoxSizes.Count)) - 10)
+        Dim offset As Integer = (((Me.MenuBoxSizes.Count * Me.buttonSeparateSpacing) +((FormSkinFrameMain.buttonSize.Width + Me.buttonInnerSpacing) * Me.MenuBoxSizes.Count)) - 10)
         ' The menu button sits 20 px below the row of the other header buttons.
-        Return New Rectangle((Me.GetMinButtonRect.Left - count), Me.buttonTopMargin + 20, FormSkinFrameMain.buttonSize.Width, FormSkinFrameMain.buttonSize.Height)
+        Return New Rectangle((Me.GetMinButtonRect.Left - offset), Me.buttonTopMargin + 20, FormSkinFrameMain.buttonSize.Width, FormSkinFrameMain.buttonSize.Height)
     End Function
 
     Protected Overrides Function GetMinButtonRect() As Rectangle
@@ -381,9 +381,9 @@ Public Class FormSkinFrameMain
             End If
             rectangle = GetMenuButtonRect()
             Dim EndRectMenu = New Rectangle(New Point(MyBase.Location.X + rectangle.Left, MyBase.Location.Y + rectangle.Top), rectangle.Size)
-            Me.mouseHoverBtnMenu_ = EndRectMenu.Contains(New Point((pt.X), (pt.Y)))
+            Me.mouseHoverBtnMenu_ = EndRectMenu.Contains(pt)
             Dim EndRectStore = New Rectangle(New Point(MyBase.Location.X + Me.GetStoreButtonRect.Left, MyBase.Location.Y + Me.GetStoreButtonRect.Top), Me.GetStoreButtonRect.Size)
-            Me.mouseHoverBtnStore_ = EndRectStore.Contains(New Point((pt.X), (pt.Y)))
+            Me.mouseHoverBtnStore_ = EndRectStore.Contains(pt)
             ' Repaints only while one of the two buttons is hovered. Clearing on exit is done in
             ' OnMouseLeave.
             If ((Me.mouseHoverBtnMenu_ OrElse Me.mouseHoverBtnStore_)) Then
@@ -468,7 +468,6 @@ Public Class FormSkinFrameMain
             Me.windowMovingRegion_ = Nothing
         Else
             Dim rectangle As Rectangle = Me.GetTitleRect
-            rectangle.X = rectangle.X
             ' The region covers the whole form size from the title origin, not only the header
             ' height.
             rectangle.Size = Me.Size

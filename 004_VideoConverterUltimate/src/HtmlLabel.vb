@@ -9,7 +9,7 @@ Public Partial Class HtmlLabel
 #Region "Declare"
 
     Private normalLabels As List(Of Label)
-    Private hightLabels As List(Of Label)
+    Private highlightLabels As List(Of Label)
 
 #End Region
 
@@ -56,13 +56,13 @@ Public Partial Class HtmlLabel
 
     End Sub
 
-    Private Function CreateLable(ByVal str As String, ByVal hight As Boolean) As Label
+    Private Function CreateLable(ByVal str As String, ByVal highlight As Boolean) As Label
 
         Dim lable As New Label
         lable.Text = str
         lable.TextAlign = ContentAlignment.MiddleCenter
 
-        If hight Then
+        If highlight Then
             lable.ForeColor = Me.highlightForeColor_
         Else
             lable.ForeColor = Me.normalForeColor_
@@ -74,21 +74,21 @@ Public Partial Class HtmlLabel
     ''' <summary>
     ''' Each call rebuilds both lists, and a Nothing array counts as empty.
     ''' </summary>
-    Sub SetTexts(ByVal normalTexts() As String, ByVal hightTexts() As String)
+    Sub SetTexts(ByVal normalTexts() As String, ByVal highlightTexts() As String)
 
         If Me.normalLabels IsNot Nothing Then
             For Each lable As Label In Me.normalLabels
                 lable.Dispose()
             Next
         End If
-        If Me.hightLabels IsNot Nothing Then
-            For Each lable As Label In Me.hightLabels
+        If Me.highlightLabels IsNot Nothing Then
+            For Each lable As Label In Me.highlightLabels
                 lable.Dispose()
             Next
         End If
 
         Me.normalLabels = New List(Of Label)
-        Me.hightLabels = New List(Of Label)
+        Me.highlightLabels = New List(Of Label)
 
         If normalTexts IsNot Nothing Then
 
@@ -97,9 +97,9 @@ Public Partial Class HtmlLabel
             Next
 
         End If
-        If hightTexts IsNot Nothing Then
-            For Each str As String In hightTexts
-                Me.hightLabels.Add(Me.CreateLable(str, True))
+        If highlightTexts IsNot Nothing Then
+            For Each str As String In highlightTexts
+                Me.highlightLabels.Add(Me.CreateLable(str, True))
             Next
 
         End If
@@ -110,30 +110,30 @@ Public Partial Class HtmlLabel
     Private Sub UpdateLayout()
         Me.Controls.Clear()
         ' Guards the division below against zero labels and leaves the control empty.
-        If normalLabels.Count + hightLabels.Count = 0 Then
+        If normalLabels.Count + highlightLabels.Count = 0 Then
             Exit Sub
         End If
         ' The labels share 100 pixels, not the client width. With 3 labels each gets 33.33, which
         ' Size rounds to 33, so the row ends at 99.
-        Dim lableWidth As Single = 100 / (normalLabels.Count + hightLabels.Count)
+        Dim lableWidth As Single = 100 / (normalLabels.Count + highlightLabels.Count)
 
 
-        Dim next_ As Integer = 0
+        Dim nextLeft As Integer = 0
 
         ' Plain words are always placed first, then the highlighted ones, each starting at the
         ' previous label's right edge.
         For Each lable As Label In Me.normalLabels
             lable.Parent = Me
-            lable.Location = New Point(next_, 0)
+            lable.Location = New Point(nextLeft, 0)
             lable.Size = New Size(lableWidth, Me.ClientSize.Height)
-            next_ = lable.Right
+            nextLeft = lable.Right
         Next
 
-        For Each lable As Label In Me.hightLabels
+        For Each lable As Label In Me.highlightLabels
             lable.Parent = Me
-            lable.Location = New Point(next_, 0)
+            lable.Location = New Point(nextLeft, 0)
             lable.Size = New Size(lableWidth, Me.ClientSize.Height)
-            next_ = lable.Right
+            nextLeft = lable.Right
         Next
 
 

@@ -84,17 +84,17 @@ Public Class ImageDropDownButton
         ' y0 = (26 - 5) \ 2 = 10.
         Dim x0 As Single = (Me.Width - arrowSize.Width) \ 2
         Dim y0 As Single = (Me.Height - arrowSize.Height) \ 2
-        Dim pointArr1 As PointF() = {New PointF(x0, y0), New PointF(x0 + arrowSize.Width, y0), New PointF(x0 + arrowSize.Width / 2, y0 + arrowSize.Height)}
+        Dim downArrow As PointF() = {New PointF(x0, y0), New PointF(x0 + arrowSize.Width, y0), New PointF(x0 + arrowSize.Width / 2, y0 + arrowSize.Height)}
         ' The pressed arrow keeps the same top edge but puts its tip above it, so the arrow flips
         ' upward while held.
-        Dim pointArr2 As PointF() = {New PointF(x0, y0), New PointF(x0 + arrowSize.Width, y0), New PointF(x0 + arrowSize.Width / 2, y0 - arrowSize.Height)}
+        Dim upArrow As PointF() = {New PointF(x0, y0), New PointF(x0 + arrowSize.Width, y0), New PointF(x0 + arrowSize.Width / 2, y0 - arrowSize.Height)}
 
         Using arrow As GraphicsPath = New GraphicsPath()
 
             If Me.MouseIsDown Then
-                arrow.AddPolygon(pointArr2)
+                arrow.AddPolygon(upArrow)
             Else
-                arrow.AddPolygon(pointArr1)
+                arrow.AddPolygon(downArrow)
             End If
 
             graphics.FillPath(Brushes.Black, arrow)

@@ -28,12 +28,11 @@ Public Class LabelRtf
 #Region " Win32 API "
 
 
-#Region " WM_ENTER message "
+#Region " WM_SETFOCUS message "
 
     ''' <summary>
-    ''' Both constants equal &amp;H7, so the WM_ENTER case handles the focus message.
+    ''' The focus message, handled in WndProc.
     ''' </summary>
-    Private Const WM_ENTER As Integer = &H7
     Private Const WM_SETFOCUS As Integer = &H7
 
 #End Region
@@ -178,7 +177,7 @@ Public Class LabelRtf
         Select Case m.Msg
 
             ' The message never reaches the base class, so the default focus handling is skipped.
-            Case WM_ENTER
+            Case WM_SETFOCUS
                 'Cancel the default behavior, when the control gets focus and make focus on control without scroll
                 SetFocus()
 
@@ -203,7 +202,7 @@ Public Class LabelRtf
                     MyBase.WndProc(m)
 
                     'SetScrollPos combined with the preceding
-                    If msgfltr.msg <> WM_MOUSEMOVE OrElse msgfltr.wParam <> CType(1, IntPtr) OrElse msgfltr.lParam.ToInt64 < 0 OrElse msgfltr.lParam.ToInt64 > CType(65535, Long) Then
+                    If msgfltr.msg <> WM_MOUSEMOVE OrElse msgfltr.wParam <> CType(1, IntPtr) OrElse msgfltr.lParam.ToInt64 < 0 OrElse msgfltr.lParam.ToInt64 > 65535L Then
                         SendMessage(Handle, &H114, New IntPtr((pt.X << 16) Or 4), IntPtr.Zero)
                         SendMessage(Handle, &H115, New IntPtr((pt.Y << 16) Or 4), IntPtr.Zero)
                     End If

@@ -138,7 +138,7 @@ Public Class RoundDropDownList
 
         If MyBase.ShowRoundBG = True Then
             e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
-            Dim BgBrush1 As System.Drawing.Brush = New SolidBrush(Me.BackColor)
+            Dim backBrush As System.Drawing.Brush = New SolidBrush(Me.BackColor)
             Dim bgPen As Pen
 
             ' Fills the whole client area with the parent's back color so the corners outside the
@@ -151,8 +151,8 @@ Public Class RoundDropDownList
             bgPen = normalBorderPen1
 
             Using bgPath = MyBase.RoundBG(New System.Drawing.Rectangle(0, 0, MyBase.Width - 1, MyBase.Height - 1), MyBase.RoundRectRadius)
-                e.Graphics.FillPath(BgBrush1, bgPath)
-                BgBrush1.Dispose()
+                e.Graphics.FillPath(backBrush, bgPath)
+                backBrush.Dispose()
                 e.Graphics.DrawPath(bgPen, bgPath)
             End Using
 

@@ -4,11 +4,10 @@ Public Class ShareTo
     Private Shared s_log As ILog = LogManager.GetLogger("ShareTo")
 
     ''' <summary>
-    ''' ReturnStr is never assigned, so this always returns Nothing.
+    ''' This always returns Nothing.
     ''' </summary>
     Private Shared Function GetShareUrl(ByVal shareName, ByVal appText, ByVal appUrl) As String
-        Dim ReturnStr As String
-        Return ReturnStr
+        Return Nothing
     End Function
 
     Public Sub Share(ByVal appName As String, ByVal appUrl As String)

@@ -78,15 +78,15 @@ Public Class SubConvertItem
     ''' 0.5 gives "~512.00 KB" and 2048 gives "~2.00 GB".
     ''' </summary>
     Public Function GetOutPutSizeString(ByVal len As Double) As String
-        Dim tmpName As String
+        Dim sizeText As String
         If len < 1 Then
-            tmpName = (len * 1024).ToString("0.00") & " KB"
+            sizeText = (len * 1024).ToString("0.00") & " KB"
         ElseIf len < 1024 Then
-            tmpName = len.ToString("0.00") & " MB"
+            sizeText = len.ToString("0.00") & " MB"
         Else
-            tmpName = (len / 1024).ToString("0.00") & " GB"
+            sizeText = (len / 1024).ToString("0.00") & " GB"
         End If
-        Return "~" & tmpName
+        Return "~" & sizeText
     End Function
     Protected Overrides Sub OnPaintBackground(ByVal e As System.Windows.Forms.PaintEventArgs)
         MyBase.OnPaintBackground(e)

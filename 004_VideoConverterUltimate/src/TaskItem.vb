@@ -191,13 +191,13 @@ Public Class TaskItem
     End Function
 
     Public Shared Function CheckMediaInfo(filePath As String) As Boolean
-        Dim converTask As ConvertTask = Nothing
+        Dim probe As ConvertTask = Nothing
         Try
-            converTask = New ConvertTask(filePath)
+            probe = New ConvertTask(filePath)
         Catch ex As InvalidDataException
             AnotarLogger.Info("Not media: " & filePath, ex)
         End Try
-        Return IsValidMedia(converTask)
+        Return IsValidMedia(probe)
     End Function
 
     Public Function IsValidMedia() As Boolean

@@ -178,7 +178,7 @@ Partial Public Class ImageVolumeButton
     	Private Set
     		' Removes the slider from any container before switching its display mode.
     		If Me._volumeTip.Parent IsNot Nothing Then
-    			CType(Me._volumeTip.Parent, Control).Controls.Remove(Me._volumeTip)
+    			Me._volumeTip.Parent.Controls.Remove(Me._volumeTip)
     		End If
     		Me._volumeTip.ShowAsForm = False
     	End Set

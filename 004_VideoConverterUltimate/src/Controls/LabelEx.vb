@@ -45,13 +45,13 @@ class LabelEx
 
 	Protected Overrides ReadOnly Property CreateParams() As CreateParams
         Get
-            Dim pams As CreateParams = MyBase.CreateParams
+            Dim cp As CreateParams = MyBase.CreateParams
             If Me.ExStyleTransparent Then
                 ' CreateParams is read when the handle is created, so changing ExStyleTransparent
                 ' afterwards takes effect only after the handle is recreated.
-                pams.ExStyle = pams.ExStyle Or &H20  'ws_ex_transparent
+                cp.ExStyle = cp.ExStyle Or &H20  'ws_ex_transparent
             End If
-            Return pams
+            Return cp
         End Get
     End Property
 
@@ -123,10 +123,10 @@ class LabelEx
                     typeTextRenderer.GetMethod("DrawTextInternal", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static, nothing, New Type() {GetType(Graphics), GetType(String), GetType(Font), GetType(Rectangle), GetType(Color), GetType(TextFormatFlags)}, New Reflection.ParameterModifier() {})
 
                 If fieldInfo IsNot Nothing AndAlso method IsNot Nothing Then
-                    Dim c_defaultPaintingFlags As Integer = CInt(fieldInfo.GetValue(Nothing))
+                    Dim paintingFlags As Integer = CInt(fieldInfo.GetValue(Nothing))
 
 
-                    method.Invoke(Nothing, New Object() {g, Text, Font, Rectangle.Round(rectfText), ForeColor, CType(c_defaultPaintingFlags, TextFormatFlags)})
+                    method.Invoke(Nothing, New Object() {g, Text, Font, Rectangle.Round(rectfText), ForeColor, CType(paintingFlags, TextFormatFlags)})
                 Else
                     g.SetCompatibleString(rectfText, Text, Font, ForeColor, formatString)
                 End If
