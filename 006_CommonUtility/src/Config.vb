@@ -39,13 +39,13 @@ Public Class Config
 
     Public Shared ReadOnly Property MyDocuments As String
         Get
-            Dim di_PF As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal)
+            Dim documentsDir As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal)
 
-            If Not Directory.Exists(di_PF) Then
-                Directory.CreateDirectory(di_PF)
+            If Not Directory.Exists(documentsDir) Then
+                Directory.CreateDirectory(documentsDir)
             End If
 
-            Return di_PF
+            Return documentsDir
         End Get
     End Property
 
@@ -135,8 +135,7 @@ Public Class Config
 
     Public Shared ReadOnly Property CommUtilitiesLogFile As String
         Get
-            Dim retv As String = Path.Combine(UserAppLogDir, AssemblyName & ".log")
-            Return retv
+            Return Path.Combine(UserAppLogDir, AssemblyName & ".log")
         End Get
     End Property
 
@@ -155,8 +154,7 @@ Public Class Config
             ' A new entry is picked at random on each read, so two reads may return different
             ' values.
             Dim ind As Integer = ran.Next(0, aryApi.Length)
-            Dim retv As String = aryApi(ind)
-            Return retv
+            Return aryApi(ind)
         End Get
     End Property
 

@@ -21,16 +21,16 @@ Public Class DirectoryHelper
         For Each entry As String In filenames
             If Not Directory.Exists(entry) Then
                 ' Copy files.
-                Dim currentdir As String = desfolderdir + "\" + entry.Substring(entry.LastIndexOf("\") + 1)
+                Dim destFile As String = desfolderdir + "\" + entry.Substring(entry.LastIndexOf("\") + 1)
                 If Not Directory.Exists(desfolderdir) Then
                     Directory.CreateDirectory(desfolderdir)
                 End If
-                File.Copy(entry, currentdir)
+                File.Copy(entry, destFile)
             Else
                 ' Recurse directories.
-                Dim mySourceDir As String = desfolderdir + "\" + entry.Substring(entry.LastIndexOf("\") + 1)
-                If Not Directory.Exists(mySourceDir) Then
-                    Directory.CreateDirectory(mySourceDir)
+                Dim destSubDir As String = desfolderdir + "\" + entry.Substring(entry.LastIndexOf("\") + 1)
+                If Not Directory.Exists(destSubDir) Then
+                    Directory.CreateDirectory(destSubDir)
                 End If
                 CopyDirectory(entry, desfolderdir)
             End If

@@ -140,7 +140,7 @@ Public Partial Module FileManager
 
         url = DequoteCommandLine(url.Trim(), """"c)
 
-        Dim ie As String = Nothing
+        Dim browserCommand As String = Nothing
         Try
 
             Using regCurUser As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Explorer\AssociativeElements\http")
@@ -152,45 +152,45 @@ Public Partial Module FileManager
                     Using regChoice As RegistryKey = Registry.ClassesRoot.OpenSubKey(Convert.ToString(regCurUser.GetValue("ProgId")) + "\shell\open\command")
 
                         If regChoice IsNot Nothing Then
-                            ie = Convert.ToString(regChoice.GetValue(Nothing))
+                            browserCommand = Convert.ToString(regChoice.GetValue(Nothing))
                         End If
                     End Using
                 End If
             End Using
         Catch
-            ie = Nothing
+            browserCommand = Nothing
         End Try
 
-        If String.IsNullOrEmpty(ie) Then
+        If String.IsNullOrEmpty(browserCommand) Then
             Try
 
                 Using regChoice As RegistryKey = Registry.ClassesRoot.OpenSubKey("HTTP\Shell\open\command")
 
                     If regChoice IsNot Nothing Then
-                        ie = Convert.ToString(regChoice.GetValue(Nothing))
+                        browserCommand = Convert.ToString(regChoice.GetValue(Nothing))
                     End If
                 End Using
             Catch
-                ie = Nothing
+                browserCommand = Nothing
             End Try
         End If
 
-        If String.IsNullOrEmpty(ie) Then
+        If String.IsNullOrEmpty(browserCommand) Then
             Try
 
                 Using regHTML As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Javasoft\DeployXhtmlQuicklaunch\shell\open\command")
 
                     If regHTML IsNot Nothing Then
-                        ie = Convert.ToString(regHTML.GetValue(Nothing))
+                        browserCommand = Convert.ToString(regHTML.GetValue(Nothing))
                     End If
                 End Using
             Catch
-                ie = Nothing
+                browserCommand = Nothing
             End Try
         End If
 
         ' args(0) is taken as the executable, and the remaining pieces become its arguments.
-        Dim args As String() = SplitCommandLine(ie, " "c, """"c)
+        Dim args As String() = SplitCommandLine(browserCommand, " "c, """"c)
 
         If args Is Nothing OrElse args.Length = 0 Then
             Process.Start(url)

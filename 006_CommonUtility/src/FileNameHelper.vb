@@ -27,8 +27,8 @@ Public Class FileNameHelper
     ''' 根据PATTERN来设置值
     ''' </summary>
     Private Shared Function GetFileNameFromPattern() As String
-        Dim file As [String] = Pattern, y As Integer, m As Integer, d As Integer, h As Integer
-        Dim min As Integer, s As Integer, sc As Integer
+        Dim file As [String] = Pattern, y As Integer
+        Dim counter As Integer
 
         Dim pY As Boolean = False, pM As Boolean = False, pD As Boolean = False, pH As Boolean = False
         Dim pMin As Boolean = False, pS As Boolean = False, pSe As Boolean = False
@@ -57,31 +57,31 @@ Public Class FileNameHelper
             End If
             i += 1
         Loop While i < file.Length - 1
-        Dim t_time As DateTime = DateTime.Now
+        Dim now As DateTime = DateTime.Now
         If pY Then
-            y = t_time.Year
+            y = now.Year
             file = file.Replace("%Y", y.ToString())
         End If
         If pM Then
-            file = file.Replace("%M", [String].Format("{0:00}", t_time.Month))
+            file = file.Replace("%M", [String].Format("{0:00}", now.Month))
         End If
         If pD Then
-            file = file.Replace("%D", [String].Format("{0:00}", t_time.Day))
+            file = file.Replace("%D", [String].Format("{0:00}", now.Day))
         End If
         If pH Then
-            file = file.Replace("%h", [String].Format("{0:00}", t_time.Hour))
+            file = file.Replace("%h", [String].Format("{0:00}", now.Hour))
         End If
         If pMin Then
-            file = file.Replace("%m", [String].Format("{0:00}", t_time.Minute))
+            file = file.Replace("%m", [String].Format("{0:00}", now.Minute))
         End If
         If pS Then
-            file = file.Replace("%s", [String].Format("{0:00}", t_time.Second))
+            file = file.Replace("%s", [String].Format("{0:00}", now.Second))
         End If
         ' The counter advances only when %c is present, and every %c in the pattern receives
         ' the same value.
         If pSe Then
-            sc = [Next]()
-            file = file.Replace("%c", sc.ToString())
+            counter = [Next]()
+            file = file.Replace("%c", counter.ToString())
         End If
         Return file
     End Function
@@ -90,8 +90,8 @@ Public Class FileNameHelper
     ''' Produces 14 digits in year, month, day, hour, minute, second order, with no separators.
     ''' </summary>
     Private Shared Function GetFileNameFromTime() As String
-        Dim t_time As DateTime = DateTime.Now
-        Return [String].Format("{0:0000}{1:00}{2:00}{3:00}{4:00}{5:00}", t_time.Year, t_time.Month, t_time.Day, t_time.Hour, t_time.Minute, t_time.Second)
+        Dim now As DateTime = DateTime.Now
+        Return [String].Format("{0:0000}{1:00}{2:00}{3:00}{4:00}{5:00}", now.Year, now.Month, now.Day, now.Hour, now.Minute, now.Second)
     End Function
 
 
@@ -135,14 +135,14 @@ Public Class FileNameHelper
     Public Shared Function GetFileNameFromTime([time] As DateTimeOffset, unique As Boolean) As String
         ' Produces 17 digits including milliseconds. With unique set, the counter is appended
         ' at its natural width, for example "...123" plus "5".
-        Dim t_result As [String] = [String].Format("{0:0000}{1:00}{2:00}{3:00}{4:00}{5:00}{6:000}", [time].Year, [time].Month, [time].Day, [time].Hour, [time].Minute, [time].Second,
+        Dim name As [String] = [String].Format("{0:0000}{1:00}{2:00}{3:00}{4:00}{5:00}{6:000}", [time].Year, [time].Month, [time].Day, [time].Hour, [time].Minute, [time].Second,
             [time].Millisecond)
         If Not unique Then
-            Return t_result
+            Return name
         End If
         Dim k As Integer = [Next]()
-        t_result &= k.ToString()
-        Return t_result
+        name &= k.ToString()
+        Return name
     End Function
 
     ''' <summary>
@@ -151,12 +151,12 @@ Public Class FileNameHelper
     ''' </summary>
     Private Shared Function [Next]() As Integer
         SyncLock syncObj
-            lastTickCount += 1
-            Return lastTickCount
+            lastSequenceNumber += 1
+            Return lastSequenceNumber
         End SyncLock
     End Function
 
-    Private Shared lastTickCount As Integer = 0
+    Private Shared lastSequenceNumber As Integer = 0
 
     Private Shared syncObj As New Object()
 

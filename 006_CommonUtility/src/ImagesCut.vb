@@ -15,11 +15,11 @@ Public Class ImagesCut
     Public Shared Function ImageCut(ByVal Temp As Bitmap, ByVal EImage As RElement) As System.Drawing.Image
         ' A zero or negative size returns Nothing before any bitmap is allocated.
         If EImage.Width <= 0 OrElse EImage.Height <= 0 Then Return Nothing
-        Dim Oimg As Bitmap
-        CImg(Oimg, Temp, EImage.left, EImage.Top, EImage.Width, EImage.Height)
-        Return Oimg
+        Dim cropped As Bitmap
+        CropImage(cropped, Temp, EImage.left, EImage.Top, EImage.Width, EImage.Height)
+        Return cropped
     End Function
-    Private Shared Sub CImg(ByRef Nimg As Bitmap, ByVal OImg As Bitmap, ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer)
+    Private Shared Sub CropImage(ByRef Nimg As Bitmap, ByVal OImg As Bitmap, ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer)
         If OImg Is Nothing Then
             Nimg = Nothing
             Exit Sub

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 
 Public Module ScreenHelper
 
-    Private allScreenLeft As Int32 = 0
+    Private cachedScreenCount As Int32 = 0
     Private allScreenBounds As Rectangle = Rectangle.Empty
 
     ' 将一个点从屏幕坐标转换到全部屏幕客户区坐标  
@@ -36,9 +36,9 @@ Public Module ScreenHelper
 
     ' 获取屏幕边界  
     Public Function GetAllScreenBounds() As Rectangle
-        ' The cached union is reused only when the screen count equals allScreenLeft and a union
+        ' The cached union is reused only when the screen count equals cachedScreenCount and a union
         ' has already been stored.
-        If allScreenLeft = Screen.AllScreens.Length AndAlso allScreenBounds <> Rectangle.Empty Then
+        If cachedScreenCount = Screen.AllScreens.Length AndAlso allScreenBounds <> Rectangle.Empty Then
             Return allScreenBounds
         Else
             ' Starting from Rectangle.Empty keeps (0,0) inside the union; screens at

@@ -53,7 +53,7 @@ Public Module TextFile
         If Not File.Exists(tempFilePath) Then
             File.Create(tempFilePath).Close()
         End If
-        Dim fs As FileStream = New FileStream(tempFilePath.ToString(), FileMode.Create)
+        Dim fs As FileStream = New FileStream(tempFilePath, FileMode.Create)
         Dim sw As StreamWriter = New StreamWriter(fs, System.Text.Encoding.Unicode)
         sw.Write(password)
         sw.Flush()

@@ -25,9 +25,9 @@ Public Module CryptoString
                     decryptor As ICryptoTransform = rijndael.CreateDecryptor(byte_Key, byte_Vector), _
                     csDecrypt As CryptoStream = New CryptoStream(msDecrypt, decryptor, CryptoStreamMode.Read)
 
-                    Dim cipheredBytes As Byte() = New Byte(encryptedBytes.Length - 1) {}
-                    csDecrypt.Read(cipheredBytes, 0, cipheredBytes.Length)
-                    decrypted = System.Text.Encoding.ASCII.GetString(cipheredBytes)
+                    Dim plainBytes As Byte() = New Byte(encryptedBytes.Length - 1) {}
+                    csDecrypt.Read(plainBytes, 0, plainBytes.Length)
+                    decrypted = System.Text.Encoding.ASCII.GetString(plainBytes)
 
                     ' from http://msdn.microsoft.com/en-us/library/awbftdfh(v=vs.110).aspx
                     Dim terminator As Integer = decrypted.IndexOf(ChrW(0))
@@ -53,15 +53,15 @@ Public Module CryptoString
     Friend Function Enctrypt(str As String, key As Byte()) As String
         Try
             Dim byteInput As Byte() = System.Text.Encoding.ASCII.GetBytes(str)
-            Using sm As MemoryStream = New MemoryStream((byteInput.Length)), _
-                cryptsm As RijndaelManaged = New RijndaelManaged(), _
-                encryptor As ICryptoTransform = cryptsm.CreateEncryptor(key, byte_Vector), _
-                cs As CryptoStream = New CryptoStream(sm, encryptor, CryptoStreamMode.Write)
+            Using output As MemoryStream = New MemoryStream((byteInput.Length)), _
+                rijndael As RijndaelManaged = New RijndaelManaged(), _
+                encryptor As ICryptoTransform = rijndael.CreateEncryptor(key, byte_Vector), _
+                cs As CryptoStream = New CryptoStream(output, encryptor, CryptoStreamMode.Write)
 
                 cs.Write(byteInput, 0, byteInput.Length)
                 cs.FlushFinalBlock()
 
-                Return Convert.ToBase64String(sm.ToArray())
+                Return Convert.ToBase64String(output.ToArray())
             End Using
         Catch e As Exception
             log.ErrorFormat("parameter decrypted fail {0}", e.Message)

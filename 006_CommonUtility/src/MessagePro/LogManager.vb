@@ -50,19 +50,18 @@ Public Class LogManager
             Return False
         End If
 
-        Dim s As String = str
         Select Case it
             Case InfoType.DEBUG
                 ' DEBUG lines are dropped unless IsDebug is set, and the method still returns
                 ' True.
                 If Not LogManager.IsDebug Then Exit Select
-                System.Diagnostics.Trace.WriteLine("[DEBUG] " + s)
+                System.Diagnostics.Trace.WriteLine("[DEBUG] " + str)
             Case InfoType.INFO
-                System.Diagnostics.Trace.WriteLine("[INFO] " + s)
+                System.Diagnostics.Trace.WriteLine("[INFO] " + str)
             Case InfoType.WARNING
-                System.Diagnostics.Trace.WriteLine("[WARNING] " + s)
+                System.Diagnostics.Trace.WriteLine("[WARNING] " + str)
             Case InfoType.ERROR
-                System.Diagnostics.Trace.WriteLine("[ERROR] " + s)
+                System.Diagnostics.Trace.WriteLine("[ERROR] " + str)
         End Select
 
         Return True

@@ -7,44 +7,44 @@ Friend Module SystemInfo
 
     <MethodImpl(MethodImplOptions.NoInlining)> _
     Public Function FormatByteSize(bytes As Double) As String
-        Dim S As String = Nothing
+        Dim text As String = Nothing
 
         If Not (bytes >= Double.MinValue) Then
-            S = "Greater than a Tera byte"
+            text = "Greater than a Tera byte"
         ElseIf bytes <= 1024 Then
-            S = [String].Format("{0:N} bytes", bytes)
+            text = [String].Format("{0:N} bytes", bytes)
         ElseIf bytes <= 1024 * 1024 Then
-            S = [String].Format("{0:N} Kb", bytes / 1024)
+            text = [String].Format("{0:N} Kb", bytes / 1024)
         ElseIf bytes <= 1024 * 1024 * 1024 Then
-            S = [String].Format("{0:N} Mb", bytes / 1024 / 1024)
+            text = [String].Format("{0:N} Mb", bytes / 1024 / 1024)
         ElseIf bytes <= 1024.0 * 1024 * 1024 * 1024 Then
-            S = [String].Format("{0:N} Gb", bytes / 1024 / 1024 / 1024)
+            text = [String].Format("{0:N} Gb", bytes / 1024 / 1024 / 1024)
         Else
-            S = [String].Format("{0:N} Tb", bytes / 1024 / 1024 / 1024 / 1024)
+            text = [String].Format("{0:N} Tb", bytes / 1024 / 1024 / 1024 / 1024)
         End If
 
-        Return S
+        Return text
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining)> _
     Public Function GetWindowsVersion() As SystemVersion
-        Dim major As Integer = 0, minor1 As Integer = 0, minor2 As Integer = 0, sp As Integer = 0
+        Dim major As Integer = 0, minor As Integer = 0
         Dim ver As SystemVersion = SystemVersion.UnKnown
         Dim Env As OperatingSystem = Environment.OSVersion
         Select Case Env.Platform
             Case PlatformID.Win32S
                 ver = SystemVersion.Win32S
             Case PlatformID.Win32Windows
-                sp = Env.Version.Minor
+                minor = Env.Version.Minor
                 ' Minor numbers of a Win32Windows version other than 0, 10 and 90 leave the result
                 ' as UnKnown.
-                If sp = 0 Then
+                If minor = 0 Then
                     ver = SystemVersion.Win95
                 Else
-                    If sp = 10 Then
+                    If minor = 10 Then
                         ver = SystemVersion.Win98
                     Else
-                        If sp = 90 Then
+                        If minor = 90 Then
                             ver = SystemVersion.WinMe
                         End If
                     End If
@@ -58,16 +58,16 @@ Friend Module SystemInfo
                     Case 4
                         ver = SystemVersion.NT40
                     Case 5
-                        minor1 = Env.Version.Minor
-                        If minor1 = 0 Then
+                        minor = Env.Version.Minor
+                        If minor = 0 Then
                             ver = SystemVersion.Win2000
                         Else
                             ' Any 5.x version with a nonzero minor number maps to XP.
                             ver = SystemVersion.XP
                         End If
                     Case 6
-                        minor2 = Env.Version.Minor
-                        Select Case minor2
+                        minor = Env.Version.Minor
+                        Select Case minor
                             Case 0
                                 ver = SystemVersion.Vista
                             Case 1

@@ -40,15 +40,15 @@ Namespace Systems
         End Function
 
         Private Sub ADBShellPoweroff()
-            Using Exep As New Process()
-                Exep.StartInfo.FileName = "adb.exe"
-                Exep.StartInfo.Arguments = "shell reboot -p"
-                Exep.StartInfo.CreateNoWindow = True
-                Exep.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
-                Exep.Start()
+            Using adb As New Process()
+                adb.StartInfo.FileName = "adb.exe"
+                adb.StartInfo.Arguments = "shell reboot -p"
+                adb.StartInfo.CreateNoWindow = True
+                adb.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
+                adb.Start()
                 ' Blocks the calling thread until adb exits; a missing adb.exe throws from Start, and
                 ' Shutdown logs it.
-                Exep.WaitForExit()
+                adb.WaitForExit()
             End Using
         End Sub
 

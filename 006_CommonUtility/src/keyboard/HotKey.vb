@@ -66,24 +66,24 @@ Namespace keyboard
         ''' Control and Alt together.
         ''' </summary>
         Public Function GetHotkeyModifiersFromString(modifiersString As String) As Windows.Forms.Keys
-            Dim i_modifier As Keys = Keys.None
+            Dim modifierKeys As Keys = Keys.None
             If Not String.IsNullOrEmpty(modifiersString) Then
                 'modifiers 
                 If modifiersString.ToLower.Contains("alt") Then
-                    i_modifier = i_modifier Or Keys.Alt
+                    modifierKeys = modifierKeys Or Keys.Alt
                 End If
                 If modifiersString.ToLower.Contains("ctrl") Then
-                    i_modifier = i_modifier Or Keys.Control
+                    modifierKeys = modifierKeys Or Keys.Control
                 End If
                 If modifiersString.ToLower.Contains("shift") Then
-                    i_modifier = i_modifier Or Keys.Shift
+                    modifierKeys = modifierKeys Or Keys.Shift
                 End If
                 'win key preseed will block other application
                 If modifiersString.ToLower.Contains("win") Then
-                    i_modifier = i_modifier Or Keys.LWin
+                    modifierKeys = modifierKeys Or Keys.LWin
                 End If
             End If
-            Return i_modifier
+            Return modifierKeys
         End Function
 
         ''' <summary>
@@ -115,30 +115,30 @@ Namespace keyboard
             '        MOD_ALT        (0x0001) ,
             '        MOD_CONTROL (0x0002) ,
             '        MOD_SHIFT      (0x0004) ,   
-            Dim i_modifier As UInteger = 0
+            Dim nativeModifiers As UInteger = 0
             'ALT+CTRL 
             If (modifiers And Keys.Alt) > 0 Then
-                i_modifier = i_modifier Or &H1
+                nativeModifiers = nativeModifiers Or &H1
             End If
             If (modifiers And Keys.Control) > 0 Then
-                i_modifier = i_modifier Or &H2
+                nativeModifiers = nativeModifiers Or &H2
             End If
             If (modifiers And Keys.Shift) > 0 Then
-                i_modifier = i_modifier Or &H4
+                nativeModifiers = nativeModifiers Or &H4
             End If
             'win key preseed will block other application
             If (modifiers And Keys.KeyCode) = Keys.LWin OrElse (modifiers And Keys.KeyCode) = Keys.RWin Then
-                i_modifier = i_modifier Or &H8
+                nativeModifiers = nativeModifiers Or &H8
             End If
 
 
             ' The low bits of Keys are the virtual-key code that the system expects for the key.
-            If Not User32.RegisterHotKey(regWin, registeredKeyNum, i_modifier, CUInt(key)) Then
+            If Not User32.RegisterHotKey(regWin, registeredKeyNum, nativeModifiers, CUInt(key)) Then
                 Logger.WarnFormat("can not register key [{0}] [{1}]", modifiers, key)
                 Return False
             End If
 
-            Logger.DebugFormat("succeed register key [{0}] [{1}] [{2}]", regWin.ToString(), i_modifier.ToString(), key.ToString())
+            Logger.DebugFormat("succeed register key [{0}] [{1}] [{2}]", regWin.ToString(), nativeModifiers.ToString(), key.ToString())
             ' The handler is stored only after the system accepts the key, so every stored id has
             ' a live registration to unregister.
             keyHandlerList.Add(registeredKeyNum, handler)
