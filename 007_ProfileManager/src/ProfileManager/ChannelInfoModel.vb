@@ -30,9 +30,9 @@ Public Class ChannelInfo : Implements IEquatable(Of ChannelInfo)
                 .IgnoreWhitespace = True, .CloseInput = True})
                 ' If the root is some other type, TryCast gives Nothing and Channels stays
                 ' Nothing.
-                Dim comp As XmlProfiles = TryCast(New XmlSerializer(GetType(XmlProfiles)).Deserialize(xr), XmlProfiles)
-                If comp IsNot Nothing Then
-                    Channels = comp.Channels
+                Dim loaded As XmlProfiles = TryCast(New XmlSerializer(GetType(XmlProfiles)).Deserialize(xr), XmlProfiles)
+                If loaded IsNot Nothing Then
+                    Channels = loaded.Channels
                 End If
             End Using
         Catch
@@ -95,9 +95,9 @@ Public Class CodecInfo : Implements IEquatable(Of CodecInfo)
         Try
             Using xr As XmlReader = XmlReader.Create(New StringReader(Documents.profile), New XmlReaderSettings() With {.IgnoreComments = True,
                 .IgnoreWhitespace = True, .CloseInput = True})
-                Dim comp As XmlProfiles = TryCast(New XmlSerializer(GetType(XmlProfiles)).Deserialize(xr), XmlProfiles)
-                If comp IsNot Nothing Then
-                    Codecs = comp.Codecs
+                Dim loaded As XmlProfiles = TryCast(New XmlSerializer(GetType(XmlProfiles)).Deserialize(xr), XmlProfiles)
+                If loaded IsNot Nothing Then
+                    Codecs = loaded.Codecs
                 End If
             End Using
         Catch

@@ -35,7 +35,7 @@ Public Class Form1
                     ChannelInfo.Channels = p.Channels
                     ' Only the first profile is taken. A missing or empty list leaves CurProfile
                     ' Nothing, so the default below applies.
-                    If p.Profiles IsNot Nothing AndAlso p.Profiles.Length <> 0 Then CurProfile = DirectCast(p.Profiles(0), Profile)
+                    If p.Profiles IsNot Nothing AndAlso p.Profiles.Length <> 0 Then CurProfile = p.Profiles(0)
                 End If
             End Using
         Catch ex As Exception

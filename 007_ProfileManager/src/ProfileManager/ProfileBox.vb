@@ -47,14 +47,14 @@ Public Class ProfileBox
         xsettings.IgnoreWhitespace = True
         xsettings.CloseInput = True
         Using xr As XmlReader = XmlReader.Create(sr, xsettings)
-            Dim pl As XmlSerializer = New XmlSerializer(GetType(XmlProfiles))
-            Dim nProfiles As XmlProfiles = TryCast(pl.Deserialize(xr), XmlProfiles)
+            Dim serializer As XmlSerializer = New XmlSerializer(GetType(XmlProfiles))
+            Dim loaded As XmlProfiles = TryCast(serializer.Deserialize(xr), XmlProfiles)
             ' If deserialization yields nothing, Profiles stays Nothing and every filter shows an
             ' empty list, while the shared codec and channel tables keep their old values.
-            If nProfiles IsNot Nothing Then
-                CodecInfo.Codecs = nProfiles.Codecs
-                ChannelInfo.Channels = nProfiles.Channels
-                Me.Profiles = nProfiles.Profiles
+            If loaded IsNot Nothing Then
+                CodecInfo.Codecs = loaded.Codecs
+                ChannelInfo.Channels = loaded.Channels
+                Me.Profiles = loaded.Profiles
             End If
         End Using
 
@@ -89,7 +89,7 @@ Public Class ProfileBox
 
     End Sub
 
-    Private Sub ProfileBox_MouseWheel(sender As Object, e As MouseEventArgs) Handles listPreset.MouseWheel
+    Private Sub listPreset_MouseWheel(sender As Object, e As MouseEventArgs) Handles listPreset.MouseWheel
         If listProfile.CanFocus AndAlso Not listProfile.ContainsFocus Then
             ' Converts the wheel position from the sender list to this control's client
             ' coordinates before testing it against listProfile.
@@ -162,9 +162,9 @@ Public Class ProfileBox
 
         Try
             ' Profiles is Nothing when loading failed, and the list then gets Nothing.
-            Dim fPresetInfos As Profile() = If((Profiles Is Nothing), Nothing, Profiles.Where(Function(p) p.Type = Profile.FormatType.Video).ToArray())
+            Dim filteredProfiles As Profile() = If((Profiles Is Nothing), Nothing, Profiles.Where(Function(p) p.Type = Profile.FormatType.Video).ToArray())
 
-            listProfile.Items = fPresetInfos
+            listProfile.Items = filteredProfiles
             If listProfile.CanFocus AndAlso Not listProfile.ContainsFocus Then
                 listProfile.Focus()
             End If
@@ -192,9 +192,9 @@ Public Class ProfileBox
     End Sub
 
     Private Sub btnAudio_Click(sender As Object, e As EventArgs) Handles btnAudio.Click
-        Dim fPresetInfos As Profile() = If((Profiles Is Nothing), Nothing, Profiles.Where(Function(p) p.Type = Profile.FormatType.Audio).ToArray())
+        Dim filteredProfiles As Profile() = If((Profiles Is Nothing), Nothing, Profiles.Where(Function(p) p.Type = Profile.FormatType.Audio).ToArray())
 
-        listProfile.Items = fPresetInfos
+        listProfile.Items = filteredProfiles
         If listProfile.CanFocus AndAlso Not listProfile.ContainsFocus Then
             listProfile.Focus()
         End If
@@ -210,9 +210,9 @@ Public Class ProfileBox
 
     Private Sub btnDevice_Click(sender As Object, e As EventArgs) Handles btnDevice.Click
 
-        Dim fPresetInfos As Profile() = If((Profiles Is Nothing), Nothing, Profiles.Where(Function(p) p.Type = Profile.FormatType.Device).ToArray())
+        Dim filteredProfiles As Profile() = If((Profiles Is Nothing), Nothing, Profiles.Where(Function(p) p.Type = Profile.FormatType.Device).ToArray())
 
-        listProfile.Items = fPresetInfos
+        listProfile.Items = filteredProfiles
         If listProfile.CanFocus AndAlso Not listProfile.ContainsFocus Then
             listProfile.Focus()
         End If

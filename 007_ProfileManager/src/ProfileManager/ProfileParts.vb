@@ -501,9 +501,9 @@ Namespace ProfileManager
                 settings.CloseInput = True
 
                 Using xmlInput = XmlReader.Create(reader, settings)
-                    Dim obj = TryCast(New XmlSerializer(GetType(XmlCharset)).Deserialize(xmlInput), XmlCharset)
-                    If obj IsNot Nothing Then
-                        CharSets = obj.CharSets
+                    Dim charsetList = TryCast(New XmlSerializer(GetType(XmlCharset)).Deserialize(xmlInput), XmlCharset)
+                    If charsetList IsNot Nothing Then
+                        CharSets = charsetList.CharSets
                     End If
                 End Using
             Catch

@@ -171,30 +171,30 @@ Public Class ImageListBoxPreset
 			Dim codecSize As SizeF = g.MeasureString(codecText, args.Font)
 
 			If (args.State And DrawItemState.Selected) = DrawItemState.Selected Then
-				Using b As Brush = New SolidBrush(If(DownBackColor.IsEmpty, NormalBackColor, DownBackColor))
-					g.FillRectangle(b, rect)
+				Using downBackBrush As Brush = New SolidBrush(If(DownBackColor.IsEmpty, NormalBackColor, DownBackColor))
+					g.FillRectangle(downBackBrush, rect)
 				End Using
 
-				Using b2 As Brush = New SolidBrush(If(DownForeColor.IsEmpty, NormalForeColor, DownForeColor))
-					g.DrawString(If([String].IsNullOrEmpty(preset.Key), preset.Name, AppLang.GetLang(preset.Key, "")), Fonts.Font16, b2, rect.Left + 64 * factorX, rect.Top + 14 * factorY)
-					g.DrawString(sizeText, args.Font, b2, rect.Left + 64 * factorX, rect.Top + 42 * factorY)
-					g.DrawString(codecText, args.Font, b2, rect.Right - codecSize.Width - 10 * factorX, rect.Top + 42 * factorY)
+				Using downForeBrush As Brush = New SolidBrush(If(DownForeColor.IsEmpty, NormalForeColor, DownForeColor))
+					g.DrawString(If([String].IsNullOrEmpty(preset.Key), preset.Name, AppLang.GetLang(preset.Key, "")), Fonts.Font16, downForeBrush, rect.Left + 64 * factorX, rect.Top + 14 * factorY)
+					g.DrawString(sizeText, args.Font, downForeBrush, rect.Left + 64 * factorX, rect.Top + 42 * factorY)
+					g.DrawString(codecText, args.Font, downForeBrush, rect.Right - codecSize.Width - 10 * factorX, rect.Top + 42 * factorY)
 				End Using
 			ElseIf (args.State And DrawItemState.HotLight) = DrawItemState.HotLight OrElse args.Index = IndexFromPoint(PointToClient(MousePosition)) Then
-				Using b3 As Brush = New SolidBrush(If(HoverBackColor.IsEmpty, NormalBackColor, HoverBackColor))
-					g.FillRectangle(b3, rect)
+				Using hoverBackBrush As Brush = New SolidBrush(If(HoverBackColor.IsEmpty, NormalBackColor, HoverBackColor))
+					g.FillRectangle(hoverBackBrush, rect)
 				End Using
-				Using b4 As Brush = New SolidBrush(If(HoverForeColor.IsEmpty, NormalForeColor, HoverForeColor))
-					g.DrawString(If([String].IsNullOrEmpty(preset.Key), preset.Name, AppLang.GetLang(preset.Key, "")), Fonts.Font16, b4, rect.Left + 64 * factorX, rect.Top + 14 * factorY)
-					g.DrawString(sizeText, args.Font, b4, rect.Left + 64 * factorX, rect.Top + 42 * factorY)
-					g.DrawString(codecText, args.Font, b4, rect.Right - codecSize.Width - 10 * factorX, rect.Top + 42 * factorY)
+				Using hoverForeBrush As Brush = New SolidBrush(If(HoverForeColor.IsEmpty, NormalForeColor, HoverForeColor))
+					g.DrawString(If([String].IsNullOrEmpty(preset.Key), preset.Name, AppLang.GetLang(preset.Key, "")), Fonts.Font16, hoverForeBrush, rect.Left + 64 * factorX, rect.Top + 14 * factorY)
+					g.DrawString(sizeText, args.Font, hoverForeBrush, rect.Left + 64 * factorX, rect.Top + 42 * factorY)
+					g.DrawString(codecText, args.Font, hoverForeBrush, rect.Right - codecSize.Width - 10 * factorX, rect.Top + 42 * factorY)
 				End Using
 			Else
-				Using b5 As Brush = New SolidBrush(NormalBackColor)
-					g.FillRectangle(b5, rect)
+				Using normalBackBrush As Brush = New SolidBrush(NormalBackColor)
+					g.FillRectangle(normalBackBrush, rect)
 				End Using
 
-				Using b6 As Brush = New SolidBrush(NormalForeColor)
+				Using normalForeBrush As Brush = New SolidBrush(NormalForeColor)
 					Dim preseticon As Image = getPresetCacheIcon(Item, preset.ImageName)
 					g.DrawImageUnscaled(preseticon, CInt((rect.Left + 10 + (48 - preseticon.Width) / 2)), CInt((rect.Top + (ItemHeight - preseticon.Height) / 2)))
 					Using linePen As New Pen(Color.FromArgb(237, 238, 240), 2)
@@ -264,41 +264,41 @@ Public Class ImageListBoxPreset
 			Dim codecSize As SizeF = g.MeasureString(codecText, args.Font)
 
 			If (args.State And DrawItemState.Selected) = DrawItemState.Selected Then
-				Using b As Brush = New SolidBrush(If(DownBackColor.IsEmpty, NormalBackColor, DownBackColor))
-					g.FillRectangle(b, rect)
+				Using downBackBrush As Brush = New SolidBrush(If(DownBackColor.IsEmpty, NormalBackColor, DownBackColor))
+					g.FillRectangle(downBackBrush, rect)
 				End Using
 
-				Using b2 As Brush = New SolidBrush(If(DownForeColor.IsEmpty, NormalForeColor, DownForeColor))
+				Using downForeBrush As Brush = New SolidBrush(If(DownForeColor.IsEmpty, NormalForeColor, DownForeColor))
 					Using titleFont As Font = New Font(Fonts.DefaultFontFamily, 16.0F, GraphicsUnit.Pixel)
 						' A title with a Key is localized, otherwise the preset name is shown as
 						' is.
-						g.DrawString(If([String].IsNullOrEmpty(preset.Key), preset.Name, AppLang.GetLang(preset.Key, "")), titleFont, b2, rect.Left + 64, rect.Top + 14)
+						g.DrawString(If([String].IsNullOrEmpty(preset.Key), preset.Name, AppLang.GetLang(preset.Key, "")), titleFont, downForeBrush, rect.Left + 64, rect.Top + 14)
 					End Using
-					g.DrawString(sizeText, args.Font, b2, rect.Left + 64, rect.Top + 42)
-					g.DrawString(codecText, args.Font, b2, rect.Right - codecSize.Width - 10.0F, rect.Top + 42)
+					g.DrawString(sizeText, args.Font, downForeBrush, rect.Left + 64, rect.Top + 42)
+					g.DrawString(codecText, args.Font, downForeBrush, rect.Right - codecSize.Width - 10.0F, rect.Top + 42)
 				End Using
 			ElseIf (args.State And DrawItemState.HotLight) = DrawItemState.HotLight OrElse args.Index = IndexFromPoint(PointToClient(MousePosition)) Then
-				Using b3 As Brush = New SolidBrush(If(HoverBackColor.IsEmpty, NormalBackColor, HoverBackColor))
-					g.FillRectangle(b3, rect)
+				Using hoverBackBrush As Brush = New SolidBrush(If(HoverBackColor.IsEmpty, NormalBackColor, HoverBackColor))
+					g.FillRectangle(hoverBackBrush, rect)
 				End Using
-				Using b4 As Brush = New SolidBrush(If(HoverForeColor.IsEmpty, NormalForeColor, HoverForeColor))
+				Using hoverForeBrush As Brush = New SolidBrush(If(HoverForeColor.IsEmpty, NormalForeColor, HoverForeColor))
 					Using titleFont As Font = New Font(Fonts.DefaultFontFamily, 16.0F, GraphicsUnit.Pixel)
-						g.DrawString(If([String].IsNullOrEmpty(preset.Key), preset.Name, AppLang.GetLang(preset.Key, "")), titleFont, b4, rect.Left + 64, rect.Top + 14)
+						g.DrawString(If([String].IsNullOrEmpty(preset.Key), preset.Name, AppLang.GetLang(preset.Key, "")), titleFont, hoverForeBrush, rect.Left + 64, rect.Top + 14)
 					End Using
-					g.DrawString(sizeText, args.Font, b4, rect.Left + 64, rect.Top + 42)
-					g.DrawString(codecText, args.Font, b4, rect.Right - codecSize.Width - 10.0F, rect.Top + 42)
+					g.DrawString(sizeText, args.Font, hoverForeBrush, rect.Left + 64, rect.Top + 42)
+					g.DrawString(codecText, args.Font, hoverForeBrush, rect.Right - codecSize.Width - 10.0F, rect.Top + 42)
 				End Using
 			Else
-				Using b5 As Brush = New SolidBrush(NormalBackColor)
-					g.FillRectangle(b5, rect)
+				Using normalBackBrush As Brush = New SolidBrush(NormalBackColor)
+					g.FillRectangle(normalBackBrush, rect)
 				End Using
 
-				Using b6 As Brush = New SolidBrush(NormalForeColor)
+				Using normalForeBrush As Brush = New SolidBrush(NormalForeColor)
 					Using titleFont As Font = New Font(Fonts.DefaultFontFamily, 16.0F, GraphicsUnit.Pixel)
-						g.DrawString(If([String].IsNullOrEmpty(preset.Key), preset.Name, AppLang.GetLang(preset.Key, "")), titleFont, b6, rect.Left + 64, rect.Top + 14)
+						g.DrawString(If([String].IsNullOrEmpty(preset.Key), preset.Name, AppLang.GetLang(preset.Key, "")), titleFont, normalForeBrush, rect.Left + 64, rect.Top + 14)
 					End Using
-					g.DrawString(sizeText, args.Font, b6, rect.Left + 64, rect.Top + 42)
-					g.DrawString(codecText, args.Font, b6, rect.Right - codecSize.Width - 10.0F, rect.Top + 42)
+					g.DrawString(sizeText, args.Font, normalForeBrush, rect.Left + 64, rect.Top + 42)
+					g.DrawString(codecText, args.Font, normalForeBrush, rect.Right - codecSize.Width - 10.0F, rect.Top + 42)
 				End Using
 			End If
 
@@ -434,14 +434,14 @@ Public Class ImageListBoxProfile
 			Dim codecText As [String] = preset.Name
 			Dim codecSize As SizeF = g.MeasureString(codecText, args.Font)
 			If (args.State And DrawItemState.Selected) = DrawItemState.Selected Then
-				Using b As Brush = New SolidBrush(If(DownBackColor.IsEmpty, NormalBackColor, DownBackColor))
-					g.FillRectangle(b, rect)
+				Using downBackBrush As Brush = New SolidBrush(If(DownBackColor.IsEmpty, NormalBackColor, DownBackColor))
+					g.FillRectangle(downBackBrush, rect)
 				End Using
-				Using b2 As Brush = New SolidBrush(If(DownForeColor.IsEmpty, NormalForeColor, DownForeColor))
+				Using downForeBrush As Brush = New SolidBrush(If(DownForeColor.IsEmpty, NormalForeColor, DownForeColor))
 					' The name starts at left+42, to the right of the 24-pixel icon slot, and is
 					' centered vertically. For example, a 14-pixel-high name gets top+18 in a
 					' 50-pixel row.
-					g.DrawString(codecText, args.Font, b2, rect.Left + 42, rect.Top + (ItemHeight - codecSize.Height) / 2)
+					g.DrawString(codecText, args.Font, downForeBrush, rect.Left + 42, rect.Top + (ItemHeight - codecSize.Height) / 2)
 				End Using
 				' Only the selected row shows the arrow, placed 10 pixels from the right edge.
 				g.DrawImageUnscaled(Images.profile_arrow_in, CInt((rect.Right - Images.profile_arrow_in.Width - 10)), CInt((rect.Top + (rect.Height - Images.profile_arrow_in.Height) / 2)))
@@ -452,18 +452,18 @@ Public Class ImageListBoxProfile
 					g.DrawImageUnscaled(Images.profile_info, CInt((rect.Right - Images.profile_info.Width - 30)), CInt((rect.Top + (rect.Height - Images.profile_info.Height) / 2)))
 				End If
 			ElseIf (args.State And DrawItemState.HotLight) = DrawItemState.HotLight OrElse args.Index = IndexFromPoint(PointToClient(MousePosition)) Then
-				Using b3 As Brush = New SolidBrush(If(HoverBackColor.IsEmpty, NormalBackColor, HoverBackColor))
-					g.FillRectangle(b3, rect)
+				Using hoverBackBrush As Brush = New SolidBrush(If(HoverBackColor.IsEmpty, NormalBackColor, HoverBackColor))
+					g.FillRectangle(hoverBackBrush, rect)
 				End Using
-				Using b4 As Brush = New SolidBrush(If(HoverForeColor.IsEmpty, NormalForeColor, HoverForeColor))
-					g.DrawString(codecText, args.Font, b4, rect.Left + 42, rect.Top + (ItemHeight - codecSize.Height) / 2)
+				Using hoverForeBrush As Brush = New SolidBrush(If(HoverForeColor.IsEmpty, NormalForeColor, HoverForeColor))
+					g.DrawString(codecText, args.Font, hoverForeBrush, rect.Left + 42, rect.Top + (ItemHeight - codecSize.Height) / 2)
 				End Using
 			Else
-				Using b5 As Brush = New SolidBrush(NormalBackColor)
-					g.FillRectangle(b5, rect)
+				Using normalBackBrush As Brush = New SolidBrush(NormalBackColor)
+					g.FillRectangle(normalBackBrush, rect)
 				End Using
-				Using b6 As Brush = New SolidBrush(NormalForeColor)
-					g.DrawString(codecText, args.Font, b6, rect.Left + 42, rect.Top + (ItemHeight - codecSize.Height) / 2)
+				Using normalForeBrush As Brush = New SolidBrush(NormalForeColor)
+					g.DrawString(codecText, args.Font, normalForeBrush, rect.Left + 42, rect.Top + (ItemHeight - codecSize.Height) / 2)
 				End Using
 			End If
 
