@@ -1075,7 +1075,6 @@ Public Class GComboBox(Of TItem)
     End Sub
 
     Private Sub OnButtonSizeChanged(sender As Object, args As EventArgs)
-        Text = Text
         Dim textBinding As Binding = BtnBackground.DataBindings("Text")
         If textBinding IsNot Nothing Then
             textBinding.ReadValue()
