@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports VideoConverterUltimate.upgrade
 Imports System.Reactive.Linq
 Imports cms = VideoConverterUltimate.FileOperationHelperManager.ConflictModeState
@@ -80,22 +80,23 @@ Partial Public Class FormPlayer
         If PlayTask IsNot Nothing Then PlayerService.SetPlay(New PlayerComponents(picPlayer), Visible)
     End Sub
 
-    Protected Overrides Sub OnFormClosed(e As FormClosedEventArgs)
+    Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
         If Me.Visible Then
 
-            ' A user close only hides the window and skips the base FormClosed handlers; any other
-            ' close reason closes and raises them.
+            ' A user close only hides the window: it is cancelled here, before it happens, so the
+            ' FormClosing handlers are skipped and no FormClosed follows. Any other close reason
+            ' closes and raises them.
             If Not e.CloseReason = CloseReason.UserClosing Then
-                Me.Close()
-                MyBase.OnFormClosed(e)
+                MyBase.OnFormClosing(e)
             ElseIf Me.Modal Then
                 ' A modal player closes, so that its owner is enabled again.
-                MyBase.OnFormClosed(e)
+                MyBase.OnFormClosing(e)
             Else
+                e.Cancel = True
                 Me.Hide()
             End If
         Else
-            MyBase.OnFormClosed(e)
+            MyBase.OnFormClosing(e)
         End If
 
 

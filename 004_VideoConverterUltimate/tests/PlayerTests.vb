@@ -58,10 +58,10 @@ Public Class PlayerTests
 
     ''' <summary>
     ''' Closed by the user, a modal player ends its dialog, so its owner works again; its play
-    ''' button and time are whole in the grown bar.
+    ''' button and time are whole in the grown bar. A modeless player is only hidden.
     ''' </summary>
     <Fact>
-    Public Sub ModalPlayerClosedByTheUserEndsItsDialog()
+    Public Sub ModalPlayerClosedByTheUserEndsItsDialogAndAModelessOneHides()
         Dim closed = False
         AddHandler _form.FormClosed, Sub() closed = True
         Dim bounds As Rectangle, timeFits As Boolean
@@ -74,6 +74,12 @@ Public Class PlayerTests
         Assert.True(closed)
         Assert.Equal(New Rectangle(232, 42, 35, 35), bounds)
         Assert.True(timeFits)
+        closed = False
+        _form.Show()
+        _form.Close()
+        Assert.False(closed)
+        Assert.False(_form.IsDisposed)
+        Assert.False(_form.Visible)
     End Sub
 
     <Fact>
