@@ -126,11 +126,12 @@ Partial Public Class ConvertPage
     End Sub
 
     Public Sub ClearItems()
-        For Each item In _controlItems
+        For Each item In _items
             RemoveHandler item.Click, AddressOf listItem_Click
             item.Dispose()
         Next
         Controls.Clear()
+        _items.Clear()
         _isClear = True
     End Sub
     Public Sub ClearSubItemsByItem(pli As ConvertItem)
@@ -227,8 +228,8 @@ Partial Public Class ConvertPage
         ' _items is only created here, so AddItem, DeleteItem, MoveItems and SetItemName need this
         ' handler to have run first.
         _items = New List(Of ConvertItem)
-        ' This snapshot of the ConvertItem children is the list that ClearItems and listItem_Click
-        ' walk.
+        ' A snapshot of the ConvertItem children at load; ClearItems and listItem_Click walk
+        ' _items, which also holds the rows added later.
         _controlItems = (From c As Control In Controls.OfType(Of Control).ToList() Where TypeOf c Is ConvertItem).ToList
         ConvertPage_ControlAdded(sender, Nothing)
     End Sub

@@ -186,6 +186,11 @@ Public Class ConvertTests
             Assert.Equal({"x.mp4", "x.mp4(2)", "x.mp4(2)(2)"}, items.Select(Function(i) i.Text))
             ' A row renamed to its own name does not clash with itself.
             Assert.Equal("x.mp4(2)", page.lv_source.SetItemName("x.mp4(2)", items(1)))
+            ' After clearing, the name is free again and the row comes first.
+            page.lv_source.ClearItems()
+            page.lv_source.AddItem(Path.Combine(Folder, "a", "x.mp4"))
+            Assert.Equal("x.mp4", items.Single().Text)
+            Assert.Equal(0, items.Single().Top)
         End Using
     End Sub
 
