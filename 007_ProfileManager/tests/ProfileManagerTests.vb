@@ -97,7 +97,7 @@ Public Class ProfileManagerTests
         Dim font As New FontParam()
         Dim source As New Profile() With {
             .Name = "MP4", .Extension = "mp4", .Type = Profile.FormatType.Device,
-            .Audios = {New ProfileAudio(New ExternalAudioInfo() With {.AudioPath = "a.mp3", .Duration = 42}) With {.Codec = "aac"}},
+            .Audios = {New ProfileAudio(New ExternalAudioInfo() With {.AudioPath = "a.mp3", .Duration = 42}) With {.Codec = "aac", .StreamInfos = {New StreamInfo() With {.Index = 1}}}},
             .Presets = {New ProfilePreset() With {.Name = "HD", .Guid = Guid.NewGuid(), .Video = New ProfileVideo() With {.Codec = "libx264", .Width = "1280"}}},
             .Subtitles = {New ProfileSubtitle(New SubtitleInfo() With {.SubtitlesPath = "a.srt", .CodePage = 65001, .SubtitleParams = font}) With {
                 .StreamInfos = {New StreamInfo() With {.Index = 2, .Language = "eng", .CodecName = "subrip"}}}}}
@@ -106,6 +106,10 @@ Public Class ProfileManagerTests
 
         Assert.Equal(Profile.FormatType.Device, copy.Type)
         Assert.Equal(42, copy.Audios(0).AudioInfo.Duration)
+        ' Copies with equal streams in their own arrays are equal profiles.
+        Assert.Equal(source.Audios(0), copy.Audios(0))
+        Assert.Equal(source.Subtitles(0), copy.Subtitles(0))
+        Assert.Equal(source.Subtitles(0).GetHashCode(), copy.Subtitles(0).GetHashCode())
         Assert.Equal("1280", copy.Presets(0).Video.Width)
         Assert.Equal(source.Presets(0), copy.Presets(0))
         Dim subInfo = copy.Subtitles(0).SubInfo

@@ -99,7 +99,7 @@ Namespace ProfileManager
             ' SampleRate and BitRate are ignored, so profiles that differ only in those compare
             ' equal. GetHashCode uses the same fields and must change with this method.
             Return String.Equals(Codec, other.Codec, StringComparison.OrdinalIgnoreCase) AndAlso _
-                   Object.Equals(StreamInfos, other.StreamInfos) AndAlso _
+                   StructuralComparisons.StructuralEqualityComparer.Equals(StreamInfos, other.StreamInfos) AndAlso _
                    Object.Equals(AudioInfo, other.AudioInfo)
         End Function
 
@@ -122,7 +122,7 @@ Namespace ProfileManager
             End If
             ' Codec is hashed with OrdinalIgnoreCase to match the case-insensitive comparison in
             ' Equals. For example, "AAC" and "aac" give the same hash.
-            Return CInt(((((((CLng(IsNew.GetHashCode()) * 397) Xor (If(Not Codec Is Nothing, StringComparer.OrdinalIgnoreCase.GetHashCode(Codec), 0))) * 397) Xor (If(StreamInfos Is Nothing, 0, StreamInfos.GetHashCode()))) * 397 Xor (If(AudioInfo Is Nothing, 0, AudioInfo.GetHashCode()))) And &H7FFFFFFFL))
+            Return CInt(((((((CLng(IsNew.GetHashCode()) * 397) Xor (If(Not Codec Is Nothing, StringComparer.OrdinalIgnoreCase.GetHashCode(Codec), 0))) * 397) Xor StructuralComparisons.StructuralEqualityComparer.GetHashCode(StreamInfos)) * 397 Xor (If(AudioInfo Is Nothing, 0, AudioInfo.GetHashCode()))) And &H7FFFFFFFL))
         End Function
 
         Public Shared Operator =(ByVal left As ProfileAudio, ByVal right As ProfileAudio) As Boolean
@@ -200,7 +200,7 @@ Namespace ProfileManager
             End If
             If IsNew Then Return True
 
-            Return Object.Equals(StreamInfos, other.StreamInfos) AndAlso _
+            Return StructuralComparisons.StructuralEqualityComparer.Equals(StreamInfos, other.StreamInfos) AndAlso _
                    Object.Equals(SubInfo, other.SubInfo)
         End Function
 
@@ -217,7 +217,7 @@ Namespace ProfileManager
                 Return IsNew.GetHashCode()
             End If
 
-            Return CInt((((CLng(IsNew.GetHashCode()) * 397) Xor If(StreamInfos IsNot Nothing, StreamInfos.GetHashCode(), 0)) * 397 Xor If(SubInfo Is Nothing, 0, SubInfo.GetHashCode())) And &H7FFFFFFFL)
+            Return CInt((((CLng(IsNew.GetHashCode()) * 397) Xor StructuralComparisons.StructuralEqualityComparer.GetHashCode(StreamInfos)) * 397 Xor If(SubInfo Is Nothing, 0, SubInfo.GetHashCode())) And &H7FFFFFFFL)
         End Function
 
         Shared Operator =(left As ProfileSubtitle, right As ProfileSubtitle) As Boolean
