@@ -58,7 +58,7 @@ Partial Class FormMsgBox
         '
         'picIcon
         '
-        Me.picIcon.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.picIcon.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left
         resources.ApplyResources(Me.picIcon, "picIcon")
         Me.picIcon.Name = "picIcon"
         Me.picIcon.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage

@@ -21,8 +21,8 @@ Public Class FormMsgBox
         chkMsg.Visible = False
 
         textStrFormat = New StringFormat()
-        ' This is captured before ShowButtons changes the label height. ShowText and
-        ' OnMessageLabelTextChanged restore this size.
+        ' This is captured before ShowButtons changes the label height. ShowText grows the box by
+        ' what the text needs beyond it, and OnMessageLabelTextChanged restores it.
         defaultLabelSize = lbMessage.Size
 
         ShowTheIcon(icon)
@@ -175,7 +175,10 @@ Public Class FormMsgBox
             textSize.Width = maxWidth
         End If
 
-        lbMessage.Size = defaultLabelSize
+        ' The label takes the measured size, and the box grows or shrinks with it; the buttons,
+        ' anchored to the bottom and right, follow.
+        lbMessage.Size = Size.Ceiling(textSize)
+        Size += lbMessage.Size - defaultLabelSize
         lbMessage.Text = text
         lbMessage.Location = New Point(42, 20)
     End Sub

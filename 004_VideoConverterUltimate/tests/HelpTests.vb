@@ -22,6 +22,20 @@ Public Class HelpTests
             Dialogs.WhenShown(Of FormMsgBox)(Sub(box) CType(If(pressed = DialogResult.OK, box.btnOK, box.btnCancel), RoundButton).PerformClick())
             Assert.Equal(answer, FormMsgBox.Show("Exit?", "Caption", MessageBoxButtons.OKCancel, MessageBoxIcon.Question))
         Next
+        ' A long message gets a label that holds all its lines, above the buttons.
+        Dim text = String.Join(" ", Enumerable.Repeat("A long message that wraps over many lines.", 12))
+        Dim needed, label As Rectangle, buttonsTop As Integer
+        Dialogs.WhenShown(Of FormMsgBox)(Sub(box)
+                                             label = box.lbMessage.Bounds
+                                             buttonsTop = box.pnlButtons.Top
+                                             Using g = box.lbMessage.CreateGraphics()
+                                                 needed.Size = Size.Ceiling(g.MeasureString(text, box.lbMessage.Font, label.Width))
+                                             End Using
+                                             box.btnOK.PerformClick()
+                                         End Sub)
+        FormMsgBox.Show(text, "Caption", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Assert.InRange(needed.Height, 1, label.Height)
+        Assert.True(label.Bottom <= buttonsTop)
     End Sub
 
     <Fact>
