@@ -203,7 +203,7 @@ Public Class FormPlayerMask : Inherits ShadowWindow
     ''' <param name="m">The Windows message.</param>
     Protected Overrides Sub WndProc(ByRef m As Message)
         Select Case m.Msg
-            ' WM_NCHITTEST is answered here and never passed on to the base WndProc.
+            ' WM_NCHITTEST is answered here; WmNcHitTest passes on only the turns it has no map for.
             Case NativeMethods.WM_NCHITTEST
                 WmNcHitTest(m)
             Case Else
@@ -293,9 +293,10 @@ Public Class FormPlayerMask : Inherits ShadowWindow
                     End If
                 End If
                 m.Result = CType(hTest, System.IntPtr)
-            ' Any other RotateFlip value, including the 90 and 270 degree turns, sets no Result
-            ' and also skips the base WndProc.
+            ' Any other RotateFlip value, including the 90 and 270 degree turns, has no map of its
+            ' own, so the base WndProc answers.
             Case Else
+                MyBase.WndProc(m)
         End Select
 
     End Sub
@@ -479,7 +480,8 @@ Public Class FormPlayerMask : Inherits ShadowWindow
     End Function
 
     ''' <summary>
-    ''' Same strips as TestEdgeNormal, returning the screen names unchanged.
+    ''' Same strips as TestEdgeNormal, with left and right swapped and top and bottom swapped, as
+    ''' TestCornerRotate180FlipNone swaps the corners.
     ''' </summary>
     Private Function TestEdgeRotate180FlipNone(pt As Point) As NativeMethods.HitTests
         Dim target As RectangleF = Nothing
@@ -494,20 +496,20 @@ Public Class FormPlayerMask : Inherits ShadowWindow
         Dim rc As RectangleF = New RectangleF(rcBounds.Left, rcBounds.Top + heightCorner,
                                                     Me.EdgeThickness.Left,
                                                     rcBounds.Height - (2 * heightCorner))
-        If rc.Contains(pt) Then Return NativeMethods.HitTests.Left
+        If rc.Contains(pt) Then Return NativeMethods.HitTests.Right
 
         rc = New RectangleF(rcBounds.Right - Me.EdgeThickness.Left, rcBounds.Top + heightCorner,
                                   Me.EdgeThickness.Left,
                                   rcBounds.Height - (2 * heightCorner))
-        If rc.Contains(pt) Then Return NativeMethods.HitTests.Right
+        If rc.Contains(pt) Then Return NativeMethods.HitTests.Left
 
         rc = New RectangleF(rcBounds.Left + widthCorner, rcBounds.Top,
                                   rcBounds.Width - (2 * widthCorner), Me.EdgeThickness.Top)
-        If rc.Contains(pt) Then Return NativeMethods.HitTests.Top
+        If rc.Contains(pt) Then Return NativeMethods.HitTests.Bottom
 
         rc = New RectangleF(rcBounds.Left + widthCorner, rcBounds.Bottom - Me.EdgeThickness.Top,
                                   rcBounds.Width - (2 * widthCorner), Me.EdgeThickness.Top)
-        If rc.Contains(pt) Then Return NativeMethods.HitTests.Bottom
+        If rc.Contains(pt) Then Return NativeMethods.HitTests.Top
 
         Return Nothing
     End Function
