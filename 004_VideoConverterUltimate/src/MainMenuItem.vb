@@ -21,6 +21,7 @@ Public Class MainMenuItem
             ' nothing.
             If isChecked_ <> value Then
                 isChecked_ = value
+                Me.Invalidate()
                 RaiseEvent CheckedChanged(Me, EventArgs.Empty)
             End If
         End Set

@@ -20,9 +20,14 @@ Public Class AfterConvertTests
     <Fact>
     Public Sub ChosenActionRunsOutOfTheCountdown()
         Using menu As New TaskControl
+            menu.CreateControl()
+            ' The item that loses its check is drawn again, without its highlight.
+            Dim redrawn = False
+            AddHandler menu.miDoNothing.Invalidated, Sub() redrawn = True
             TestMedia.Click(menu.miShutdown)
             Assert.True(menu.miShutdown.Checked)
             Assert.False(menu.miDoNothing.Checked)
+            Assert.True(redrawn)
         End Using
         Assert.Equal(CInt(AppSettings.FinishTask.Shutdown), AppSettings.ConvertFinishTask)
 
