@@ -146,9 +146,13 @@ Public Class Config
     End Property
 
 
+    ''' <summary>
+    ''' One of the keys listed, comma-separated, under ApiKeys in the [YouTube] section of the
+    ''' settings file that GetConfig reads; the program carries none. "" when none is set.
+    ''' </summary>
     Public Shared ReadOnly Property YouTubeApiKey As String
         Get
-            Dim aryApi() As String = {"AbCDefGhijkLmnoPqrstuvWxYz-0RbQDYjOmk", "1234567890-0RbQDYjOmkAbCDef", "24af98AbdaioAhaoFaDS-0RbQDYjOmk", "-0RbQDYjOmkAbCDefGhijkLmnoPqrstuvWxYz", "-0RbQDYjOmkAbCDef-JkLmnoPqr", "0RbQDYjOmk-Lmno678Pqrstuv"}
+            Dim aryApi() As String = GetConfig("YouTube", "ApiKeys", "").Split(","c)
 
             Dim ran As New Random
             ' A new entry is picked at random on each read, so two reads may return different
