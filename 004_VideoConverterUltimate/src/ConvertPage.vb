@@ -132,6 +132,7 @@ Partial Public Class ConvertPage
         Next
         Controls.Clear()
         _items.Clear()
+        SelectedItem = Nothing
         _isClear = True
     End Sub
     Public Sub ClearSubItemsByItem(pli As ConvertItem)
@@ -157,11 +158,13 @@ Partial Public Class ConvertPage
             ' Re-stacks the remaining entries to close the gap left by the removed one.
             SortItems()
             ' This is a reference comparison, so only the exact removed instance triggers a
-            ' reselect, which falls on the first remaining entry.
+            ' reselect, which falls on the first remaining entry, or on none when none is left.
             If _selectedItem IsNot Nothing AndAlso _selectedItem Is pli Then
                 '当删除的项是当前选中的项，重新选择
                 If _items.Any() Then
                     ShowSelectedItem(_items.First)
+                Else
+                    SelectedItem = Nothing
                 End If
             End If
         End If
