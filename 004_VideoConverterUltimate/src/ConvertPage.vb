@@ -171,7 +171,7 @@ Partial Public Class ConvertPage
     End Sub
 
     '单击每一个元素动作
-    Public Sub listItem_Click(sender As Object, e As MouseEventArgs)
+    Public Sub listItem_Click(sender As Object, e As EventArgs)
         Dim pli As ConvertItem
         pli = TryCast(sender, ConvertItem)
         If pli IsNot Nothing Then

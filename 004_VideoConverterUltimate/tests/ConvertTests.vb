@@ -209,10 +209,11 @@ Public Class ConvertTests
             Assert.Same(items(2), page.lv_source.SelectedItem)
             Assert.Equal({Color.White, Color.White, Color.FromArgb(232, 246, 253)}, items.Select(Function(i) i.BackColor))
             ' Removing the selected row selects the first one left, and the last one leaves none.
-            page.lv_source.DeleteItem(items(2))
-            Assert.Same(items(0), page.lv_source.SelectedItem)
-            page.lv_source.DeleteItem(items(1))
-            page.lv_source.DeleteItem(items(0))
+            Dim first = items(0)
+            Click(items(2).btnRemove)
+            Assert.Same(first, page.lv_source.SelectedItem)
+            Click(items(1).btnRemove)
+            Click(items(0).btnRemove)
             Assert.Null(page.lv_source.SelectedItem)
         End Using
     End Sub
