@@ -1,4 +1,4 @@
-﻿Imports System.IO
+Imports System.IO
 Imports VideoConverterUltimate.upgrade
 Imports System.Reactive.Linq
 Imports cms = VideoConverterUltimate.FileOperationHelperManager.ConflictModeState
@@ -81,20 +81,12 @@ Partial Public Class FormPlayer
     End Sub
 
     Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
-        If Me.Visible Then
-
-            ' A user close only hides the window: it is cancelled here, before it happens, so the
-            ' FormClosing handlers are skipped and no FormClosed follows. Any other close reason
-            ' closes and raises them.
-            If Not e.CloseReason = CloseReason.UserClosing Then
-                MyBase.OnFormClosing(e)
-            ElseIf Me.Modal Then
-                ' A modal player closes, so that its owner is enabled again.
-                MyBase.OnFormClosing(e)
-            Else
-                e.Cancel = True
-                Me.Hide()
-            End If
+        ' A user close of a shown modeless player only hides the window: it is cancelled here,
+        ' before it happens, so the FormClosing handlers are skipped and no FormClosed follows. A
+        ' modal player closes, so that its owner is enabled again, as does any other close.
+        If Me.Visible AndAlso e.CloseReason = CloseReason.UserClosing AndAlso Not Me.Modal Then
+            e.Cancel = True
+            Me.Hide()
         Else
             MyBase.OnFormClosing(e)
         End If

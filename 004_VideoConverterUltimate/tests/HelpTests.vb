@@ -24,12 +24,12 @@ Public Class HelpTests
         Next
         ' A long message gets a label that holds all its lines, above the buttons.
         Dim text = String.Join(" ", Enumerable.Repeat("A long message that wraps over many lines.", 12))
-        Dim needed, label As Rectangle, buttonsTop As Integer
+        Dim needed As Size, label As Rectangle, buttonsTop As Integer
         Dialogs.WhenShown(Of FormMsgBox)(Sub(box)
                                              label = box.lbMessage.Bounds
                                              buttonsTop = box.pnlButtons.Top
                                              Using g = box.lbMessage.CreateGraphics()
-                                                 needed.Size = Size.Ceiling(g.MeasureString(text, box.lbMessage.Font, label.Width))
+                                                 needed = Size.Ceiling(g.MeasureString(text, box.lbMessage.Font, label.Width))
                                              End Using
                                              box.btnOK.PerformClick()
                                          End Sub)
